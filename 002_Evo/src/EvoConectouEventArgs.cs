@@ -1,0 +1,9 @@
+using System;
+
+namespace Evo
+{
+    public class EvoConectouEventArgs : EventArgs
+    {
+        public string NumeroSerial { get; set; }
+    }
+}

@@ -1,0 +1,25 @@
+namespace ExportadorPontoWeb.DTOs
+{
+    internal class AjusteParcialDTO
+    {
+        public enum TipoAjuste
+        {
+            Positivo = 0,
+            Negativo = 1
+        }
+
+        public string FuncionarioNPis { get; set; }
+
+        public System.DateTime Data { get; set; }
+
+        public string HoraInicio { get; set; }
+
+        public string HoraFim { get; set; }
+
+        public string JustificativaNome { get; set; }
+
+        public bool NaoAlterarAjuste { get; set; }
+
+        public TipoAjuste Tipo { get; set; }
+    }
+}

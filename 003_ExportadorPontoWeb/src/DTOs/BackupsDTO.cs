@@ -1,0 +1,12 @@
+namespace ExportadorPontoWeb.DTOs
+{
+    public class BackupsDTO
+    {
+        public enum TipoUploadConcluido : byte
+        {
+            Processando,
+            ConcluidoSucesso,
+            ConcluidoComErros
+        }
+    }
+}

@@ -1,0 +1,7 @@
+namespace ExportadorPontoWeb.DTOs
+{
+    public class BancoHorasFuncionarioDTO
+    {
+        public string NumeroPis { get; set; }
+    }
+}

@@ -1,0 +1,7 @@
+namespace ExportadorPontoWeb.DTOs
+{
+    public class CidadeDTO
+    {
+        public string Descricao { get; set; }    
+    }
+}

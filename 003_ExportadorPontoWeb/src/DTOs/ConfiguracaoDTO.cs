@@ -1,0 +1,9 @@
+namespace ExportadorPontoWeb.DTOs
+{
+    public class ConfiguracaoDTO
+    {
+        public string Chave { get; set; }
+
+        public string Valor { get; set; }
+    }
+}

@@ -1,0 +1,16 @@
+Module modPRINCIPAL
+
+    Public Traducao As New Galnelia.Traducao.Traducao
+
+    Public Sub Inicia_APP()
+        ' Must run before any screen calls TraduzTela or TraduzPalavra.
+        Traducao.LerArquivoIdioma()
+    End Sub
+
+    Sub Finaliza_APP()
+
+        GC.Collect()
+        Application.Exit()
+    End Sub
+
+End Module

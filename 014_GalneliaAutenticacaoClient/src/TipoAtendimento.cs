@@ -1,0 +1,8 @@
+namespace Galnelia.Autenticacao.Client
+{
+    public enum TipoAtendimento : byte
+    {
+        Normal = 0,
+        Corporativo = 1,
+    }
+}

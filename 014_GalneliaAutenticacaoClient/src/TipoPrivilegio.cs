@@ -1,0 +1,8 @@
+namespace Galnelia.Autenticacao.Client
+{
+    public enum TipoPrivilegio : byte
+    {
+        User = 0,
+        Owner = 1
+    }
+}

@@ -1,0 +1,65 @@
+Partial Class secTECLADO_VIRTUAL
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents cmdTEC_NUM_1 As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_NUM_2 As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_NUM_3 As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_NUM_BS As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_NUM_5 As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_NUM_6 As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_NUM_HIFEN As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_NUM_4 As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_NUM_7 As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_NUM_BARRA As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_NUM_9 As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_NUM_8 As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_NUM_VIR As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_NUM_ABC As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_NUM_PONTO As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_NUM_0 As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents pnlNUMERICO As System.Windows.Forms.Panel
+    Friend WithEvents pnlTEXTO As System.Windows.Forms.Panel
+    Friend WithEvents cmdTEC_ABC_P As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_I As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_R As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_O As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_U As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_E As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_Y As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_W As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_T As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_Q As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_NUM As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_CEDILHA As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_ESPACO As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_SIMBOLOS As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_TIL As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_CIRC As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_AGUDO As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_BS As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_K As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_V As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_F As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_L As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_M As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_J As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_C As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_D As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_N As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_H As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_X As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_S As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_B As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_G As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_Z As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents cmdTEC_ABC_A As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+
+    Friend WithEvents SecTECLADO_VIRTUAL_BOTAO38 As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents SecTECLADO_VIRTUAL_BOTAO37 As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents SecTECLADO_VIRTUAL_BOTAO36 As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents SecTECLADO_VIRTUAL_BOTAO35 As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents SecTECLADO_VIRTUAL_BOTAO34 As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents SecTECLADO_VIRTUAL_BOTAO33 As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents SecTECLADO_VIRTUAL_BOTAO32 As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+    Friend WithEvents SecTECLADO_VIRTUAL_BOTAO31 As Galnelia.ControlsNet.secTECLADO_VIRTUAL_BOTAO
+End Class

@@ -1,0 +1,17 @@
+using System.Collections.Generic;
+
+namespace Galnelia.Comunicacao
+{
+    /// <summary>
+    /// Extra key/value data for an operation, kept as a list so keys may repeat and keep their
+    /// order.
+    /// </summary>
+    public class DadosConfiguracoesAdicionais
+    {
+        public int Operacao { get; set; }
+        
+        public TipoTarefa Tarefa { get; set; }
+
+        public List<KeyValuePair<string, string>> Dados { get; set; }
+    }
+}

@@ -1,0 +1,32 @@
+Imports System.CodeDom.Compiler
+Imports System.Data.Entity.Migrations
+Imports System.Data.Entity.Migrations.Infrastructure
+Imports System.Resources
+
+Namespace BancoDeDados.Migrations
+
+<GeneratedCode("EntityFramework.Migrations", "6.1.3-40302")>
+Public NotInheritable Class UsuarioTamanhoNome
+    Implements IMigrationMetadata
+    
+    Private ReadOnly Resources As ResourceManager = New ResourceManager(GetType(UsuarioTamanhoNome))
+    
+    Private ReadOnly Property IMigrationMetadata_Id() As String Implements IMigrationMetadata.Id
+        Get
+            Return "201712211620390_UsuarioTamanhoNome"
+        End Get
+    End Property
+    
+    Private ReadOnly Property IMigrationMetadata_Source() As String Implements IMigrationMetadata.Source
+        Get
+            Return Nothing
+        End Get
+    End Property
+    
+    Private ReadOnly Property IMigrationMetadata_Target() As String Implements IMigrationMetadata.Target
+        Get
+            Return Resources.GetString("Target")
+        End Get
+    End Property
+End Class
+End Namespace

@@ -1,0 +1,9 @@
+namespace ZennoVel.View.Models
+{
+    public class EquipamentoModelo
+    {
+        public bool EhRep { get; set; }
+
+        public bool ObrigaCpf { get; set; }
+    }
+}

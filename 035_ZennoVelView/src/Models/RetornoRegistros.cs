@@ -1,0 +1,11 @@
+using System.Collections.Generic;
+
+namespace ZennoVel.View.Models
+{
+    public class RetornoRegistros
+    {
+        public List<Registro> Registros { get; set; }
+
+        public int? IdProximosRegistros { get; set; }
+    }
+}

@@ -1,0 +1,4 @@
+Partial Class frmAGENTE
+    Inherits System.Windows.Forms.Form
+
+End Class

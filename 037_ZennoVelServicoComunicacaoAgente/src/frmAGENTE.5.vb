@@ -1,0 +1,4 @@
+Partial Public Class frmAGENTE
+    Inherits Form
+
+End Class
