@@ -6,8 +6,6 @@ Namespace Dados
     ''' must stay identical to them. Changing any of them breaks COM clients registered against the
     ''' old class, interface or events ID.
     ''' </summary>
-    <ClassInterface(ClassInterfaceType.None)> _
-    <Guid("472e7394-2eb6-4adf-8fc5-bfa44b8f10d3")> _
     <ComClass("472e7394-2eb6-4adf-8fc5-bfa44b8f10d3", "a7ec2149-158d-4b33-a0bc-c4534fcee16b", "f3d9f8b3-6788-4e5d-9391-74686d511803")> _
     Public Class FuncionarioPonto4
 

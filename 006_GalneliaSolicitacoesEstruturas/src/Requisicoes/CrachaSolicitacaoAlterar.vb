@@ -6,8 +6,6 @@ Namespace Requisicoes
     ''' COM clients registered against it.
     ''' </summary>
     <ComClass(CrachaSolicitacaoAlterar.ClassId, CrachaSolicitacaoAlterar.InterfaceId, CrachaSolicitacaoAlterar.EventsId)>
-    <ClassInterface(ClassInterfaceType.None)> _
-    <Guid(CrachaSolicitacaoAlterar.ClassId)> _
     Public Class CrachaSolicitacaoAlterar
         Public Const ClassId As String = "a1286386-dd7a-4b90-a57e-e3b9535044a8"
         Public Const InterfaceId As String = "75713e79-ce54-42d7-a5d8-7c7f5538e78d"
