@@ -4,6 +4,9 @@ Public Enum Idiomas As Byte
     Portugues = 0
     Ingles = 1
     Espanhol = 2
+    PT = Portugues
+    EN = Ingles
+    PortuguesBrasil = Portugues
 End Enum
 
 Public Class Traducao
@@ -23,7 +26,9 @@ Public Class Traducao
         End Set
     End Property
 
-    Public Function TraduzPalavra(ByVal palavra As String, Optional ByVal primeiraLetraMaiuscula As Boolean = False, Optional ByVal upperCase As Boolean = False) As String
+    Public Function TraduzPalavra(ByVal palavra As String, Optional ByVal primeiraLetraMaiuscula As Boolean = False, Optional ByVal upperCase As Boolean = False, Optional ByVal nomeTela As String = Nothing) As String
+        ' A screen name given here replaces the form name that the log writes before the word.
+        If nomeTela IsNot Nothing Then _form = nomeTela
         If Not DeveTraduzirPalavra(palavra) Then
             Return palavra
         End If
@@ -133,7 +138,8 @@ Public Class Traducao
 
             If palavraPortugues Is Nothing Then
                 waiting = False
-            Else
+            ElseIf rm.GetString("P" & SE.ToString) IsNot Nothing Then
+                ' A text without a translation stays out, so it is kept as it is (and logged).
                 ' Add throws on Portuguese texts that repeat, even if they differ only in case.
                 _dicionarioTraducao.Add(palavraPortugues, rm.GetString("P" & SE.ToString))
             End If
@@ -239,7 +245,7 @@ Public Class Traducao
     ''' The form name is kept for the log. xCASE applies only to the form caption, while child
     ''' controls get only the first-letter option.
     ''' </summary>
-    Public Sub TraduzTela(ByRef Form As Form, ByRef ToolTip As ToolTip, Optional ByVal PrimeiraLetraMaiuscula As Boolean = False, Optional ByVal xCASE As Boolean = False)
+    Public Sub TraduzTela(ByRef Form As Form, Optional ByRef ToolTip As ToolTip = Nothing, Optional ByVal PrimeiraLetraMaiuscula As Boolean = False, Optional ByVal xCASE As Boolean = False)
         If Idioma = Idiomas.Portugues Then Exit Sub
 
         _form = Form.Name
