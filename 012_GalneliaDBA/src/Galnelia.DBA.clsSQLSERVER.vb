@@ -152,7 +152,7 @@ Public Class clsSQLSERVER
   ''' <param name="xNOME_CAMPO">Campo a acertar/inserir</param>
   ''' <param name="xVALOR">Valor a ser acertado</param>
   ''' <param name="xTipoCampo">Tipo de campo para acerto do SQL correto</param>
-  Public Sub Insere_Campo(ByVal xNOME_CAMPO As String, ByVal xVALOR As Object, ByVal xTipoCampo As TiposCampos) Implements IDBConnection.Insere_Campo
+  Public Sub Insere_Campo(ByVal xNOME_CAMPO As String, ByVal xVALOR As Object, Optional ByVal xTipoCampo As TiposCampos = TiposCampos.Texto) Implements IDBConnection.Insere_Campo
     Try
       xCAMPOS.Add(xNOME_CAMPO)
       If IsDBNull(xVALOR) OrElse IsNothing(xVALOR) Then
@@ -278,7 +278,7 @@ Public Class clsSQLSERVER
   ''' <param name="xVALOR">Valor a ser acertado</param>
   ''' <param name="xTipoCampo">Tipo de campo para acerto do SQL correto</param>
   ''' <param name="Operador">"=", "&lt;>", "&lt;=", "&gt;=", "&lt;", "&gt;", "LIKE"</param>
-  Public Sub Insere_Where(ByVal xNOME_CAMPO As String, ByVal xVALOR As Object, ByVal xTipoCampo As TiposCampos, Optional ByVal Operador As String = "=") Implements IDBConnection.Insere_Where
+  Public Sub Insere_Where(ByVal xNOME_CAMPO As String, ByVal xVALOR As Object, Optional ByVal xTipoCampo As TiposCampos = TiposCampos.Texto, Optional ByVal Operador As String = "=") Implements IDBConnection.Insere_Where
     Try
       xCAMPOS_WHERE.Add(xNOME_CAMPO & " " & Operador & " ")
       If IsDBNull(xVALOR) Then

@@ -23,11 +23,11 @@ Public Interface IDBConnection
     Sub Inicia_Update(xNOME_TABELA As String)
     Sub Inicia_Delete(xNOME_TABELA As String)
     Sub Limpa_Tabelas()
-    Sub Insere_Campo(xNOME_CAMPO As String, xVALOR As Object, xTipoCampo As TiposCampos)
+    Sub Insere_Campo(xNOME_CAMPO As String, xVALOR As Object, Optional xTipoCampo As TiposCampos = TiposCampos.Texto)
     ''' <summary>
     ''' The comparison operator is "=" unless another one is passed.
     ''' </summary>
-    Sub Insere_Where(xNOME_CAMPO As String, xVALOR As Object, xTipoCampo As TiposCampos, Optional Operador As String = "=")
+    Sub Insere_Where(xNOME_CAMPO As String, xVALOR As Object, Optional xTipoCampo As TiposCampos = TiposCampos.Texto, Optional Operador As String = "=")
     Function Atualiza() As Integer
     Function DataSQL(xDATA As Date) As String
     Function ValorSQL(xDUPLO As String) As String
@@ -78,5 +78,19 @@ Public Enum TiposCampos As Byte
     Data
     Sim_Nao
     Binario
+    ' Names that callers of other versions of this library use, each the member of the same meaning.
+    Logico = Sim_Nao
+    Blob = Binario
+    Numero = Inteiro
+    DataSmall = Data
+    Campo_Texto = Texto
+    Campo_Numerico_Inteiro = Inteiro
 End Enum
 #End Region
+
+' Callers of a later version of this library import Galnelia.DBA.Conexao; here the connection classes stay in
+' Galnelia.DBA, and this type only makes that namespace exist.
+Namespace Conexao
+    Friend Module ConexaoNamespace
+    End Module
+End Namespace

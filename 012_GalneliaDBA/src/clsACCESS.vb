@@ -244,7 +244,7 @@ Public Class clsACCESS
 
 #Region "Métodos da Interface para Preenchimento de comandos SQL"
 
-    Public Sub Insere_Campo(ByVal xNOME_CAMPO As String, ByVal xVALOR As Object, ByVal xTipoCampo As TiposCampos) Implements IDBConnection.Insere_Campo
+    Public Sub Insere_Campo(ByVal xNOME_CAMPO As String, ByVal xVALOR As Object, Optional ByVal xTipoCampo As TiposCampos = TiposCampos.Texto) Implements IDBConnection.Insere_Campo
         Try
             xCAMPOS.Add(xNOME_CAMPO)
 
@@ -312,7 +312,7 @@ Public Class clsACCESS
         End Try
     End Sub
 
-    Public Sub Insere_Where(ByVal xNOME_CAMPO As String, ByVal xVALOR As Object, ByVal xTipoCampo As TiposCampos, Optional ByVal Operador As String = "=") Implements IDBConnection.Insere_Where
+    Public Sub Insere_Where(ByVal xNOME_CAMPO As String, ByVal xVALOR As Object, Optional ByVal xTipoCampo As TiposCampos = TiposCampos.Texto, Optional ByVal Operador As String = "=") Implements IDBConnection.Insere_Where
         Try
             xCAMPOS_WHERE.Add(xNOME_CAMPO & " " & Operador & " ")
 

@@ -137,7 +137,7 @@ Public Class clsMS_ORACLE
         Limpa_Tabelas()
     End Sub
 
-    Public Sub Insere_Campo(ByVal xNOME_CAMPO As String, ByVal xVALOR As Object, ByVal xTipoCampo As TiposCampos) Implements IDBConnection.Insere_Campo
+    Public Sub Insere_Campo(ByVal xNOME_CAMPO As String, ByVal xVALOR As Object, Optional ByVal xTipoCampo As TiposCampos = TiposCampos.Texto) Implements IDBConnection.Insere_Campo
         Try
             xCAMPOS.Add(xNOME_CAMPO)
 
@@ -269,7 +269,7 @@ Public Class clsMS_ORACLE
         End Try
     End Sub
 
-    Public Sub Insere_Where(ByVal xNOME_CAMPO As String, ByVal xVALOR As Object, ByVal xTipoCampo As TiposCampos, Optional ByVal Operador As String = "=") Implements IDBConnection.Insere_Where
+    Public Sub Insere_Where(ByVal xNOME_CAMPO As String, ByVal xVALOR As Object, Optional ByVal xTipoCampo As TiposCampos = TiposCampos.Texto, Optional ByVal Operador As String = "=") Implements IDBConnection.Insere_Where
         Try
             xCAMPOS_WHERE.Add(xNOME_CAMPO & " " & Operador & " ")
             If IsDBNull(xVALOR) Then

@@ -167,7 +167,7 @@ Public Class clsORACLE
 
     End Sub
 
-    Sub Insere_Campo(ByVal xNOME_CAMPO As String, ByVal xVALOR As Object, ByVal xTipoCampo As TiposCampos) Implements IDBConnection.Insere_Campo
+    Sub Insere_Campo(ByVal xNOME_CAMPO As String, ByVal xVALOR As Object, Optional ByVal xTipoCampo As TiposCampos = TiposCampos.Texto) Implements IDBConnection.Insere_Campo
 
         Try
 
@@ -357,7 +357,7 @@ Public Class clsORACLE
 
     End Sub
 
-    Sub Insere_Where(ByVal xNOME_CAMPO As String, ByVal xVALOR As Object, ByVal xTipoCampo As TiposCampos, Optional ByVal Operador As String = "=") Implements IDBConnection.Insere_Where
+    Sub Insere_Where(ByVal xNOME_CAMPO As String, ByVal xVALOR As Object, Optional ByVal xTipoCampo As TiposCampos = TiposCampos.Texto, Optional ByVal Operador As String = "=") Implements IDBConnection.Insere_Where
 
         Try
 

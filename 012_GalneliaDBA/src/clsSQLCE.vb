@@ -133,7 +133,7 @@ Public Class clsSQLCE
         Next
 
         'Faz o replace dos comandos SQL em que o tamanho dos tipos varbinary importam
-        For Each replace In Replaces
+        For Each replace As Object In Replaces
             ' Replacements run in list order without regard to case, and the output is lowercase.
             ' "(max)" is removed before "varbinary" becomes "image", so "varbinary(max)" ends as
             ' "image".
@@ -349,7 +349,7 @@ Public Class clsSQLCE
 
     End Sub
 
-    Public Sub Insere_Campo(ByVal xNOME_CAMPO As String, ByVal xVALOR As Object, ByVal xTipoCampo As TiposCampos) Implements Galnelia.DBA.IDBConnection.Insere_Campo
+    Public Sub Insere_Campo(ByVal xNOME_CAMPO As String, ByVal xVALOR As Object, Optional ByVal xTipoCampo As TiposCampos = TiposCampos.Texto) Implements Galnelia.DBA.IDBConnection.Insere_Campo
         Try
 
             'Pega campo par ao lista
@@ -494,7 +494,7 @@ Public Class clsSQLCE
 
     End Sub
 
-    Public Sub Insere_Where(ByVal xNOME_CAMPO As String, ByVal xVALOR As Object, ByVal xTipoCampo As TiposCampos, Optional ByVal Operador As String = "=") Implements Galnelia.DBA.IDBConnection.Insere_Where
+    Public Sub Insere_Where(ByVal xNOME_CAMPO As String, ByVal xVALOR As Object, Optional ByVal xTipoCampo As TiposCampos = TiposCampos.Texto, Optional ByVal Operador As String = "=") Implements Galnelia.DBA.IDBConnection.Insere_Where
 
         Try
 
