@@ -521,7 +521,8 @@ Public Class clsSQLSERVER
   Public Function RetornaUltimoID(ByVal xNOME_TABELA As String, Optional ByVal xNOME_CAMPO As String = "") As Integer Implements IDBConnection.RetornaUltimoID
     Dim OuTabela As DataTable
 
-    OuTabela = RetornaTabela("SELECT id FROM " & xNOME_TABELA & " order by id desc", 1)
+    If xNOME_CAMPO.Length = 0 Then xNOME_CAMPO = "id"
+    OuTabela = RetornaTabela("SELECT " & xNOME_CAMPO & " FROM " & xNOME_TABELA & " order by " & xNOME_CAMPO & " desc", 1)
     If OuTabela.Rows.Count > 0 AndAlso Not IsDBNull(OuTabela.Rows(0).Item(0)) Then RetornaUltimoID = CInt(OuTabela.Rows(0).Item(0))
     OuTabela.Dispose()
   End Function
