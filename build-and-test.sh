@@ -13,16 +13,29 @@ if [ ${#need[@]} -gt 0 ]; then
   apt-get update -qq && DEBIAN_FRONTEND=noninteractive apt-get install -y -qq "${need[@]}" >/dev/null || { echo "apt-get install ${need[*]} failed"; exit 1; }
 fi
 
+make -s -C stubs/native || { echo "0 passed, 1 failed"; echo "native stand-ins failed to build"; exit 1; }
 dotnet build Galnelia.sln -nologo -v q -clp:ErrorsOnly || { echo "0 passed, 1 failed"; echo "build failed"; exit 1; }
 
 export MONO_IOMAP=all
+# One X server for all test assemblies (WinForms needs a display); Xvfb picks a free display number itself.
+dfile=$(mktemp)
+Xvfb -displayfd 3 -screen 0 1280x1024x24 -nolisten tcp 3>"$dfile" >/dev/null 2>&1 &
+xpid=$!
+for i in $(seq 50); do [ -s "$dfile" ] && break; sleep 0.1; done
+export DISPLAY=":$(head -1 "$dfile")"
+trap 'kill $xpid 2>/dev/null; rm -f "$dfile"' EXIT
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: *//')
 runner="$packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
 passed=0; failed=0
-for dll in tests/*/bin/Debug/*.Tests.dll; do
-  [ -f "$dll" ] || continue
+# The test projects that the solution builds: tests/NNN_Part.Tests/NNN_Part.Tests.*proj -> bin/Debug/NNN_Part.Tests.dll
+for proj in $(grep -o 'tests[\\/][^"]*\.Tests\.[cv][sb]proj' Galnelia.sln | tr '\\' '/'); do
+  dll="$(dirname "$proj")/bin/Debug/$(basename "${proj%.*}").dll"
+  [ -f "$dll" ] || { failed=$((failed + 1)); echo "missing $dll"; continue; }
   dir=$(dirname "$dll")
-  out=$( cd "$dir" && xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" "$(basename "$dll")" -noshadow 2>&1 )
+  log=$(mktemp)
+  # Output goes to a file, not a pipe, so that a process a test leaves behind can't hold the run open.
+  ( cd "$dir" && timeout 900 mono "$runner" "$(basename "$dll")" -noshadow ) >"$log" 2>&1 </dev/null
+  out=$(cat "$log"); rm -f "$log"
   echo "$out" | grep -vE '^\s*(Discovering|Discovered|Starting|Finished):' 
   line=$(echo "$out" | grep -E 'Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+, Skipped: [0-9]+' | tail -1)
   if [ -z "$line" ]; then failed=$((failed + 1)); echo "no result from $dll"; continue; fi

@@ -54,8 +54,8 @@ namespace ExportadorPontoWeb
                         };
 
                         // The failing row's index and its identifying values are passed to
-                        // LancarErro. The loop then carries on with the next row, so one failed
-                        // post does not stop this step.
+                        // LancarErro, which stops the step there; repeating or skipping resumes
+                        // from that index.
                         LancarErro(retorno, _passoExportacao, i, chaveValor, true);
                     }
                 }
@@ -719,8 +719,8 @@ namespace ExportadorPontoWeb
                         LancarErro(retorno, _passoExportacao, i, chaveValor, true);
                     }
 
-                    // The settings are posted even when the equipment post above failed. Each
-                    // failure is recorded separately under the same row index.
+                    // The settings follow the equipment post; a failure of either stops the step
+                    // at the same row index.
                     if (enviarConfiguracoes)
                     {
                         retorno = _requisicaoIntegracaoExterna.Post("ConfiguracaoEquipamento", configuracoesEquipamento);

@@ -604,8 +604,7 @@ namespace ExportadorPontoWeb
                 }
 
                 // General settings go to the Configuracoes endpoint first, then card display
-                // options go to OpcoesCartaoPonto. A failed post is logged, and the remaining ones
-                // are still sent.
+                // options go to OpcoesCartaoPonto. A failed post stops the step (LancarErro).
                 foreach (var config in configuracoes)
                 {
                     RequisicaoHttpResultado respostaRequisicao = _requisicaoIntegracaoExterna.Post("Configuracoes", config);

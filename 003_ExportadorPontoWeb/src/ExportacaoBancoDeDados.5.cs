@@ -6,7 +6,6 @@ using System.Data;
 using System.Linq;
 using System.Threading;
 using ExportadorPontoWeb.DTOs;
-using static ExportadorPontoWeb.Exportacao;
 
 namespace ExportadorPontoWeb
 {

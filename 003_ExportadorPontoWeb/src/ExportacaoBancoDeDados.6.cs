@@ -8,8 +8,6 @@ using System.Text;
 using Galnelia.Autenticacao.Client;
 using ExportadorPontoWeb.DTOs;
 using ExportadorPontoWeb.Exportacao;
-using Galnelia.ControlsNet.Formularios;
-using Galnelia.ControlsNet.Utils;
 using Galnelia.DBA.Conexao;
 
 namespace ExportadorPontoWeb

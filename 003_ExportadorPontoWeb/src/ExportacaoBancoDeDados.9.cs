@@ -3,10 +3,8 @@ using System.Collections.Generic;
 using System.Linq;
 using System.Data;
 using System.Windows.Forms;
-using Galnelia.Utils;
-using Utils = Galnelia.Utils.Utils;
-using Galnelia.ControlsNet;
-using ExportadorPontoWeb.Utils;
+using static ExportadorPontoWeb.Utils;
+using ExportadorPontoWeb.DTOs;
 using System.Text;
 using System.ComponentModel;
 
@@ -183,7 +181,12 @@ namespace ExportadorPontoWeb
             [Description("Exportação de Cálculos")]
             ExportacaoCalculos,
             [Description("Exportação de Extras Específicas")]
-            ExtrasEspecificas
+            ExtrasEspecificas,
+            // Names that the step methods of another version use, each the member of the same meaning.
+            [Description("Filtro 1")]
+            Filtros1 = Filtro1,
+            [Description("Filtro 2")]
+            Filtros2 = Filtro2
         }
         #endregion    
     }

@@ -59,9 +59,10 @@ public class RequisicaoHttp
         Galnelia.Autenticacao.Client.Token token = await requisicaoToken.BuscarTokenPorSenhaAsync(Email, Senha, true);
         Token = token;
 
-        var resultado = FazerRequisicao(string.Format(ExportadorPontoWeb.Utils.CaminhoPontoWeb, "Toolbar"), "GET");
-        // This text is also what FazerRequisicao returns when a 401 repeats after renewal, so that
-        // case yields null instead of a table.
+        // The token was fetched just now, so a 401 here is not renewed again (renewing calls this
+        // method, which would ask again without end): it yields the expired-validity text and the
+        // login returns null instead of a table.
+        var resultado = FazerRequisicao(string.Format(ExportadorPontoWeb.Utils.CaminhoPontoWeb, "Toolbar"), "GET", null, false);
         if (resultado.Erro && resultado.MensagemErro == "Todos os bancos estão com a validade expirada. Entre em contato com seu revendedor.")
             return null;
 

@@ -144,7 +144,7 @@ namespace ExportadorPontoWeb
             return retorno.ToString();
         }
 
-        public static string RetornarDescricaoValorEnum(Enum valorEnum)
+        public static string RetornarDescricaoValorEnum(this Enum valorEnum)
         {
             var descricao = (DescriptionAttribute[])valorEnum
                 .GetType()

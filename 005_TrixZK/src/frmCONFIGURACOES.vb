@@ -251,7 +251,7 @@ Public Class frmCONFIGURACOES
         ' Setting the type first fires cboTIPO_COMUNICACAO_SelectedIndexChanged, which resets
         ' speed to 9600 and clears the IP. The fields below must be loaded after this line or that
         ' reset would wipe them.
-        cboTIPO_COMUNICACAO.SelectedValue = equipamentoTrixZk.TipoDeComunicacao
+        cboTIPO_COMUNICACAO.SelectedValue = CByte(equipamentoTrixZk.TipoDeComunicacao)
 
         If equipamentoTrixZk.TipoDeComunicacao = TipoComunicacao.Serial Then
             cboVELOCIDADE.SelectedItem = equipamentoTrixZk.VelocidadePortaCom.ToString()

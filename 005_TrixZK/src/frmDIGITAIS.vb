@@ -225,6 +225,10 @@ Public Class frmDIGITAIS
 
 #Region "Carregar dados da tela"   
     Private Sub AjustarTela()
+        ' Mono's DataGridView makes no column for a Byte() field, and the actions read the template
+        ' from this cell: both grids get the "template" column before they are bound.
+        dgvLOCAIS.Columns.Add(New DataGridViewTextBoxColumn With {.Name = "template", .DataPropertyName = "template"})
+        dgvEQUIP.Columns.Add(New DataGridViewTextBoxColumn With {.Name = "template", .DataPropertyName = "template"})
         dgvLOCAIS.DataSource = _dataTableDigitaisSistema
         With dgvLOCAIS
             ' These names must match the columns of DataTableListaDigitais. Hidden columns still

@@ -89,7 +89,7 @@ Public Class Griaule
     Public Delegate Sub GRCAP_FINGER_EVENT_PROC(ByVal idSensor As String, ByVal evt As Integer)
 
     <UnmanagedFunctionPointer(CallingConvention.StdCall)> _
-    Public Delegate Sub GRCAP_IMAGE_EVENT_PROC(ByVal idSensor As String, ByVal width As Integer, ByVal height As Integer, ByVal rawImage As Integer, ByVal res As Integer)
+    Public Delegate Sub GRCAP_IMAGE_EVENT_PROC(ByVal idSensor As String, ByVal width As Integer, ByVal height As Integer, ByVal rawImage As IntPtr, ByVal res As Integer)
 
     ''' <summary>
     ''' These fields keep the three delegates alive for the life of the object. The SDK holds only
@@ -105,18 +105,18 @@ Public Class Griaule
     ''' example, _GrExtract@28 is 7 × 4. A changed parameter list must keep the alias in step.
     ''' </summary>
     Private Declare Function _CapInitialize Lib "grfinger.dll" Alias "_GrCapInitialize@4" (ByVal StatusEventHandler As GRCAP_STATUS_EVENT_PROC) As Integer
-    Private Declare Function CapStartCapture Lib "grfinger.dll" Alias "_GrCapStartCapture@12" (ByRef idSensor As String, ByVal FingerEventHandler As GRCAP_FINGER_EVENT_PROC, ByVal ImageEventHandler As GRCAP_IMAGE_EVENT_PROC) As Integer
+    Private Declare Function CapStartCapture Lib "grfinger.dll" Alias "_GrCapStartCapture@12" (ByVal idSensor As String, ByVal FingerEventHandler As GRCAP_FINGER_EVENT_PROC, ByVal ImageEventHandler As GRCAP_IMAGE_EVENT_PROC) As Integer
     Private Declare Function _BiometricDisplay Lib "grfinger.dll" Alias "_GrBiometricDisplay@32" (ByVal tptQuery As Integer, ByVal rawImage As Integer, ByVal width As Integer, ByVal height As Integer, ByVal res As Integer, ByVal hdc As Integer, ByRef handle As Integer, ByVal matchContext As Integer) As Integer
-    Private Declare Function _Extract Lib "grfinger.dll" Alias "_GrExtract@28" (ByVal rawimage As Integer, ByVal width As Integer, ByVal height As Integer, ByVal res As Integer, ByVal tpt As Integer, ByRef tptSize As Integer, ByVal context As Integer) As Integer
-    Private Declare Function _Verify Lib "grfinger.dll" Alias "_GrVerify@16" (ByVal queryTemplate As Integer, ByVal referenceTemplate As Integer, ByRef verifyScore As Integer, ByVal context As Integer) As Integer
-    Private Declare Function _IdentifyPrepare Lib "grfinger.dll" Alias "_GrIdentifyPrepare@8" (ByVal templateQuery As Integer, ByVal context As Integer) As Integer
-    Private Declare Function _Identify Lib "grfinger.dll" Alias "_GrIdentify@12" (ByVal templateReference As Integer, ByRef identifyScore As Integer, ByVal context As Integer) As Integer
+    Private Declare Function _Extract Lib "grfinger.dll" Alias "_GrExtract@28" (ByVal rawimage As IntPtr, ByVal width As Integer, ByVal height As Integer, ByVal res As Integer, ByVal tpt As IntPtr, ByRef tptSize As Integer, ByVal context As Integer) As Integer
+    Private Declare Function _Verify Lib "grfinger.dll" Alias "_GrVerify@16" (ByVal queryTemplate As IntPtr, ByVal referenceTemplate As IntPtr, ByRef verifyScore As Integer, ByVal context As Integer) As Integer
+    Private Declare Function _IdentifyPrepare Lib "grfinger.dll" Alias "_GrIdentifyPrepare@8" (ByVal templateQuery As IntPtr, ByVal context As Integer) As Integer
+    Private Declare Function _Identify Lib "grfinger.dll" Alias "_GrIdentify@12" (ByVal templateReference As IntPtr, ByRef identifyScore As Integer, ByVal context As Integer) As Integer
 
     Private Declare Function CapFinalize Lib "grfinger.dll" Alias "_GrCapFinalize@0" () As Integer
-    Private Declare Function CapStopCapture Lib "grfinger.dll" Alias "_GrCapStopCapture@4" (ByRef idSensor As String) As Integer
+    Private Declare Function CapStopCapture Lib "grfinger.dll" Alias "_GrCapStopCapture@4" (ByVal idSensor As String) As Integer
     Private Declare Function CapSaveRawImageToFile Lib "grfinger.dll" Alias "_GrCapSaveRawImageToFile@20" (ByVal rawImage As Integer, ByVal width As Integer, ByVal height As Integer, ByRef fileName As String, ByVal imageFormat As Integer) As Integer
     Private Declare Function CapLoadImageFromFile Lib "grfinger.dll" Alias "_GrCapLoadImageFromFile@8" (ByRef fileName As String, ByVal res As Integer) As Integer
-    Private Declare Function CapRawImageToHandle Lib "grfinger.dll" Alias "_GrCapRawImageToHandle@20" (ByVal rawImage As Integer, ByVal width As Integer, ByVal height As Integer, ByVal hdc As Integer, ByRef handle As Integer) As Integer
+    Private Declare Function CapRawImageToHandle Lib "grfinger.dll" Alias "_GrCapRawImageToHandle@20" (ByVal rawImage As IntPtr, ByVal width As Integer, ByVal height As Integer, ByVal hdc As Integer, ByRef handle As IntPtr) As Integer
     Private Declare Function GrInitialize Lib "grfinger.dll" Alias "_GrInitialize@0" () As Integer
     Private Declare Function GrFinalize Lib "grfinger.dll" Alias "_GrFinalize@0" () As Integer
     Private Declare Function CreateContext Lib "grfinger.dll" Alias "_GrCreateContext@4" (ByRef contextId As Integer) As Integer
@@ -140,16 +140,15 @@ Public Class Griaule
         Return ByteArray
     End Function
 
-    Private Function ByteArrayToPointer(ByRef array As Byte()) As Integer
+    Private Function ByteArrayToPointer(ByRef array As Byte()) As IntPtr
         ' The buffer comes from StringToHGlobalAuto(Space(n)), which gives at least n bytes (2n+2
         ' when Auto means Unicode, e.g. 16 template bytes get 34). Callers must free it with
-        ' Marshal.FreeHGlobal. Pointers are carried as Integer throughout, so this class only
-        ' works in a 32-bit process, and ToInt32 throws on a larger address.
+        ' Marshal.FreeHGlobal. Pointers are carried as IntPtr, so a 64-bit process keeps them whole.
         Dim p As IntPtr = Marshal.StringToHGlobalAuto(Space(array.Length))
 
         Marshal.Copy(array, 0, p, array.Length)
 
-        Return p.ToInt32()
+        Return p
     End Function
 
     Private Function CapSaveRawImageToFile(ByVal rawImage() As Byte, ByVal width As Integer, ByVal height As Integer, ByVal fileName As String, ByVal imageFormat As Integer) As Integer
@@ -184,9 +183,9 @@ Public Class Griaule
         Return ret
     End Function
 
-    Private Overloads Function Extract(ByRef rawimage As Integer, ByVal width As Integer, ByVal height As Integer, ByVal res As Integer, ByRef tpt() As Byte, ByRef tptSize As Integer, ByVal context As Integer) As Integer
+    Private Overloads Function Extract(ByRef rawimage As IntPtr, ByVal width As Integer, ByVal height As Integer, ByVal res As Integer, ByRef tpt() As Byte, ByRef tptSize As Integer, ByVal context As Integer) As Integer
         Dim pTpt As IntPtr = Marshal.StringToHGlobalAuto(Space(tpt.Length))
-        Dim ret As Integer = _Extract(rawimage, width, height, res, pTpt.ToInt32(), tptSize, context)
+        Dim ret As Integer = _Extract(rawimage, width, height, res, pTpt, tptSize, context)
 
         ' Negative results are errors and leave tptSize meaningless. Zero and above are quality
         ' grades, so a bad-quality print (0) still yields a template.
@@ -261,7 +260,7 @@ Public Class Griaule
         Public idSensor As String
         Public width As Integer
         Public height As Integer
-        Public rawImage As Integer
+        Public rawImage As IntPtr
         Public res As Integer
     End Class
 #End Region
@@ -509,7 +508,7 @@ Public Class Griaule
     ''' without waiting for extraction. HouveErro and DigitalPronta are then raised on that worker
     ''' thread, and Windows Forms handlers must marshal to the UI thread before touching controls.
     ''' </summary>
-    Private Sub EventoImagemRecebida(ByVal idSensor As String, ByVal width As Integer, ByVal height As Integer, ByVal rawImage As Integer, ByVal res As Integer)
+    Private Sub EventoImagemRecebida(ByVal idSensor As String, ByVal width As Integer, ByVal height As Integer, ByVal rawImage As IntPtr, ByVal res As Integer)
         Dim params As ParamProcessaImagem = New ParamProcessaImagem()
 
         params.idSensor = idSensor
@@ -535,7 +534,7 @@ Public Class Griaule
 
         'Se não mandou desativar digitais ou está cadastrando usuário converte digital em imagem
         If (Not mDESATIVAR_IMAGEM Or mCadastrando) Then
-            Dim handle As Integer
+            Dim handle As IntPtr
 
             'Armazena a imagem na digital
             Dim hdc As Integer = GetDC(0)
@@ -543,8 +542,8 @@ Public Class Griaule
 
             ' A zero handle means the raw image could not be converted. Imagem is cleared so a
             ' picture from an earlier capture is not kept.
-            If (handle <> 0) Then
-                mDIGITAL.Imagem = Image.FromHbitmap(New IntPtr(handle))
+            If (handle <> IntPtr.Zero) Then
+                mDIGITAL.Imagem = Image.FromHbitmap(handle)
             Else
                 mDIGITAL.Imagem = Nothing
             End If

@@ -58,6 +58,13 @@ Partial Public Class frmPrincipal
 
   End Sub
 
+  Private Sub frmPrincipal_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
+
+    'Libera o leitor biométrico
+    objPELVARIX.FinalizaDLL()
+
+  End Sub
+
 #End Region
 
 #Region "Botões"

@@ -15,7 +15,7 @@ namespace Galnelia.Autenticacao.Client
             this.requisicao = new Requisicao(options);
         }
 
-        public async Task<Token> BuscarTokenPorSenhaAsync(string usuario, string senha, bool dontCreateRefreshToken = true)
+        public async Task<Token> BuscarTokenPorSenhaAsync(string usuario, string senha, bool dontCreateRefreshToken = true, bool usarCookie = false)
         {
             var dados = new
             {

@@ -321,7 +321,10 @@ Public Class NeokorosSdk
                 'Grava arquivos temporários para leitura
                 IO.File.WriteAllBytes("Neokoros\digital.bin", CType(finger_template.Data, Byte()))
 
-                imagem.Save("Neokoros\digital.jpg", Imaging.ImageFormat.Jpeg)
+                ' Through a managed stream: under Mono, Image.Save(path) hands the path to libgdiplus, which MONO_IOMAP does not map.
+                Using arquivo As IO.FileStream = IO.File.Create("Neokoros\digital.jpg")
+                    imagem.Save(arquivo, Imaging.ImageFormat.Jpeg)
+                End Using
 
                 'Mostrar status
                 RaiseEvent Mensagem(m_sessao.TraduzPalavra("Digital capturada com êxito", False, False))

@@ -11,6 +11,7 @@ using System.Linq;
 using System.Text;
 using System.Threading.Tasks;
 using System.Windows.Forms;
+using MetodoRecebimento = ZennoVel.View.Services.ConfiguracaoService.TipoMetodoRecebimento;
 
 namespace ZennoVel.View
 {

@@ -5,7 +5,10 @@ namespace ExportadorPontoWeb.DTOs
         public enum TipoAjuste
         {
             Positivo = 0,
-            Negativo = 1
+            Negativo = 1,
+            // Names that ExportarAjustesParciais uses, keyed by the stored tipo bit (0/1).
+            SomenteHoras = Positivo,
+            Trabalhadas = Negativo
         }
 
         public string FuncionarioNPis { get; set; }

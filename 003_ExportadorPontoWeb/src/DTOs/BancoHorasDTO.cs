@@ -18,7 +18,8 @@ namespace ExportadorPontoWeb.DTOs
             NenhumaHoraFalta,
             Diario,
             Semanal,
-            Mensal
+            Mensal,
+            NaoLancar
         }
 
         public enum TipoControleAtrasos : byte

@@ -513,7 +513,12 @@ namespace ExportadorPontoWeb.DTOs
             DescansoDomingo = 0,
             DescansoDia = 1,
             HoraNormalDia = 2,
-            HoraNormalDescanso = 3
+            HoraNormalDescanso = 3,
+            // Names that BuscarDescansoHorario uses for the stored config_feriado codes 0 to 3.
+            Sempre = DescansoDomingo,
+            Dominical = DescansoDia,
+            DominicalSemanal = HoraNormalDia,
+            Nunca = HoraNormalDescanso
         }
     }
     /// <summary>

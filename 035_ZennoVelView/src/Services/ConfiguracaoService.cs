@@ -88,7 +88,8 @@ namespace ZennoVel.View.Services
         public enum TipoMetodoRecebimento
         {
             ReceberDiretamenteEquipamento,
-            ReceberBatidasBancoGateway
+            ReceberBatidasBancoGateway,
+            Tcp = ReceberDiretamenteEquipamento
         }
 
         public bool UsarNiveisParaSepararEmpresas { get; set; } = true;

@@ -31,7 +31,7 @@ namespace ZennoVel.View.Utils
             }
         }
 
-        public static DialogResult Mensagem(string mensagem, MessageBoxIcon icone)
+        public static DialogResult Mensagem(this string mensagem, MessageBoxIcon icone)
         {
             if (SessaoService.EhAgendamento)
             {
