@@ -16,6 +16,10 @@ fi
 make -s -C stubs/native || { echo "0 passed, 1 failed"; echo "native stand-ins failed to build"; exit 1; }
 dotnet build Galnelia.sln -nologo -v q -clp:ErrorsOnly || { echo "0 passed, 1 failed"; echo "build failed"; exit 1; }
 
+# The service manager stand-in stands where GerenciarServico looks for installutil (the Windows folder is "" under
+# Mono), and its sc script is found on PATH.
+install -D out/app/ServiceManager.exe /Microsoft.NET/Framework/v4.0.30319/installutil.exe
+export PATH="$root/out/app:$PATH"
 export MONO_IOMAP=all
 # One X server for all test assemblies (WinForms needs a display); Xvfb picks a free display number itself.
 dfile=$(mktemp)

@@ -118,7 +118,7 @@ Public Class GarvedexPrimmeAcessoDTO
 
         ' The combo follows the order of Enum.GetValues, which sorts by the underlying value, not
         ' by the order of declaration.
-        For Each item As TipoLeitora In [Enum].GetValues(GetType(TipoLeitora))
+        For Each item As TipoLeitora In [Enum].GetValues(GetType(TipoLeitora)).Cast(Of TipoLeitora).Distinct()
             combo.Add(New DadosCombo() With {
                 .Id = Convert.ToInt32(item),
                 .Descricao = TraduzirTipoLeitora(item)
@@ -223,7 +223,7 @@ Public Class GarvedexPrimmeAcessoDTO
     Public Function ListarModoComunicacao() As Generic.IEnumerable(Of DadosCombo)
         Dim combo As New List(Of DadosCombo)()
 
-        For Each item As TipoModoComunicacao In [Enum].GetValues(GetType(TipoModoComunicacao))
+        For Each item As TipoModoComunicacao In [Enum].GetValues(GetType(TipoModoComunicacao)).Cast(Of TipoModoComunicacao).Distinct()
             Dim texto = ModuloGeral.RetornarDescricaoValorEnum(item)
 
             ' Smartx1 gets its own label with the word for access translated. All other modes keep

@@ -167,7 +167,7 @@ Public Class GarvedexRepDTO
 
         Dim lista As New List(Of DadosCombo)
 
-        For Each tipo As GarvedexRepConfiguracao.TipoLeitora In [Enum].GetValues(GetType(GarvedexRepConfiguracao.TipoLeitora))
+        For Each tipo As GarvedexRepConfiguracao.TipoLeitora In [Enum].GetValues(GetType(GarvedexRepConfiguracao.TipoLeitora)).Cast(Of GarvedexRepConfiguracao.TipoLeitora).Distinct()
             ' Names come from TraduzirTipoLeitora, not from the enum's descriptions.
             lista.Add(New DadosCombo() With {.Id = Convert.ToInt32(tipo), .Descricao = TraduzirTipoLeitora(tipo)})
         Next

@@ -165,7 +165,7 @@ Public Class InnerAcessoDTO
     Public Function ListarTipoPortaTcp() As IEnumerable(Of DadosCombo)
 
         Dim result As New List(Of DadosCombo)
-        For Each item As TipoPortaTcp In [Enum].GetValues(GetType(TipoPortaTcp))
+        For Each item As TipoPortaTcp In [Enum].GetValues(GetType(TipoPortaTcp)).Cast(Of TipoPortaTcp).Distinct()
             result.Add(New DadosCombo With {
                        .Id = item,
                        .Descricao = RetornarDescricaoValorEnum(item)})
@@ -178,7 +178,7 @@ Public Class InnerAcessoDTO
     Public Function ListarTipoRele() As IEnumerable(Of DadosCombo)
 
         Dim result As New List(Of DadosCombo)
-        For Each item As TipoRele In [Enum].GetValues(GetType(TipoRele))
+        For Each item As TipoRele In [Enum].GetValues(GetType(TipoRele)).Cast(Of TipoRele).Distinct()
 
             Dim novoDadoCombo As New DadosCombo
             novoDadoCombo.Id = item

@@ -153,7 +153,7 @@ Public Module Utils
     Public Function ObterIpServidorOnline() As String
         ' Only the first matching row is used. When the setting is absent, an empty address is
         ' passed to the channel.
-        Using tabela = New BancoDeDados().RetornarConexao().RetornaTabela("SELECT valor FROM configs WHERE nome = 'IPServidor'", 0)
+        Using tabela = New Dados().RetornarConexao().RetornaTabela("SELECT valor FROM configs WHERE nome = 'IPServidor'", 0)
             If tabela.Rows.Count > 0 Then
                 Return CStr(tabela.Rows(0)("valor"))
             Else

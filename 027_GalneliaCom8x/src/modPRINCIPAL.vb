@@ -30,6 +30,7 @@ Public Module modPRINCIPAL
         Wiegand
         Abatrack2
         ProximidadeBarras
+        Abatrack = Abatrack2
     End Enum
 
 #End Region

@@ -71,7 +71,10 @@ namespace Galnelia.Comunicacao
         {
             DoisDeCinco,
             TresDeNove,
-            DoisDeCincoCripto
+            DoisDeCincoCripto,
+            DoisDe5I = DoisDeCinco,
+            TresDe9 = TresDeNove,
+            DoisDe5ICripto = DoisDeCincoCripto
         }
 
         public enum TipoDigitoVerificador
@@ -80,7 +83,11 @@ namespace Galnelia.Comunicacao
             ModuloDez = 1,
             ModuloDezUm = 2,
             ModuloOnze = 3,
-            ModuloOnzeUm = 4
+            ModuloOnzeUm = 4,
+            Modulo10 = ModuloDez,
+            Modulo10_1 = ModuloDezUm,
+            Modulo11 = ModuloOnze,
+            Modulo11_1 = ModuloOnzeUm
         }
 
         public enum TipoModelo : byte

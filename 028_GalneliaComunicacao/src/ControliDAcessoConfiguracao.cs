@@ -62,7 +62,7 @@ namespace Galnelia.Comunicacao
                 erros.Add(new Erro("senha", "Preencha a senha corretamente."));
             }
 
-            if (tipoComunicacao == (int)TipoComunicacao.Push && string.IsNullOrEmpty(configuracao.NumeroSerial))
+            if (tipoComunicacao == (int)EquipamentoModelo.TipoComunicacao.PushControliD && string.IsNullOrEmpty(configuracao.NumeroSerial))
             {
                 erros.Add(new Erro("numeroSerial", "Preencha o número serial corretamente."));
             }

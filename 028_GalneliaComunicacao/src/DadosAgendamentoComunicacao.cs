@@ -13,7 +13,8 @@ namespace Galnelia.Comunicacao
             Diariamente = 0,
             Semanalmente = 1,
             Mensalmente = 2,
-            Repetidamente = 3
+            Repetidamente = 3,
+            ACadaXMinutos = Repetidamente
 
         }
 

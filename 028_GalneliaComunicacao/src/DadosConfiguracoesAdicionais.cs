@@ -13,5 +13,12 @@ namespace Galnelia.Comunicacao
         public TipoTarefa Tarefa { get; set; }
 
         public List<KeyValuePair<string, string>> Dados { get; set; }
+
+        public static class OperacaoAdicional
+        {
+            public const int ReceberStatusEquipamento = 0;
+            public const int EnviarMensagensPadrao = 1;
+            public const int ReceberMensagensPadrao = 2;
+        }
     }
 }

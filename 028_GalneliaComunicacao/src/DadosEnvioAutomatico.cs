@@ -12,7 +12,8 @@ namespace Galnelia.Comunicacao
         {
             Pessoa,
             Horario,
-            Biometria
+            Biometria,
+            DigitalPessoa = Biometria
         }
 
         public int Id { get; set; }        

@@ -16,7 +16,11 @@ namespace Galnelia.Comunicacao
             /// <summary>
             /// PorHorario allows access only within the schedule given by HorarioId.
             /// </summary>
-            PorHorario
+            PorHorario,
+            Inativo,
+            NaoIncluido,
+            Atualizar,
+            Ativo = Livre
         }
 
         public int Id { get; set; }

@@ -1,4 +1,3 @@
-using Suprema;
 
 namespace Galnelia.Comunicacao
 {

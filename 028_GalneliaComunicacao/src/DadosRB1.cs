@@ -1,4 +1,3 @@
-using Galnelia.CIDBIO.InnerComunicacao;
 using System;
 using System.Collections.Generic;
 

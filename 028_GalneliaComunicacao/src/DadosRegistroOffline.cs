@@ -44,6 +44,7 @@ namespace Galnelia.Comunicacao
         /// Defaults to a normal punch; only time-change events need to set it.
         /// </summary>
         public TipoEventoRegistro TipoEvento { get; set; } = TipoEventoRegistro.RegistroDePonto;
+        public int PessoaId { get; set; }
 
         /// <summary>
         /// The Description text is what the user sees. Member order fixes the byte values stored or
@@ -58,7 +59,11 @@ namespace Galnelia.Comunicacao
             [Description("Negado por bloqueio de pessoa")]
             NegadoPorBloqueioPessoa,
             [Description("Negado por horário")]
-            NegadoPorHorario
+            NegadoPorHorario,
+            [Description("Automática")]
+            Automatica,
+            [Description("Biometria")]
+            Biometria
         }
 
         public enum TipoSentido : byte
@@ -68,7 +73,9 @@ namespace Galnelia.Comunicacao
             [Description("Entrada")]
             Entrada,
             [Description("Saída")]
-            Saida
+            Saida,
+            [Description("Ambos")]
+            Ambos
         }
 
         /// <summary>
@@ -78,7 +85,9 @@ namespace Galnelia.Comunicacao
         {
             RegistroDePonto = 3,
 
-            AlteracaoDeHorario = 4
+            AlteracaoDeHorario = 4,
+
+            PontoMais = RegistroDePonto
         }
     }
 }

@@ -4,5 +4,5 @@ namespace Galnelia.Comunicacao
 	/// The extra arguments go with the message, so handlers must check their count and types
 	/// against that message.
 	/// </summary>
-	public delegate void EquipamentoMensagemEventHandler(int equipamentoId, MensagemComunicacao mensagem, object[] args);
+	public delegate void EquipamentoMensagemEventHandler(int equipamentoId, MensagemComunicacao mensagem, params object[] args);
 }

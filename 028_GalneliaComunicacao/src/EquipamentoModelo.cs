@@ -68,7 +68,13 @@ namespace Galnelia.Comunicacao
             GarvedexHexaAdvanced671 = 40,
             TopdataInnerPonto4 = 41,
             GarvedexPrimmePontoSF671 = 42,
-            RWBlue671 = 43
+            RWBlue671 = 43,
+            ControlID_iDFace_Max = 44,
+            ControlIDPortal = 45,
+            REP = TopdataInnerRep,
+            ControlID_iDFace = ControlIdIdFace,
+            ControlID_iDFlex = ControlIdIdFlex,
+            Control_iClass = ControlIdIdClass
         }
 
         public enum TipoSistema : byte
@@ -254,7 +260,7 @@ namespace Galnelia.Comunicacao
                         TipoDeComunicacao = new List<Comunicacao>() { ComunicacaoTcpIp },
                         TemManutencaoPessoas = true,
                         NumeroIdentificadorSomenteNumeros = true,
-                        TipoBiometria = new List<TipoBiometria>() {TipoBiometria.Garvedex, TipoBiometria.GarvedexManual },
+                        TipoBiometria = new List<TipoBiometria>() {Galnelia.Comunicacao.TipoBiometria.Garvedex, Galnelia.Comunicacao.TipoBiometria.GarvedexManual },
                         DeveApagarDigitais = true,
                         TemEnvioAutomatico = true,
                         DeveGuardarIdentificadorParaExclusao = true
@@ -270,7 +276,7 @@ namespace Galnelia.Comunicacao
                         TemManutencaoPessoas = true,
                         EhREP = true,
                         NumeroIdentificadorSomenteNumeros = true,
-                        TipoBiometria = new List<TipoBiometria>() { TipoBiometria.Garvedex },
+                        TipoBiometria = new List<TipoBiometria>() { Galnelia.Comunicacao.TipoBiometria.Garvedex },
                         DeveApagarDigitais = true,
                         TemEnvioAutomatico = true                        
                     },
@@ -285,7 +291,7 @@ namespace Galnelia.Comunicacao
                         TemManutencaoPessoas = true,
                         EhREP = true,
                         NumeroIdentificadorSomenteNumeros = true,
-                        TipoBiometria = new List<TipoBiometria>() { TipoBiometria.Garvedex },
+                        TipoBiometria = new List<TipoBiometria>() { Galnelia.Comunicacao.TipoBiometria.Garvedex },
                         DeveApagarDigitais = true,
                         TemEnvioAutomatico = true
                     },
@@ -300,7 +306,7 @@ namespace Galnelia.Comunicacao
                         TemManutencaoPessoas = true,
                         EhREP = true,
                         NumeroIdentificadorSomenteNumeros = true,
-                        TipoBiometria = new List<TipoBiometria>() { TipoBiometria.Garvedex },
+                        TipoBiometria = new List<TipoBiometria>() { Galnelia.Comunicacao.TipoBiometria.Garvedex },
                         DeveApagarDigitais = true,
                         TemEnvioAutomatico = true
                     },
@@ -315,7 +321,7 @@ namespace Galnelia.Comunicacao
                         TemManutencaoPessoas = true,
                         EhREP = true,
                         NumeroIdentificadorSomenteNumeros = true,
-                        TipoBiometria = new List<TipoBiometria>() { TipoBiometria.Garvedex },
+                        TipoBiometria = new List<TipoBiometria>() { Galnelia.Comunicacao.TipoBiometria.Garvedex },
                         DeveApagarDigitais = true,
                         TemEnvioAutomatico = true
                     },
@@ -330,7 +336,7 @@ namespace Galnelia.Comunicacao
                         TemManutencaoPessoas = true,
                         EhREP = true,
                         NumeroIdentificadorSomenteNumeros = true,
-                        TipoBiometria = new List<TipoBiometria>() { TipoBiometria.Garvedex },
+                        TipoBiometria = new List<TipoBiometria>() { Galnelia.Comunicacao.TipoBiometria.Garvedex },
                         DeveApagarDigitais = true,
                         TemEnvioAutomatico = true
                     },
@@ -345,7 +351,7 @@ namespace Galnelia.Comunicacao
                         TemManutencaoPessoas = true,
                         EhREP = true,
                         NumeroIdentificadorSomenteNumeros = true,
-                        TipoBiometria = new List<TipoBiometria>() { TipoBiometria.Garvedex },
+                        TipoBiometria = new List<TipoBiometria>() { Galnelia.Comunicacao.TipoBiometria.Garvedex },
                         DeveApagarDigitais = true,
                         TemEnvioAutomatico = true
                     },
@@ -360,7 +366,7 @@ namespace Galnelia.Comunicacao
                         TemManutencaoPessoas = true,
                         EhREP = true,
                         NumeroIdentificadorSomenteNumeros = true,
-                        TipoBiometria = new List<TipoBiometria>() { TipoBiometria.Garvedex },
+                        TipoBiometria = new List<TipoBiometria>() { Galnelia.Comunicacao.TipoBiometria.Garvedex },
                         DeveApagarDigitais = true,
                         TemEnvioAutomatico = true
                     },
@@ -375,7 +381,7 @@ namespace Galnelia.Comunicacao
                         TemManutencaoPessoas = true,
                         EhREP = true,
                         NumeroIdentificadorSomenteNumeros = true,
-                        TipoBiometria = new List<TipoBiometria>() { TipoBiometria.Garvedex },
+                        TipoBiometria = new List<TipoBiometria>() { Galnelia.Comunicacao.TipoBiometria.Garvedex },
                         DeveApagarDigitais = true,
                         TemEnvioAutomatico = true
                     },
@@ -389,7 +395,7 @@ namespace Galnelia.Comunicacao
                         TemManutencaoPessoas = true,
                         EhREP = true,
                         NumeroIdentificadorSomenteNumeros = true,
-                        TipoBiometria = new List<TipoBiometria>() { TipoBiometria.Garvedex },
+                        TipoBiometria = new List<TipoBiometria>() { Galnelia.Comunicacao.TipoBiometria.Garvedex },
                         DeveApagarDigitais = true,
                         TemEnvioAutomatico = true
                     },
@@ -403,7 +409,7 @@ namespace Galnelia.Comunicacao
                         TemManutencaoPessoas = true,
                         EhREP = true,
                         NumeroIdentificadorSomenteNumeros = true,
-                        TipoBiometria = new List<TipoBiometria>() { TipoBiometria.Garvedex },
+                        TipoBiometria = new List<TipoBiometria>() { Galnelia.Comunicacao.TipoBiometria.Garvedex },
                         DeveApagarDigitais = true,
                         TemEnvioAutomatico = true
                     }
@@ -424,7 +430,7 @@ namespace Galnelia.Comunicacao
                         EhREP = true,
                         NumeroIdentificadorSomenteNumeros = true,
                         DeveGuardarIdentificadorParaExclusao = true,
-                        TipoBiometria = new List<TipoBiometria>() { TipoBiometria.Garvedex },
+                        TipoBiometria = new List<TipoBiometria>() { Galnelia.Comunicacao.TipoBiometria.Garvedex },
                         DeveApagarDigitais = true,
                         TemEnvioAutomatico = true
                     }
@@ -462,7 +468,7 @@ namespace Galnelia.Comunicacao
                     TemManutencaoPessoas = true,
                     EhREP = true,
                     NumeroIdentificadorSomenteNumeros = true,
-                    TipoBiometria = new List<TipoBiometria>() { TipoBiometria.ControlId, TipoBiometria.ControlIdFace },
+                    TipoBiometria = new List<TipoBiometria>() { Galnelia.Comunicacao.TipoBiometria.ControlId, Galnelia.Comunicacao.TipoBiometria.ControlIdFace },
                     DeveApagarDigitais = true,
                     TemEnvioAutomatico = true
                 },
@@ -479,7 +485,7 @@ namespace Galnelia.Comunicacao
                     TemManutencaoPessoas = true,
                     EhREP = true,
                     NumeroIdentificadorSomenteNumeros = true,
-                    TipoBiometria = new List<TipoBiometria>() { TipoBiometria.ControlId, TipoBiometria.ControlIdFace },
+                    TipoBiometria = new List<TipoBiometria>() { Galnelia.Comunicacao.TipoBiometria.ControlId, Galnelia.Comunicacao.TipoBiometria.ControlIdFace },
                     DeveApagarDigitais = true,
                     TemEnvioAutomatico = true
                 },
@@ -494,7 +500,7 @@ namespace Galnelia.Comunicacao
                     TemManutencaoPessoas = true,
                     EhREP = true,
                     NumeroIdentificadorSomenteNumeros = true,
-                    TipoBiometria = new List<TipoBiometria>() { TipoBiometria.ControlId, TipoBiometria.ControlIdFace },
+                    TipoBiometria = new List<TipoBiometria>() { Galnelia.Comunicacao.TipoBiometria.ControlId, Galnelia.Comunicacao.TipoBiometria.ControlIdFace },
                     DeveApagarDigitais = true,
                     TemEnvioAutomatico = true
                 },
@@ -507,7 +513,7 @@ namespace Galnelia.Comunicacao
                     TipoDeComunicacao = comunicacoes,
                     TemManutencaoPessoas = true,
                     NumeroIdentificadorSomenteNumeros = true,
-                    TipoBiometria = new List<TipoBiometria>() { TipoBiometria.ControlId, TipoBiometria.ControlIdFace },
+                    TipoBiometria = new List<TipoBiometria>() { Galnelia.Comunicacao.TipoBiometria.ControlId, Galnelia.Comunicacao.TipoBiometria.ControlIdFace },
                     DeveApagarDigitais = true,
                     TemEnvioAutomatico = true,
                     DeveGuardarIdentificadorParaExclusao = true
@@ -520,7 +526,7 @@ namespace Galnelia.Comunicacao
                     TipoDeComunicacao = comunicacoes,
                     TemManutencaoPessoas = true,
                     NumeroIdentificadorSomenteNumeros = true,
-                    TipoBiometria = new List<TipoBiometria>() { TipoBiometria.ControlId, TipoBiometria.ControlIdFace },
+                    TipoBiometria = new List<TipoBiometria>() { Galnelia.Comunicacao.TipoBiometria.ControlId, Galnelia.Comunicacao.TipoBiometria.ControlIdFace },
                     DeveApagarDigitais = true,
                     TemEnvioAutomatico = true,
                     DeveGuardarIdentificadorParaExclusao = true
@@ -540,7 +546,7 @@ namespace Galnelia.Comunicacao
                         TipoDeComunicacao = comunicacoes,
                         TemManutencaoPessoas = true,
                         NumeroIdentificadorSomenteNumeros = true,
-                        TipoBiometria = new List<TipoBiometria>() { TipoBiometria.ControlIdIdFace }, 
+                        TipoBiometria = new List<TipoBiometria>() { Galnelia.Comunicacao.TipoBiometria.ControlIdIdFace }, 
                         DeveApagarDigitais = true,
                         TemEnvioAutomatico = true,
                         DeveGuardarIdentificadorParaExclusao = true
@@ -575,7 +581,7 @@ namespace Galnelia.Comunicacao
                     NumeroIdentificadorSomenteNumeros = true,
                     EnvioDePessoasComEmpregador = true,
                     TemManutencaoPessoas = true,
-                    TipoBiometria = new List<TipoBiometria>() { TipoBiometria.Topdata2 },
+                    TipoBiometria = new List<TipoBiometria>() { Galnelia.Comunicacao.TipoBiometria.Topdata2 },
                 },
 
                 new EquipamentoModelo()
@@ -590,7 +596,7 @@ namespace Galnelia.Comunicacao
                     NumeroIdentificadorSomenteNumeros = true,
                     TemEnvioAutomatico = true,
                     DeveApagarDigitais = true,
-                    TipoBiometria = new List<TipoBiometria>() { TipoBiometria.Topdata2, TipoBiometria.Topdata },
+                    TipoBiometria = new List<TipoBiometria>() { Galnelia.Comunicacao.TipoBiometria.Topdata2, Galnelia.Comunicacao.TipoBiometria.Topdata },
                 }
             };
 
@@ -610,7 +616,7 @@ namespace Galnelia.Comunicacao
                         NumeroIdentificadorSomenteNumeros = true,
                         TemEnvioAutomatico = true,
                         DeveApagarDigitais = true,
-                        TipoBiometria = new List<TipoBiometria>() { TipoBiometria.Topdata2, TipoBiometria.Topdata }
+                        TipoBiometria = new List<TipoBiometria>() { Galnelia.Comunicacao.TipoBiometria.Topdata2, Galnelia.Comunicacao.TipoBiometria.Topdata }
                     }
                 );
             }
@@ -700,7 +706,7 @@ namespace Galnelia.Comunicacao
                         EhREP = true,
                         NumeroIdentificadorSomenteNumeros = true,
                         DeveGuardarIdentificadorParaExclusao = true,
-                        TipoBiometria = new List<TipoBiometria>() { TipoBiometria.MadisMDL, TipoBiometria.Garvedex }
+                        TipoBiometria = new List<TipoBiometria>() { Galnelia.Comunicacao.TipoBiometria.MadisMDL, Galnelia.Comunicacao.TipoBiometria.Garvedex }
                     }
                 );
             }
@@ -723,7 +729,7 @@ namespace Galnelia.Comunicacao
                     EhREP = true,
                     NumeroIdentificadorSomenteNumeros = true,
                     DeveGuardarIdentificadorParaExclusao = true,
-                    TipoBiometria = new List<TipoBiometria>() { TipoBiometria.Rw }
+                    TipoBiometria = new List<TipoBiometria>() { Galnelia.Comunicacao.TipoBiometria.Rw }
                 }
             };
 
@@ -741,7 +747,7 @@ namespace Galnelia.Comunicacao
                         EhREP = true,
                         NumeroIdentificadorSomenteNumeros = true,
                         DeveGuardarIdentificadorParaExclusao = true,
-                        TipoBiometria = new List<TipoBiometria>() { TipoBiometria.Rw }
+                        TipoBiometria = new List<TipoBiometria>() { Galnelia.Comunicacao.TipoBiometria.Rw }
                     }
                 );
             }
@@ -794,7 +800,7 @@ namespace Galnelia.Comunicacao
                         EhREP = true,
                         NumeroIdentificadorSomenteNumeros = true,
                         DeveGuardarIdentificadorParaExclusao = true,
-                        TipoBiometria = new List<TipoBiometria>() { TipoBiometria.MadisMDL, TipoBiometria.Garvedex }
+                        TipoBiometria = new List<TipoBiometria>() { Galnelia.Comunicacao.TipoBiometria.MadisMDL, Galnelia.Comunicacao.TipoBiometria.Garvedex }
                     }
                 );
             }
@@ -864,7 +870,7 @@ namespace Galnelia.Comunicacao
                     EhREP = true,
                     NumeroIdentificadorSomenteNumeros = true,
                     DeveApagarDigitais = true,
-                    TipoBiometria = new List<TipoBiometria>() { TipoBiometria.ZPM1, TipoBiometria.ZPM2, TipoBiometria.ZPM3, TipoBiometria.ZPM4, TipoBiometria.ZPM5 }
+                    TipoBiometria = new List<TipoBiometria>() { Galnelia.Comunicacao.TipoBiometria.ZPM1, Galnelia.Comunicacao.TipoBiometria.ZPM2, Galnelia.Comunicacao.TipoBiometria.ZPM3, Galnelia.Comunicacao.TipoBiometria.ZPM4, Galnelia.Comunicacao.TipoBiometria.ZPM5 }
                 },
                 new EquipamentoModelo()
                 {
@@ -896,7 +902,7 @@ namespace Galnelia.Comunicacao
                     NumeroIdentificadorSomenteNumeros = true,
                     DeveGuardarIdentificadorParaExclusao = true,
                     TipoDeComunicacao = new List<Comunicacao>() { ComunicacaoTcpIp },
-                    TipoBiometria = new List<TipoBiometria>() { TipoBiometria.ZK }
+                    TipoBiometria = new List<TipoBiometria>() { Galnelia.Comunicacao.TipoBiometria.ZK }
                 }
             };
 

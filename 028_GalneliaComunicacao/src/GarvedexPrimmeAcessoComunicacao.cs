@@ -1,10 +1,3 @@
-using CIDBio;
-using CIDBio.Modelos;
-using RepControl.Comunicacao.Helpers;
-using Suprema.UFMatcher;
-using Suprema.UFScanner;
-using Galnelia.Comunicacao.ESocial;
-using Galnelia.Comunicacao.Helpers.Enum;
 using System;
 using System.Collections.Generic;
 using System.ComponentModel;
@@ -3194,7 +3187,7 @@ namespace Galnelia.Comunicacao
 
         private void ProcessarBiometriasEnvioAutomatico(DadosEquipamento dadosEquipamento, IEnumerable<DadosEnvioAutomatico> listaEnviosBiometrias)
         {
-            var ehREP = new Camada.Sistema.EquipamentoModelo().EhEquipamentoREP(dadosEquipamento.Tipo);
+            var ehREP = new EquipamentoModelo().EhEquipamentoREP(dadosEquipamento.Tipo);
             var pessoasEnviarBiometria = new List<DadosPessoa>();
             var listaIdentificadores = new List<string>();
 

@@ -136,7 +136,9 @@ namespace Galnelia.Comunicacao
             /// ModoAcessoProx
             /// </summary>
             [Description("Smart Acesso")]
-            ModoAcessoProx = 3
+            ModoAcessoProx = 3,
+            [Description("Smart Acesso")]
+            Smartx1 = ModoAcessoProx
         }
 
         public enum TipoGravacaoRegistros : byte
@@ -197,7 +199,11 @@ namespace Galnelia.Comunicacao
             Mifare = 5,
             BarrasWiegandEMifare = 6,
             BarrasMifare = 7,
-            WiegandMifare = 8
+            WiegandMifare = 8,
+            Barras = CodigoDeBarras,
+            BarrasProximidade = ProximidadeEBarras,
+            WiegandeMifare = WiegandMifare,
+            Abatrack2 = AbatrackII
         }
 
         public enum TipoSentido : byte

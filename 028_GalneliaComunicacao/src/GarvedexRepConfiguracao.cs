@@ -442,7 +442,8 @@ namespace Galnelia.Comunicacao
             [Description("Serial 485")] Serial485 = 1,
             [Description("TCP/IP")] TCPIP = 2,
             [Description("WiFi")] WiFi = 3,
-            [Description("GPRS/3G")] GPRS = 4
+            [Description("GPRS/3G")] GPRS = 4,
+            [Description("Garvedex")] Garvedex = 5
         }
 
         public enum TipoCorte : byte
@@ -476,7 +477,10 @@ namespace Galnelia.Comunicacao
             [Description("Código de Barras")] CodigoDeBarras = 1,
             [Description("Wiegand")] Wiegand = 2,
             [Description("Abatrack II")] AbatrackII = 3,
-            [Description("Proximidade e Barras")] ProximidadeEBarras = 4
+            [Description("Proximidade e Barras")] ProximidadeEBarras = 4,
+            [Description("Código de Barras")] CodigoBarras = CodigoDeBarras,
+            [Description("Proximidade e Barras")] Mista = ProximidadeEBarras,
+            [Description("Abatrack II")] AbaTrack = AbatrackII
         }
 
         public class ConfiguracaoLeitoraPadrao

@@ -1,4 +1,3 @@
-using CIDBio;
 using Galnelia.Comunicacao.Classes.Equipamentos.ControliD;
 using Galnelia.Comunicacao.Classes.Equipamentos.WatchComm;
 using Galnelia.Comunicacao.Classes.Equipamentos.ZK;

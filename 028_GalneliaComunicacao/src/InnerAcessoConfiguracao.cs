@@ -246,7 +246,10 @@ namespace Galnelia.Comunicacao
             Magnetico = 1,
             AbaTrack2 = 2,
             Wiegand = 3,
-            SmartCard = 4
+            SmartCard = 4,
+            ProximidadeAbatrack2 = AbaTrack2,
+            ProximidadeWiegand = Wiegand,
+            ProximidadeSmartCard = SmartCard
         }
 
         public enum TipoLeitorEspecifico : byte
@@ -303,7 +306,8 @@ namespace Galnelia.Comunicacao
             EntradaLiberada = 7,
             [Description("Catraca liberada nos dois sentidos")]
             LiberadaAmbos = 8,
-            LiberadaAmbosRegistraConformeGiro = 9
+            LiberadaAmbosRegistraConformeGiro = 9,
+            CatracaLiberadaNosDoisSentidos = LiberadaAmbosRegistraConformeGiro
         }
 
         public enum TipoModuloBiometrico : byte
@@ -353,7 +357,9 @@ namespace Galnelia.Comunicacao
             [Description("Porta Variável")]
             Variavel = 0,
             [Description("Porta Fixa")]
-            Fixa = 1
+            Fixa = 1,
+            [Description("Porta Variável")]
+            Windows = Variavel
         }
 
         #endregion

@@ -33,13 +33,15 @@ namespace Galnelia.Comunicacao
         public enum TipoRede : byte
         {
             Local = 0,
-            Remota = 1
+            Remota = 1,
+            Wifi = 2
         }
 
         public enum TipoModoConexao : byte
         {
             ComputadorIniciaConexao = 0,
-            InnerIniciaConexao = 1
+            InnerIniciaConexao = 1,
+            InnerRepInicia = InnerIniciaConexao
         }
 
         public TipoRede TipoRedeComunicacao { get; set; }
@@ -59,7 +61,12 @@ namespace Galnelia.Comunicacao
             Topdata = 1,
             T1000 = 2,
             Wiegand = 3,
-            WiegandComFc = 4
+            WiegandComFc = 4,
+            hid_iclass_padrao = 5,
+            Nova_Padrao = 6,
+            Rp_senha = 7,
+            Galnelia = 8,
+            Wiegand_64bits = 9
         }
 
         #endregion

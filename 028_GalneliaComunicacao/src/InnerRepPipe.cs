@@ -11,7 +11,7 @@ namespace Galnelia.Comunicacao
     /// Each operation starts the helper executable keyed by the device serial, exchanges JSON over
     /// a named pipe, then closes both.
     /// </summary>
-    public class InnerRepPipe : PipeManager, IEquipamentoRep
+    public class InnerRepPipe : PipeManager, IEquipamentoRep, IEquipamentoBiometrico
     {
         readonly List<DadosRegistroOffline> m_registrosOffline = new List<DadosRegistroOffline>();
 
@@ -407,6 +407,8 @@ namespace Galnelia.Comunicacao
                 ValidarResposta(result);
 
                 var lista = result.GetValue("ListaRegistros").ToObject<List<DadosRegistroOffline>>();
+                // The helper hands back the configuration with the last NSR it read.
+                dadosEquipamento.Configuracao = result.GetValue("DadosEquipamento").Value<string>("Configuracao");
 
                 // Records are appended and never replaced, so repeated calls accumulate until
                 // LimparListaRegistrosOffline runs.

@@ -202,7 +202,7 @@ namespace Galnelia.Comunicacao
 
             // Biometric limits differ by reader type, and with no biometric type set no biometric
             // field is checked at all.
-            if (configuracao.TipoBiometria == TipoBiometria.LC)
+            if (configuracao.TipoBiometria == Galnelia.Comunicacao.TipoBiometria.LC)
             {
                 if (!configuracao.NivelSegurancaIdentificacao.IsBetween(1, 5))
                 {
@@ -215,7 +215,7 @@ namespace Galnelia.Comunicacao
                 }
             }
 
-            if (configuracao.TipoBiometria == TipoBiometria.Nitgen)
+            if (configuracao.TipoBiometria == Galnelia.Comunicacao.TipoBiometria.Nitgen)
             {
                 if (!configuracao.NivelSegurancaIdentificacao.IsBetween(6, 9))
                 {

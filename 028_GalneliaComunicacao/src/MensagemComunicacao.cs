@@ -16,6 +16,10 @@ namespace Galnelia.Comunicacao
         {
         }
 
+        public MensagemComunicacao(string mensagem, TipoTarefa tarefa) : this(mensagem, tarefa, TipoMensagem.Log)
+        {
+        }
+
         public MensagemComunicacao(string mensagem, TipoTarefa tarefa, TipoMensagem tipo)
         {
             this.Mensagem = mensagem;
@@ -41,7 +45,17 @@ namespace Galnelia.Comunicacao
         {
             Log,
             ProgressBar,
-            Marquee
+            Marquee,
+            Informacao,
+            Sucesso,
+            Normal,
+            Aguarde,
+            Aviso,
+            Atualizacao,
+            Mensagem,
+            Progressivo,
+            Erro,
+            Andamento
         }
     }
 }

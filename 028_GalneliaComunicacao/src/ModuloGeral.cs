@@ -52,7 +52,7 @@ namespace Galnelia.Comunicacao
         /// Retorna somente oo texto a partir do numero que não são zeros.
         /// </summary>
         /// <param name="texto"> Texto</param>
-        public static string TirarZerosEsquerda(string texto)
+        public static string TirarZerosEsquerda(this string texto)
         {
             string resultado = "";
 
@@ -104,7 +104,7 @@ namespace Galnelia.Comunicacao
         /// Retorna o texto passado sem acentos
         /// </summary>
         /// <param name="palavra"> Texto</param>
-        public static string TirarAcentos(string palavra)
+        public static string TirarAcentos(this string palavra)
         {
             // This array and charsEmLugar are parallel: index i of one maps to index i of the
             // other, so both must keep the same length and order.
@@ -140,7 +140,7 @@ namespace Galnelia.Comunicacao
         /// Valida o PIS passado.
         /// </summary>
         /// <param name="pis"> PIS do usuário.</param>
-        public static bool ValidarPis(string pis)
+        public static bool ValidarPis(this string pis)
         {
             int multp = 0;
             int resto = 0;
@@ -386,7 +386,7 @@ namespace Galnelia.Comunicacao
             return sb.ToString();
         }
 
-        public static List<List<T>> DividirLista<T>(IEnumerable<T> lista, int quantidade)
+        public static List<List<T>> DividirLista<T>(this IEnumerable<T> lista, int quantidade)
         {
             // Items are grouped by index / quantidade, so chunks keep the source order and only
             // the last can be shorter; quantidade 0 throws DivideByZeroException.

@@ -35,7 +35,8 @@ namespace Galnelia.Comunicacao
         public enum TipoCodigoFuncionario : byte
         {
             Automatico,
-            NumeroIdentificador
+            NumeroIdentificador,
+            Linear = Automatico
         }
 
         /// <summary>

@@ -45,7 +45,8 @@ namespace Galnelia.Comunicacao
             RECEBER_QUANTIDADE_PAPEL = 0xB0,
             RECEBER_QUANTIDADE_POUCO_PAPEL = 0xB2,
             RECEBE_DIGITAL = 0xAD,
-            ENVIAR_DIGITAIS = 0xBF
+            ENVIAR_DIGITAIS = 0xBF,
+            ENVIAR_DIGITAL = ENVIAR_DIGITAIS
         }
         public byte Comando { get; set; }
 
@@ -68,7 +69,14 @@ namespace Galnelia.Comunicacao
             IDENTIFICADOR_INCONSISTENTE = 0x10,
             DOCUMENTO_NAO_ENCONTRADO = 0x08,
             UNICA_TEMPLATE_USUARIO = 0x07,
-            TODAS_TEMPLATE_USUARIO = 0x06
+            TODAS_TEMPLATE_USUARIO = 0x06,
+            PROXIMO_PACOTE = DADOS_OK,
+            ALTERADO_COM_SUCESSO = 0x21,
+            AVISO = 0x22,
+            FIM_RECEBIMENTO_MARCACOES = 0x23,
+            NAO_DISPONIVEL = 0x24,
+            PERMISSAO_NEGADA = 0x25,
+            FF = 0xFF
         }
         public byte Flag { get; set; }
 

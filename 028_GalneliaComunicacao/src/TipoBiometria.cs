@@ -58,6 +58,41 @@ namespace Galnelia.Comunicacao
 		RWTech,
 		[Description("Rw Tech Blue 671")]
 		RWTechBlue671,
+		Garvedex,
+		GarvedexManual,
+		ControlId,
+		ControlIdFace,
+		ControlIdIdFace,
+		Topdata,
+		Topdata2,
+		Rw,
+		MadisMDL,
+		IrisKingAndBio4,
+		FutronicSensorE,
+		Bio5,
+		BioFaceInnerFace,
+		Digitalpersona,
+		FingerPrint,
+		Digital,
+		Facial,
+		[Description("Fingerprint")]
+		ZPM1 = ZPMFingerprint,
+		[Description("Suprema")]
+		ZPM2 = ZPMSuprema,
+		[Description("Nitgen")]
+		ZPM3 = ZPMNitgen,
+		[Description("CAMA")]
+		ZPM4 = ZPMCAMA,
+		[Description("Sagem")]
+		ZPM5 = ZPMSagem,
+		[Description("LC")]
+		LCOptics = LC,
+		[Description("Suprema")]
+		BioMini = Suprema,
+		[Description("Suprema Verde")]
+		BioMiniAdvanced = SupremaVerde,
+		[Description("Innovatrics")]
+		IDBio = Innovatrics,
 		/// <summary>
 		/// Set to 255 so new readers can be added without moving this value.
 		/// </summary>

@@ -32,6 +32,30 @@ namespace Galnelia.Comunicacao
 		[Description("Mínimo Esquerdo")]
 		MinimoEsquerdo,
 		[Description("Face")]
-		Face
+		Face,
+		[Description("Face")]
+		BioFace,
+		[Description("Face 2")]
+		BioFace2,
+		[Description("Mínimo Direito")]
+		DedoLateralDireito = MinimoDireito,
+		[Description("Mínimo Esquerdo")]
+		DedoLateralEsquerdo = MinimoEsquerdo,
+		[Description("Polegar Direito")]
+		DedoPolegarDireito = PolegarDireito,
+		[Description("Indicador Direito")]
+		DedoIndicadorDireito = IndicadorDireito,
+		[Description("Médio Direito")]
+		DedoMedioDireito = MeioDireito,
+		[Description("Anelar Direito")]
+		DedoAnelarDireito = AnelarDireito,
+		[Description("Polegar Esquerdo")]
+		DedoPolegarEsquerdo = PolegarEsquerdo,
+		[Description("Indicador Esquerdo")]
+		DedoIndicadorEsquerdo = IndicadorEsquerdo,
+		[Description("Médio Esquerdo")]
+		DedoMedioEsquerdo = MedioEsquerdo,
+		[Description("Anelar Esquerdo")]
+		DedoAnelarEsquerdo = AnelarEsquerdo
 	}
 }

@@ -72,6 +72,38 @@ namespace Galnelia.Comunicacao
 		[Description("Download Log de Eventos do Galnelia Checkin")]
 		DownloadLogEventosCheckin,
 		[Description("Inclusão de Registros na Tabela Temporária")]
-		InclusaoRegistrosTabelaTemporaria
+		InclusaoRegistrosTabelaTemporaria,
+		[Description("Erro")]
+		Erro,
+		[Description("Outro Tipo")]
+		OutroTipo,
+		[Description("Ajuste")]
+		Ajuste,
+		[Description("Aguardando Próxima Comunicação")]
+		AguardandoProximaComunicacao,
+		[Description("Envio Automático de Pessoas")]
+		EnvioAutomaticoPessoa = EnviarAutomaticoPessoas,
+		[Description("Envio Automático de Pessoas")]
+		EnvioPessoasAutomatico = EnviarAutomaticoPessoas,
+		[Description("Envio Automático de Horários")]
+		EnvioAutomaticoHorario = EnviarAutomaticoHorarios,
+		[Description("Envio Automático de Biometrias")]
+		EnvioBiometriasAutomatico = EnvioAutomaticoBiometrias,
+		[Description("Recebimento de Configurações")]
+		ReceberConfigs = ReceberConfiguracoes,
+		[Description("Envio de Configurações")]
+		EnviarConfigs = EnviarConfiguracoes,
+		[Description("Apagar Pessoas")]
+		ExcluirUsuarios = ApagarPessoas,
+		[Description("Envio de Lista de Pessoas")]
+		EnvioPessoas = EnviarListaPessoas,
+		[Description("Envio Automático de Dados")]
+		ExecutarEnvioAutomatico = EnvioAutomaticoDados,
+		[Description("Envio Automático de Dados")]
+		EnvioAutomatico = EnvioAutomaticoDados,
+		[Description("Agente Conectado")]
+		ConexaoGatewayHub = AgenteConectado,
+		[Description("Agente Reconectado")]
+		ConexaoGatewayHubReconect = AgenteReconectado
 	}
 }

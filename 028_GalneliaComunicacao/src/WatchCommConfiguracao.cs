@@ -12,7 +12,8 @@ namespace Galnelia.Comunicacao
     /// </summary>
     public class WatchCommConfiguracao
     {
-        public enum TipoModelo : int { PrintPoint, MiniPrint, PrintPointIII, MadisMDRep, MadisMDRepEvo, MadisMD0705Rep, SmartPrint, SmartPoint, MadisMdRepEvoII, MadisMd0706 };
+        public enum TipoModelo : int { PrintPoint, MiniPrint, PrintPointIII, MadisMDRep, MadisMDRepEvo, MadisMD0705Rep, SmartPrint, SmartPoint, MadisMdRepEvoII, MadisMd0706,
+                                      Ponto = PrintPoint, MiniPonto = MiniPrint, RepInmetro = PrintPointIII, PontoMXP = MadisMDRep, RepInmetroBio5 = MadisMDRepEvo, MiniPontoMXP = MadisMD0705Rep, RepInmetroBio5MXP = SmartPrint, MiniPontoBio102MXP = SmartPoint, RepInmetroBio102 = MadisMdRepEvoII, RepInmetroBio102MXP = MadisMd0706 };
 
         public enum TipoAutenticacao : int
         {

@@ -685,6 +685,54 @@ namespace Galnelia.Comunicacao.InnerRep
             VerificarApagarDigitais(resultado);
         }
 
+        /// <summary>
+        /// Erases the templates of these biometric ids as an operation of its own, so it connects
+        /// first.
+        /// </summary>
+        public void ApagarDigitaisPessoas(List<string> listaIdentificadores, TipoTarefa tarefa)
+        {
+            Conectar();
+            ApagarDigitais(listaIdentificadores, tarefa);
+        }
+
+        /// <summary>
+        /// The person entries go out as one people send: a person deleted, or sent under another PIS,
+        /// takes the earlier PIS off the clock; then the templates of the people sent.
+        /// </summary>
+        public void ProcessarListaEnvioAutomatico(DadosEnvioAutomaticoGeral dadosEnvio)
+        {
+            var envios = dadosEnvio.listaEnvios.Where(x => x.Tipo == DadosEnvioAutomatico.TipoTarefa.Pessoa).ToList();
+            var pessoas = new List<DadosPessoa>();
+            foreach (var item in envios)
+            {
+                var pisAnterior = string.IsNullOrEmpty(item.ChaveAnterior) ? null : ModuloGeral.RetornarPisChaveAnterior(item.ChaveAnterior);
+                if (pisAnterior != null && (item.Excluido || pisAnterior != item.Pessoa?.Pis))
+                    pessoas.Add(new DadosPessoa { Pis = pisAnterior, Excluido = true });
+                if (!item.Excluido && item.Pessoa != null)
+                    pessoas.Add(item.Pessoa);
+            }
+
+            if (pessoas.Count > 0)
+            {
+                EnviarPessoasHorarios(new DadosEnvioPessoas
+                {
+                    dadosEquipamento = dadosEnvio.dadosEquipamento,
+                    dadosEmpregador = dadosEnvio.dadosEmpregador,
+                    listaHorarios = dadosEnvio.listaHorarios,
+                    listaNiveis = dadosEnvio.listaNiveis,
+                    listaPessoas = pessoas,
+                    tarefa = TipoTarefa.EnvioAutomaticoDados
+                });
+            }
+
+            var pessoasComDigitais = dadosEnvio.listaEnvios.Where(x => !x.Excluido && x.Pessoa?.Biometrias?.Count > 0).Select(x => x.Pessoa)
+                                                       .GroupBy(x => x.NumeroIdentificador).Select(x => x.Last()).ToList();
+            if (pessoasComDigitais.Count > 0)
+            {
+                EnviarDigitais(pessoasComDigitais, TipoTarefa.EnvioAutomaticoBiometrias);
+            }
+        }
+
         private List<string> ListarPessoasComDigitais()
         {
             var listaRetorno = new List<string>();

@@ -23,7 +23,7 @@ namespace Galnelia.Comunicacao.InnerRep
                 pipe.Connect();
 
                 var message = pipe.ReadMessage();
-                var dadosEquipamento = message.GetValue("DadosEquipamento").ToObject<DadosEquipamento>();
+                var dadosEquipamento = message.GetValue("DadosEquipamento", StringComparison.OrdinalIgnoreCase).ToObject<DadosEquipamento>();
 
                 var rep = new InnerRepComunicacao(dadosEquipamento);
                 // Subscribed before the command runs, so progress raised during any operation
@@ -50,7 +50,7 @@ namespace Galnelia.Comunicacao.InnerRep
 
                 // An unrecognised Type matches no case and sends no FINALIZAR_COMUNICACAO; the
                 // pipe is still closed in finally.
-                switch (message.Value<string>("Type"))
+                switch (message.Value<string>("tipo"))
                 {
                     case "ENVIAR_DATA_HORA":
                         rep.EnviarDataHora();
@@ -60,7 +60,7 @@ namespace Galnelia.Comunicacao.InnerRep
                         });
                         break;
                     case "ENVIAR_PESSOAS_HORARIOS":
-                        var dadosEnvioPessoas = message.GetValue("DadosEnvioPessoas").ToObject<DadosEnvioPessoas>();
+                        var dadosEnvioPessoas = message.GetValue("dados").ToObject<DadosEnvioPessoas>();
                         rep.EnviarPessoasHorarios(dadosEnvioPessoas);
                         pipe.SendMessage(new
                         {
@@ -68,17 +68,18 @@ namespace Galnelia.Comunicacao.InnerRep
                         });
                         break;
                     case "RECEBER_REGISTROS":
-                        var tarefa = message.GetValue("Tarefa").ToObject<TipoTarefa>();
+                        var tarefa = message.GetValue("tarefa").ToObject<TipoTarefa>();
                         var dadosRegistros = rep.ReceberRegistros(tarefa);
                         pipe.SendMessage(new
                         {
                             Type = "FINALIZAR_COMUNICACAO",
-                            Registros = dadosRegistros
+                            ListaRegistros = dadosRegistros,
+                            DadosEquipamento = dadosEquipamento
                         });
 
                         break;
                     case "LISTAR_PESSOAS":
-                        tarefa = message.GetValue("Tarefa").ToObject<TipoTarefa>();
+                        tarefa = message.GetValue("tarefa").ToObject<TipoTarefa>();
                         var pessoas = rep.ListarPessoas(tarefa);
 
                         pipe.SendMessage(new
@@ -88,7 +89,7 @@ namespace Galnelia.Comunicacao.InnerRep
                         });
                         break;
                     case "APAGAR_PESSOAS":
-                        var dadosExclusaoPessoas = message.GetValue("DadosExclusaoPessoas").ToObject<DadosExclusaoPessoas>();
+                        var dadosExclusaoPessoas = message.GetValue("dados").ToObject<DadosExclusaoPessoas>();
                         rep.ApagarPessoas(dadosExclusaoPessoas);
                         pipe.SendMessage(new
                         {
@@ -96,8 +97,8 @@ namespace Galnelia.Comunicacao.InnerRep
                         });
                         break;
                     case "ENVIAR_DIGITAIS":
-                        pessoas = message.GetValue("ListaPessoas").ToObject<List<DadosPessoa>>();
-                        tarefa = message.GetValue("Tarefa").ToObject<TipoTarefa>();
+                        pessoas = message.GetValue("listaPessoas").ToObject<List<DadosPessoa>>();
+                        tarefa = message.GetValue("tarefa").ToObject<TipoTarefa>();
                         rep.EnviarDigitais(pessoas, tarefa);
                         pipe.SendMessage(new
                         {
@@ -105,15 +106,15 @@ namespace Galnelia.Comunicacao.InnerRep
                         });
                         break;
                     case "RECEBER_DIGITAIS":
-                        pessoas = message.GetValue("ListaPessoas").ToObject<List<DadosPessoa>>();
-                        tarefa = message.GetValue("Tarefa").ToObject<TipoTarefa>();
+                        pessoas = message.GetValue("listaPessoas").ToObject<List<DadosPessoa>>();
+                        tarefa = message.GetValue("tarefa").ToObject<TipoTarefa>();
                         // pessoas is passed by ref, so ReceberDigitais may replace the list, but
                         // only ListaDigitais is sent back.
                         var ListaDigitais = rep.ReceberDigitais(ref pessoas, tarefa);
                         pipe.SendMessage(new
                         {
                             Type = "FINALIZAR_COMUNICACAO",
-                            ListaDigitais = ListaDigitais
+                            ListaBiometrias = ListaDigitais
                         });
                         break;
                     case "RECEBER_STATUS_BOBINA":
@@ -122,9 +123,18 @@ namespace Galnelia.Comunicacao.InnerRep
                         pipe.SendMessage(new
                         {
                             Type = "FINALIZAR_COMUNICACAO",
-                            Bobina = Bobina
+                            StatusBobina = Bobina
                         });
 
+                        break;
+                    case "APAGAR_DIGITAIS":
+                        tarefa = message.GetValue("tarefa").ToObject<TipoTarefa>();
+                        rep.ApagarDigitaisPessoas(message.GetValue("listaIdentificadores").ToObject<List<string>>(), tarefa);
+                        pipe.SendMessage(new { Type = "FINALIZAR_COMUNICACAO" });
+                        break;
+                    case "ENVIAR_DADOS_AUTOMATICO":
+                        rep.ProcessarListaEnvioAutomatico(message.GetValue("dados").ToObject<DadosEnvioAutomaticoGeral>());
+                        pipe.SendMessage(new { Type = "FINALIZAR_COMUNICACAO" });
                         break;
                 }
             }
@@ -142,7 +152,7 @@ namespace Galnelia.Comunicacao.InnerRep
                 pipe.SendMessage(new
                 {
                     Type = "FINALIZAR_COMUNICACAO",
-                    Exception = ex.Message
+                    ErrorMessage = ex.Message
                 });
             }
             finally

@@ -22,31 +22,31 @@ namespace Galnelia.Comunicacao.Nitgen
                 LeitorNitgen leitorNitgen = new LeitorNitgen();
 
                 // An unrecognised Type sends no reply; the pipe is still closed in finally.
-                switch (requisicao.Value<string>("Type"))
+                switch (requisicao.Value<string>("Codigo"))
                 {
                     case "CONECTAR_HAMSTER":
                         bool conectado = leitorNitgen.BuscarEstadoConexaoHamster();
-                        pipeClient.SendMessage(new { Type = "FINALIZAR_COMUNICACAO", Conectado = conectado });
+                        pipeClient.SendMessage(new { Type = "FINALIZAR_COMUNICACAO", EstadoConexaoHamster = conectado });
                         break;
                     case "CAPTURAR_DIGITAL":
-                        // Throws when TemplateComparar is absent; that error reaches the generic
-                        // handler and is logged.
-                        Byte[][] templateComparar = requisicao.GetValue("TemplateComparar").ToObject<byte[][]>();
+                        // Throws when Dados is absent; that error reaches the generic handler and is
+                        // logged.
+                        Byte[][] templateComparar = requisicao.GetValue("Dados").ToObject<byte[][]>();
                         DadosPessoaBiometria resultadoDigital = leitorNitgen.CapturarDigital(templateComparar);
-                        pipeClient.SendMessage(new { Type = "FINALIZAR_COMUNICACAO", Biometria = resultadoDigital });
+                        pipeClient.SendMessage(new { Type = "FINALIZAR_COMUNICACAO", DadosPessoaBiometria = resultadoDigital });
                         break;
                 }
             }
             catch (LeitorBiometricoException ex)
             {
-                pipeClient.SendMessage(new { Type = "FINALIZAR_COMUNICACAO", Mensagem = ex.Message });
+                pipeClient.SendMessage(new { Type = "FINALIZAR_COMUNICACAO", ErrorMessage = ex.Message });
             }
             catch (Exception ex)
             {
                 // Any other exception is logged and answered with a generic message, so the caller
                 // always receives a FINALIZAR_COMUNICACAO reply.
                 ModuloGeral.GravarErro(ex, null);
-                pipeClient.SendMessage(new { Type = "FINALIZAR_COMUNICACAO", Mensagem = "Não foi possivel comunicar com o hamster." });
+                pipeClient.SendMessage(new { Type = "FINALIZAR_COMUNICACAO", ErrorMessage = "Não foi possivel comunicar com o hamster." });
             }
             finally
             {

@@ -223,6 +223,17 @@ namespace Galnelia.Comunicacao.WatchComm
                             });
                         }
                         break;
+                    case "APAGAR_DIGITAIS":
+                        {
+                            var Tarefa = mensagem.GetValue("Tarefa").ToObject<TipoTarefa>();
+                            var ListaIdentificadores = mensagem.GetValue("ListaIdentificadores").ToObject<List<string>>();
+                            watchComm.ApagarDigitais(DadosEquipamento, ListaIdentificadores, Tarefa);
+                            pipe.SendMessage(new
+                            {
+                                Type = "FINALIZAR_COMUNICACAO"
+                            });
+                        }
+                        break;
                 }
 
             }

@@ -63,7 +63,7 @@ namespace Galnelia.Comunicacao.WatchComm
             {
                 Conectar();
 
-                EmployeerType tipoDocumento = dadosEmpregador.TipoDeDocumento == DadosEmpregador.TipoDocumento.Cpf ? EmployeerType.EmployeerTypeCPF : EmployeerType.EmployeerTypeCNPJ;
+                EmployeerType tipoDocumento = dadosEmpregador.TipoDeDocumento == DadosEmpregador.TipoDocumento.CPF ? EmployeerType.EmployeerTypeCPF : EmployeerType.EmployeerTypeCNPJ;
 
                 if (dadosEmpregador.Cei == null)
                 {
@@ -111,7 +111,7 @@ namespace Galnelia.Comunicacao.WatchComm
 
                 PrintPointEmployerMessage dadosJson = m_watchComm.InquiryEmployeer();
 
-                dadosEmpregador.TipoDeDocumento = dadosJson.EmployerType == EmployeerType.EmployeerTypeCPF ? DadosEmpregador.TipoDocumento.Cpf : DadosEmpregador.TipoDocumento.Cnpj;
+                dadosEmpregador.TipoDeDocumento = dadosJson.EmployerType == EmployeerType.EmployeerTypeCPF ? DadosEmpregador.TipoDocumento.CPF : DadosEmpregador.TipoDocumento.CNPJ;
                 dadosEmpregador.Documento = dadosJson.CPF_CNPJ;
                 dadosEmpregador.Cei = ModuloGeral.TirarZerosEsquerda(dadosJson.CEI);
                 dadosEmpregador.Local = dadosJson.Address;
@@ -266,22 +266,22 @@ namespace Galnelia.Comunicacao.WatchComm
                     m_configuracoes.NumeroSerial = dadosRetorno.SerialNumber;
                     m_configuracoes.VeraoInicio = dadosRetorno.DSTStart;
                     m_configuracoes.VeraoFim = dadosRetorno.DSTEnd;
-                    m_configuracoes.Avanco = dadosRetorno.PrinterAdvanceSize;
-                    m_configuracoes.Corte = dadosRetorno.PrinterCutType;
+                    m_configuracoes.Avanco = (WatchCommConfiguracao.TipoAvanco)dadosRetorno.PrinterAdvanceSize;
+                    m_configuracoes.Corte = (WatchCommConfiguracao.TipoCorte)dadosRetorno.PrinterCutType;
                     m_configuracoes.HabilitarTeclado = dadosRetorno.KeyBoard_Enabled;
 
                     if (m_configuracoes.HabilitarTeclado)
                     {
-                        m_configuracoes.TecladoCodigo = dadosRetorno.KeyBoard_AccessType;
-                        m_configuracoes.TecladoAutenticacao = dadosRetorno.KeyBoard_AuthenticationType;
+                        m_configuracoes.TecladoCodigo = (WatchCommConfiguracao.TipoCredencial)dadosRetorno.KeyBoard_AccessType;
+                        m_configuracoes.TecladoAutenticacao = (WatchCommConfiguracao.TipoAutenticacao)dadosRetorno.KeyBoard_AuthenticationType;
                     }
 
                     m_configuracoes.HabilitarCracha = dadosRetorno.Card_Enabled;
 
                     if (m_configuracoes.HabilitarCracha)
                     {
-                        m_configuracoes.CrachaCodigo = dadosRetorno.Card_AccessType;
-                        m_configuracoes.CrachaAutenticacao = dadosRetorno.Card_AuthenticationType;
+                        m_configuracoes.CrachaCodigo = (WatchCommConfiguracao.TipoCredencial)dadosRetorno.Card_AccessType;
+                        m_configuracoes.CrachaAutenticacao = (WatchCommConfiguracao.TipoAutenticacao)dadosRetorno.Card_AuthenticationType;
                     }
 
                     if (m_configuracoes.Modelo == WatchCommConfiguracao.TipoModelo.MiniPonto || m_configuracoes.Modelo == WatchCommConfiguracao.TipoModelo.MiniPontoMXP)
@@ -293,12 +293,12 @@ namespace Galnelia.Comunicacao.WatchComm
                         m_configuracoes.TipoBiometria = RetornarTipoBiometria(dadosRetorno.BiometricSensor);
                     }
 
-                    m_configuracoes.TipoAutenticacaoBiometria = dadosRetorno.Authentication;
+                    m_configuracoes.TipoAutenticacaoBiometria = (WatchCommConfiguracao.TipoAutenticacaoBio)dadosRetorno.Authentication;
                     m_configuracoes.HabilitarBiometria1N = dadosRetorno.Identification_Enabled;
 
                     if (m_configuracoes.HabilitarBiometria1N)
                     {
-                        m_configuracoes.AutenticacaoBiometria1N = dadosRetorno.Identification_AuthenticationTypeIdentification;
+                        m_configuracoes.AutenticacaoBiometria1N = (WatchCommConfiguracao.TipoAutenticacaoBio1N)dadosRetorno.Identification_AuthenticationTypeIdentification;
                     }
 
                     if (dadosRetorno.DSTStart != default(DateTime) && dadosRetorno.DSTEnd != default(DateTime))

@@ -286,7 +286,7 @@ Public Class GerenciarServico
     ''' returns String.Empty, never Nothing.
     ''' </summary>
     Public Function ObterConfiguracaoAppSettings(chave As String) As String
-        Dim configurationFile As String = String.Format("{0}GatewayServicoComunicacao.exe.config", AppDomain.CurrentDomain.BaseDirectory)
+        Dim configurationFile As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "GatewayServicoComunicacao.exe.config")
         Dim fileMap As New ExeConfigurationFileMap() With {
             .ExeConfigFilename = configurationFile
             }

@@ -42,27 +42,27 @@ Partial Public Class ServicoComunicacao
 
         m_proxy.On(Of Integer)("EnviarDataHora",
                 Sub(equipamentoId)
-                    Task.Run(Sub() EnviarDataHora(equipamentoId))
+                    Task.Run(Sub() EnviarDataHora(equipamentoId, Comunicacao.TipoTarefa.EnviarDataHora))
                 End Sub)
 
         m_proxy.On(Of Integer, Boolean, Boolean)("EnviarPessoas",
                 Sub(equipamentoId, naoEnviarBloqueados, biometriaDesmarcado)
-                    Task.Run(Sub() EnviarPessoas(equipamentoId, naoEnviarBloqueados, biometriaDesmarcado))
+                    Task.Run(Sub() EnviarPessoas(equipamentoId, BuscarPessoas(equipamentoId, naoEnviarBloqueados, biometriaDesmarcado), False, Comunicacao.TipoTarefa.EnvioPessoas))
                 End Sub)
 
         m_proxy.On(Of Integer, List(Of String))("EnviarListaPessoas",
                 Sub(equipamentoId, listaIdentificadores)
-                    Task.Run(Sub() EnviarListaPessoas(equipamentoId, listaIdentificadores))
+                    Task.Run(Sub() EnviarPessoas(equipamentoId, BuscarListaPessoas(equipamentoId, listaIdentificadores), True, Comunicacao.TipoTarefa.EnvioPessoas))
                 End Sub)
 
         m_proxy.On(Of Integer)("ReceberRegistros",
                 Sub(equipamentoId)
-                    Task.Run(Function() ReceberRegistros(equipamentoId))
+                    Task.Run(Function() ReceberRegistrosAsync(equipamentoId, Comunicacao.TipoTarefa.ReceberRegistros))
                 End Sub)
 
         m_proxy.On(Of Integer)("ReceberPessoas",
                 Sub(equipamentoId)
-                    Task.Run(Sub() ReceberPessoas(equipamentoId))
+                    Task.Run(Sub() ReceberPessoas(equipamentoId, Comunicacao.TipoTarefa.ReceberListaPessoas))
                 End Sub)
 
         m_proxy.On(Of Integer)("ListarPessoas",
@@ -87,7 +87,7 @@ Partial Public Class ServicoComunicacao
 
         m_proxy.On(Of Comunicacao.TipoBiometria, Byte()())("CapturarDigital",
                 Sub(tipoBiometria, templatesComparar)
-                    Task.Run(Sub() CapturarDigital(tipoBiometria, templatesComparar))
+                    Task.Run(Sub() CapturarDigitalHamster(tipoBiometria, templatesComparar))
                 End Sub)
 
         m_proxy.On(Of Integer)("CancelarComunicacao",
@@ -107,7 +107,7 @@ Partial Public Class ServicoComunicacao
 
         m_proxy.On(Of List(Of String), String, Integer, Comunicacao.TipoTarefa)("ImportarArquivoEmOutroAgente",
                 Sub(arquivo, caminho, equipamentoId, tarefa)
-                    Task.Run(Sub() ProcessarArquivoRecebido(arquivo, caminho, equipamentoId, tarefa))
+                    Task.Run(Sub() ImportarArquivoEmOutroAgente(arquivo, caminho, equipamentoId, tarefa))
                 End Sub)
     End Sub
 

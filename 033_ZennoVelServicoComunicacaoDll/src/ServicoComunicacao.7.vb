@@ -47,20 +47,22 @@ Partial Public Class ServicoComunicacao
 
                                 If agendamento.EnviarDataHora Then
                                     Await Task.Run(Sub()
+                                                       EnviarDataHora(dadosEquipamento.Id, TipoTarefa.EnvioAgendadoDataHora)
                                                    End Sub)
                                 End If
                                 If agendamento.EnviarListaPessoas Then
                                     Await Task.Run(Sub()
+                                                       EnviarPessoas(dadosEquipamento.Id, BuscarPessoas(dadosEquipamento.Id, agendamento.NaoEnviarBloqueados, agendamento.SomenteVerificarBiometriaDesmarcado), False, TipoTarefa.EnvioAgendadoPessoas)
                                                    End Sub)
                                 End If
                                 If agendamento.ReceberRegistros Then
                                     Await Task.Run(Async Function()
-                                                       Await Task.Run(Sub()
-                                                                      End Sub)
+                                                       Await Task.Run(Function() ReceberRegistrosAsync(dadosEquipamento.Id, TipoTarefa.RecebimentoAgendadoRegistros))
                                                    End Function)
                                 End If
                                 If agendamento.ReceberPessoas Then
                                     Await Task.Run(Sub()
+                                                       ReceberPessoas(dadosEquipamento.Id, TipoTarefa.RecebimentoAgendadoPessoas)
                                                    End Sub)
                                 End If
                                 ' Sent only after every selected task for this device has been
@@ -139,7 +141,7 @@ Partial Public Class ServicoComunicacao
     ''' <summary>
     ''' Dispara o evento de mensagem de comunicação
     ''' </summary>
-    Private Async Sub DispararEventoMensagem(equipamentoId As Integer, dadosMensagem As MensagemComunicacao, args() As Object)
+    Private Async Sub DispararEventoMensagem(equipamentoId As Integer, dadosMensagem As MensagemComunicacao, Optional args() As Object = Nothing)
 
         If ValidarConexaoHub() Then
 

@@ -77,6 +77,15 @@ Public Class ServicoAgente
 
     End Function
 
+    ''' <summary>
+    ''' The automatic send of the service running in this process (IniciarMonitoramentoEnvioAutomatico sets it).
+    ''' </summary>
+    Friend Shared ProcessarEnvioAutomatico As Action(Of Integer)
+
+    Public Shared Sub RealizarEnvioAutomatico(equipamentoId As Integer)
+        ProcessarEnvioAutomatico(equipamentoId)
+    End Sub
+
     Public Sub DeletarEquipamentos()
 
         Using contexto As New GatewayClienteContexto()
@@ -109,7 +118,7 @@ Partial Public Class ServicoComunicacao
         Reconectando = 2
 
         <Description("Desconectado")>
-        Desconectado = 3
+        Desconectado = 4
     End Enum
 
 End Class
@@ -159,5 +168,8 @@ Public Interface IWcfServicoComunicacaoCallback
 
     <OperationContract(IsOneWay:=True)>
     Sub StatusConexaoHamster(conectado As Boolean, nome As String)
+
+    <OperationContract(IsOneWay:=True)>
+    Sub AtualizarEventoHub(evento As ServicoComunicacao.EstadoConexaoSignalR)
 
 End Interface

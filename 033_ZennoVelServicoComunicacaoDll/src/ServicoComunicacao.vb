@@ -123,6 +123,7 @@ Partial Public Class ServicoComunicacao
         ' Reset before starting so that an earlier stop request does not end the new loop
         ' immediately.
         m_devePararEnvioAutomatico = False
+        ServicoAgente.ProcessarEnvioAutomatico = AddressOf ProcessarEnvioAutomatico
         m_tarefaEnvioAutomatico = Task.Run(Sub() MonitorarEnvioAutomatico())
     End Sub
 

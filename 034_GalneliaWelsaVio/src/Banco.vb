@@ -19,4 +19,11 @@ Module Banco
     Public Function CorrigirAspasSql(ByVal texto As String) As String
         Return CriarDatabase.CorrigeAspasSQL(texto)
     End Function
+
+    ''' <summary>
+    ''' The same database, not yet opened: its file may still have to be created (BancoDeDados).
+    ''' </summary>
+    Public Function CriarArquivoDatabase() As IDBConnection
+        Return New clsSQLCE(_stringConexao, False)
+    End Function
 End Module

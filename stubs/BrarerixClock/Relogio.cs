@@ -1,5 +1,5 @@
 // Stand-in for the Brarerix clocks: answers Brarerix packets ('{' command lenHi lenLo data '}', or one byte ACK/NAK/DNY) on 127.0.0.1
-// and keeps each clock's state (time offset, password, punch records with NSR, employees, templates, firmware) in files under
+// and keeps each clock's state (time offset, password, punch records with NSR, employees, templates, firmware, REP employer and settings) in files under
 // $BRARERIX_CLOCK_DIR/<device number>/. Usage: BrarerixClock [port=1001] | marcar <number> <PIS> | pendrive <number> <folder>
 using System;
 using System.Collections.Generic;
@@ -162,6 +162,20 @@ namespace BrarerixClock
                     return null;
                 case Cmd.Bobina:
                     return Encoding.UTF8.GetBytes((CapacidadeBobina - Linhas(numero, "registros.txt").Length).ToString());
+                case (Cmd)12:   // REP: read the employer ("type;document;CEI;name;place"), empty when none
+                    return Encoding.UTF8.GetBytes(File.Exists(Arquivo(numero, "empregador.txt")) ? File.ReadAllText(Arquivo(numero, "empregador.txt")) : "");
+                case (Cmd)13:   // REP: record the employer; a document that is not 14 digits (CNPJ, type 1) or 11 (CPF, type 2) is refused
+                    string[] empregador = texto.Split(';');
+                    if (empregador.Length != 5 || !empregador[1].All(char.IsDigit) || empregador[1].Length != (empregador[0] == "1" ? 14 : 11)) return new[] { NAK };
+                    File.WriteAllText(Arquivo(numero, "empregador.txt"), texto);
+                    return null;
+                case (Cmd)14:   // REP: read the settings ("NAME=value" lines)
+                    return Encoding.UTF8.GetBytes(string.Join("\n", Linhas(numero, "ajustes.txt")));
+                case (Cmd)15:   // REP: the settings sent replace those of the same name
+                    var ajustes = Linhas(numero, "ajustes.txt").ToDictionary(l => l.Split('=')[0]);
+                    foreach (string l in Conexao.Linhas(texto)) ajustes[l.Split('=')[0]] = l;
+                    File.WriteAllLines(Arquivo(numero, "ajustes.txt"), ajustes.Values);
+                    return null;
                 default:
                     return new[] { NAK };
             }

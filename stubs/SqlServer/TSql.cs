@@ -97,6 +97,21 @@ namespace SqlServerStandIn
                 cur.Add(t);
             }
             if (cur.Count > 0) all.Add(cur);
+            return WithoutDefaultConstraintLookups(all);
+        }
+
+        // EF6 puts DECLARE @v / SELECT @v = name FROM sys.default_constraints … / IF @v IS NOT NULL EXECUTE('… DROP CONSTRAINT …') before
+        // ALTER COLUMN and DROP COLUMN. A default here is part of its column, never a named constraint, so the look-up finds none and falls away.
+        static List<List<Tok>> WithoutDefaultConstraintLookups(List<List<Tok>> all)
+        {
+            for (int i = 0; i + 2 < all.Count; i++)
+            {
+                var v = all[i].Count > 1 && all[i][0].Is("DECLARE") && all[i][1].Kind == K.Var ? all[i][1].Text : null;
+                if (v == null || !(all[i + 1].Count > 2 && all[i + 1][0].Is("SELECT") && all[i + 1][1].Text == v && all[i + 1].Any(x => x.Named("default_constraints")))) continue;
+                if (!(all[i + 2].Count == 5 && all[i + 2][0].Is("IF") && all[i + 2][1].Text == v && all[i + 2][2].Is("IS") && all[i + 2][3].Is("NOT") && all[i + 2][4].Is("NULL"))) continue;
+                int n = i + 3 < all.Count && all[i + 3][0].Is("EXECUTE") ? 4 : 3;
+                all.RemoveRange(i, n); i--;
+            }
             return all;
         }
 
@@ -109,6 +124,7 @@ namespace SqlServerStandIn
                     || ((first.Is("INSERT") || first.Is("WITH")) && !body);
             if (t.Is("SET")) return first.Is("UPDATE") && !setSeen;
             if (t.Is("DROP")) return first.Is("ALTER");
+            if (t.Is("ALTER")) return first.Is("ALTER") && cur.Count > 2 && cur[1].Is("TABLE") && cur.Skip(2).All(x => x.Kind == K.Id || x.Kind == K.QId || x.Kind == K.Dot);   // ALTER TABLE t ALTER COLUMN
             if (t.Is("INSERT") || t.Is("UPDATE") || t.Is("DELETE")) return first.Is("WITH") && !body;
             return false;
         }
@@ -187,6 +203,7 @@ namespace SqlServerStandIn
         {
             var sb = new StringBuilder();
             if (t.Count > 2 && t[0].Is("CREATE") && t[1].Is("TABLE")) CreateTable(sb);
+            else if (t.Count > 2 && t[0].Is("ALTER") && t[1].Is("TABLE") && t.FindIndex(2, x => x.Is("ALTER")) is int at && at > 2 && at + 2 < t.Count && t[at + 1].Is("COLUMN")) AlterColumn(sb, at);
             else Emit(0, t.Count, sb);
             return sb.ToString();
         }
@@ -241,6 +258,8 @@ namespace SqlServerStandIn
                     }
                     continue;
                 }
+                if (i == 0 && k.Is("INSERT") && i + 1 < e && !t[i + 1].Is("INTO")) { Out(sb, "INSERT INTO"); continue; }   // T-SQL's INTO and FROM are optional
+                if (i == 0 && k.Is("DELETE") && i + 1 < e && !t[i + 1].Is("FROM")) { Out(sb, "DELETE FROM"); continue; }
                 if (k.Is("GETDATE") || k.Is("CURRENT_TIMESTAMP")) { Out(sb, TSql.NowLocal); continue; }
                 if (k.Is("CLUSTERED") || k.Is("NONCLUSTERED")) continue;
                 if (k.Is("COLLATE") && i + 1 < e) { i++; Out(sb, "COLLATE " + (t[i].Text.ToUpperInvariant().Contains("_CI") ? "NOCASE" : "BINARY")); continue; }
@@ -438,6 +457,19 @@ namespace SqlServerStandIn
                 parts.Add(Column(d.s, d.e));
             }
             sb.Append(string.Join(", ", parts)).Append(')');
+        }
+
+        // ALTER TABLE t ALTER COLUMN c type [NOT NULL]: SQLite can't change a column, so the column is made anew and its values copied over
+        // (it moves to the end of the table; a NOT NULL column keeps a '' or 0 default, which SQLite needs to add it).
+        void AlterColumn(StringBuilder sb, int at)
+        {
+            var tabela = new StringBuilder(); Emit(2, at, tabela);
+            var coluna = t[at + 2]; string nome = TSql.QuoteId(coluna.Text), antes = TSql.QuoteId(coluna.Text + "__antes");
+            string def = Column(at + 2, t.Count);
+            bool notNull = Enumerable.Range(at + 2, t.Count - at - 3).Any(x => t[x].Is("NOT") && t[x + 1].Is("NULL"));
+            if (notNull && !Enumerable.Range(at + 2, t.Count - at - 2).Any(x => t[x].Is("DEFAULT"))) def += TSql.IsCharType(t[at + 3].Text) ? " DEFAULT ''" : " DEFAULT 0";
+            sb.Append($"ALTER TABLE {tabela} RENAME COLUMN {nome} TO {antes}; ALTER TABLE {tabela} ADD COLUMN {def}; ")
+              .Append($"UPDATE {tabela} SET {nome} = {antes}; ALTER TABLE {tabela} DROP COLUMN {antes}");
         }
 
         string Piece(int s, int e)

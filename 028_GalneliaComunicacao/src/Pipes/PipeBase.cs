@@ -11,8 +11,8 @@ namespace Galnelia.Comunicacao.Pipes
     public abstract class PipeBase
     {
         /// <summary>
-        /// All times are in milliseconds; PackageSize is also the largest message ReadMessage can
-        /// return in one read.
+        /// All times are in milliseconds; PackageSize is the most ReadMessage asks of the pipe in one
+        /// read, and a longer message is read in several.
         /// </summary>
         public int ConnectTimeout { get; set; } = 10000; //10 segundos
         public int ReadTimeout { get; set; } = 1800000; //30 minutos
@@ -38,6 +38,8 @@ namespace Galnelia.Comunicacao.Pipes
 
             string jsonData = JsonConvert.SerializeObject(data, Formatting.None);
             byte[] bytes = Encoding.UTF8.GetBytes(jsonData);
+            // Byte mode keeps no message boundaries, so each message goes out behind its length.
+            bytes = BitConverter.GetBytes(bytes.Length).Concat(bytes).ToArray();
 
             using (ManualResetEventSlim manualEvent = new ManualResetEventSlim())
             {
@@ -62,8 +64,6 @@ namespace Galnelia.Comunicacao.Pipes
 
             using (ManualResetEventSlim manualEvent = new ManualResetEventSlim())
             {
-                // One BeginRead fills at most PackageSize bytes. In Message mode, a longer message
-                // is cut off here and the JSON parse fails.
                 this.BeginRead(manualEvent, bytes =>
                 {
                     package = bytes;
@@ -95,22 +95,48 @@ namespace Galnelia.Comunicacao.Pipes
             }), null);
         }
 
+        /// <summary>
+        /// Reads the length that SendMessage puts in front of each message, then the message
+        /// whole, however many reads it takes.
+        /// </summary>
         private void BeginRead(ManualResetEventSlim manualEvent, Action<byte[]> callback)
         {
-            byte[] buffer = new byte[this.PackageSize];
-
-            this.PipeStream.BeginRead(buffer, 0, buffer.Length, new AsyncCallback(result =>
+            ThreadPool.QueueUserWorkItem(estado =>
             {
-                int bytesRead = this.PipeStream.EndRead(result);
+                byte[] bytes = null;
+                try
+                {
+                    byte[] tamanho = LerBytes(sizeof(int));
+                    bytes = tamanho == null ? null : LerBytes(BitConverter.ToInt32(tamanho, 0));
+                }
+                catch (Exception)
+                {
+                    bytes = null;
+                }
 
-                if (bytesRead > 0)
-                    callback.Invoke(buffer.Take(bytesRead).ToArray());
-                else
+                if (bytes != null)
+                    callback.Invoke(bytes);
+                else if (!this.CloseConnection)
                     this.Close();
 
-                manualEvent.Set();
+                try { manualEvent.Set(); } catch (ObjectDisposedException) { }
+            });
+        }
 
-            }), null);
+        private byte[] LerBytes(int quantidade)
+        {
+            byte[] buffer = new byte[quantidade];
+            int lidos = 0;
+
+            while (lidos < quantidade)
+            {
+                int bytesRead = this.PipeStream.Read(buffer, lidos, Math.Min(quantidade - lidos, this.PackageSize));
+                if (bytesRead == 0)
+                    return null;
+                lidos += bytesRead;
+            }
+
+            return buffer;
         }
 
         /// <summary>

@@ -33,7 +33,7 @@ namespace Galnelia.Comunicacao.Pipes
         /// </summary>
         protected Process ExecutarPrograma(string pipeName)
         {
-            var logStartInfo = new ProcessStartInfo(this.ExecutableName)
+            var logStartInfo = new ProcessStartInfo(System.IO.Path.Combine(ModuloGeral.CaminhoApp, this.ExecutableName))
             {
                 WorkingDirectory = ModuloGeral.CaminhoApp,
                 Arguments = $"/{pipeName}"
@@ -58,7 +58,10 @@ namespace Galnelia.Comunicacao.Pipes
             }
 
             if (!processo.WaitForExit(5000))
+            {
                 processo.Kill();
+                processo.WaitForExit();
+            }
 
             // A negative exit code from the helper is taken as a timeout.
             if (processo.ExitCode < 0)

@@ -10,9 +10,9 @@ namespace Galnelia.Comunicacao.Pipes
 
         public PipeServer(string pipeName, CancellationToken cancellationToken) : base(cancellationToken)
         {
-            // Only one instance is allowed, and Message mode with async I/O is needed for
-            // BeginRead and BeginWait.
-            this.ServerStream = new NamedPipeServerStream(pipeName, PipeDirection.InOut, 1, PipeTransmissionMode.Message, PipeOptions.Asynchronous);
+            // Only one instance is allowed; Byte mode (Message mode is Windows-only) with async I/O
+            // for BeginWrite and BeginWait.
+            this.ServerStream = new NamedPipeServerStream(pipeName, PipeDirection.InOut, 1, PipeTransmissionMode.Byte, PipeOptions.Asynchronous);
             this.CloseConnection = false;
 
             this.PipeStream = this.ServerStream;

@@ -33,7 +33,7 @@ namespace Galnelia.Comunicacao.Classes.LeitoresBiometricos
         {
         }
 
-        public Classes.DadosPessoaBiometria CapturarDigital(params byte[][] templateComparar)
+        public DadosPessoaBiometria CapturarDigital(params byte[][] templateComparar)
         {
             var programa = ExecutarPrograma(PIPE_NITGEN);
             var pipe = CriarPipeServer(PIPE_NITGEN);

@@ -1,5 +1,3 @@
-using CIDBio;
-using RepCid;
 using Galnelia.Comunicacao.Classes;
 using System;
 using System.Collections.Generic;
@@ -108,7 +106,7 @@ namespace Galnelia.Comunicacao.Classes.Equipamentos.ZK
 
             var listaRemover = dadosEnvio.listaPessoas.Where(pessoa =>
             {
-                if (pessoa.Excluido || pessoa.Estado == Estados.Inativo || string.IsNullOrWhiteSpace(pessoa.NumeroIdentificador))
+                if (pessoa.Excluido || pessoa.Estado == DadosPessoa.EstadoPessoa.Inativo || string.IsNullOrWhiteSpace(pessoa.NumeroIdentificador))
                     return true;
 
                 if (dadosEnvio.ehManutencaoPessoas)
@@ -475,6 +473,8 @@ namespace Galnelia.Comunicacao.Classes.Equipamentos.ZK
                 EnviarComando(comando);
 
                 TratarRegistroOffline(dadosEquipamento, PedidoComunicacao.DadosResposta);
+                if (m_registrosOffline.Count > 0)
+                    dadosEquipamento.Configuracao = AtualizarUltimoRegistroRecebido(dadosEquipamento, (int)m_registrosOffline.Max(x => x.Nsr));
             }
             finally
             {

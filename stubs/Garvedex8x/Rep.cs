@@ -1,0 +1,50 @@
+// Stand-in for the Garvedex REP terminals (Prisma, Primme Ponto, Hexa, Ponto E and the 671 models): what they add to the 8x terminal
+// of Garvedex8x.cs, on the same state folder: the employer (EE/RE), the serial (RQ "NS") and the paper roll (RQ "BOB": one ticket is
+// printed a punch). People are users keyed by PIS (CPF on the 671 models); a punch is an event whose card field holds that key
+// (Garvedex8x marcar <ip>_<port> <PIS>).
+using System;
+using System.Collections.Generic;
+using System.IO;
+using System.Linq;
+
+namespace Garvedex8x
+{
+    public static class Rep
+    {
+        public const int CAPACIDADE_BOBINA = 3000;
+        const string DOCUMENTO_INVALIDO = "30", TIPO_DOCUMENTO_INVALIDO = "31";
+
+        public static void Registrar(Dictionary<string, Comando> comandos)
+        {
+            comandos["EE"] = GravarEmpregador;
+            comandos["RE"] = (t, v, d) => t.Lista("empregador").Select(e => new Resposta(string.Join("[", e))).FirstOrDefault() ?? new Resposta(null, Servidor.NAO_EXISTE);
+            var status = comandos["RQ"];
+            comandos["RQ"] = (t, v, d) =>
+                d == "NS" ? new Resposta("NS]" + Serial(t)) :
+                d == "BOB" ? new Resposta("BOB]" + Math.Max(0, CAPACIDADE_BOBINA - t.Lista("eventos").Count)) :
+                status(t, v, d);
+        }
+
+        /// <summary>"type[document[CEI[name[place": type 1 is a CNPJ of 14 digits, 2 a CPF of 11; otherwise error 31 (type) or 30 (document).</summary>
+        static Resposta GravarEmpregador(Terminal t, string versao, string dados)
+        {
+            var campos = dados.Split('[');
+            if (campos.Length != 5 || (campos[0] != "1" && campos[0] != "2")) return new Resposta(null, TIPO_DOCUMENTO_INVALIDO);
+            if (!campos[1].All(char.IsDigit) || campos[1].Length != (campos[0] == "1" ? 14 : 11)) return new Resposta(null, DOCUMENTO_INVALIDO);
+            t.Gravar("empregador", new[] { campos });
+            return new Resposta();
+        }
+
+        /// <summary>The serial in the terminal's "rep" file; the first time, one made from its address.</summary>
+        static string Serial(Terminal t)
+        {
+            var rep = t.Valores("rep");
+            if (!rep.TryGetValue("SERIAL", out string serial))
+            {
+                rep["SERIAL"] = serial = new string(Path.GetFileName(t.Pasta).Where(char.IsDigit).ToArray()).PadLeft(17, '0');
+                t.Gravar("rep", rep);
+            }
+            return serial;
+        }
+    }
+}

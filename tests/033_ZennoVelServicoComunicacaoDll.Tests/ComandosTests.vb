@@ -1,0 +1,168 @@
+Imports System.Collections.Concurrent
+Imports System.ServiceModel
+Imports Sdk_Inner_Rep
+
+''' <summary>The agent's WCF channel to the service (net.tcp PortaInstanciaAgente) and the callbacks it receives.</summary>
+<CallbackBehavior(ConcurrencyMode:=ConcurrencyMode.Multiple, UseSynchronizationContext:=False)>
+Public Class AgenteCallback
+    Implements IWcfServicoComunicacaoCallback
+    Public ReadOnly Eventos As New BlockingCollection(Of String)
+
+    Public Sub StatusConexaoGateway(evento As ServicoComunicacao.EstadoConexaoSignalR) Implements IWcfServicoComunicacaoCallback.StatusConexaoGateway
+        Eventos.Add("Gateway " & evento.ToString())
+    End Sub
+    Public Sub StatusConexaoEquipamento(equipamentoId As Integer, conectado As Boolean) Implements IWcfServicoComunicacaoCallback.StatusConexaoEquipamento
+        Eventos.Add("Equipamento " & equipamentoId & " " & conectado)
+    End Sub
+    Public Sub InformacoesEquipamento(equipamentoId As Integer, descricao As String, ip As String) Implements IWcfServicoComunicacaoCallback.InformacoesEquipamento
+        Eventos.Add("Informacoes " & equipamentoId & " " & descricao & " " & ip)
+    End Sub
+    Public Sub StatusConexaoHamster(conectado As Boolean, nome As String) Implements IWcfServicoComunicacaoCallback.StatusConexaoHamster
+        Eventos.Add("Hamster " & conectado)
+    End Sub
+    Public Sub AtualizarEventoHub(evento As ServicoComunicacao.EstadoConexaoSignalR) Implements IWcfServicoComunicacaoCallback.AtualizarEventoHub
+        Eventos.Add("Hub " & evento.ToString())
+    End Sub
+
+    ''' <summary>Waits for the event given, dropping the ones before it.</summary>
+    Public Sub Esperar(evento As String, Optional segundos As Integer = 30)
+        Dim limite = DateTime.UtcNow.AddSeconds(segundos)
+        Dim recebido As String = Nothing
+        Do
+            Dim resta = limite - DateTime.UtcNow
+            Assert.True(resta > TimeSpan.Zero AndAlso Eventos.TryTake(recebido, resta), "no callback " & evento)
+        Loop Until recebido = evento
+    End Sub
+End Class
+
+<Collection("servico")>
+Public Class WcfServicoTests
+    Private ReadOnly s As Servidores
+
+    Public Sub New(servidores As Servidores)
+        s = servidores
+    End Sub
+
+    <Fact>
+    Public Sub AgenteConectado_RecebeEstadosEComandaOMonitoramento()
+        Dim agente As New AgenteCallback()
+        Dim binding As New NetTcpBinding()
+        binding.Security.Mode = SecurityMode.None
+        Using fabrica As New DuplexChannelFactory(Of IWcfServicoComunicacao)(agente, binding, "net.tcp://localhost:18810")
+            Dim canal = fabrica.CreateChannel()
+            canal.IncluirClienteContexto()
+            agente.Esperar("Gateway Conectado")
+            agente.Esperar("Informacoes 1 REP Recepcao " & Servidores.IP_REP)
+
+            canal.RemoverEquipamentoMonitoramento(1)
+            canal.IncluirEquipamentoMonitoramento(1)
+            agente.Esperar("Equipamento 1 True")
+            canal.MonitorarLeitorBiometrico(255)
+            canal.InformarAlteracaoBanco()
+
+            ' A user change stops the hub and connects it again.
+            canal.TrocarUsuario()
+            agente.Esperar("Hub Conectado", 60)
+        End Using
+    End Sub
+End Class
+
+''' <summary>The device commands a viewer sends through the hub, on the Inner REP stand-in.</summary>
+<Collection("servico")>
+Public Class ComandosHubTests
+    Private ReadOnly s As Servidores
+
+    Public Sub New(servidores As Servidores)
+        s = servidores
+    End Sub
+
+    Private Shared Sub IncluirNoRelogio(nome As String, pis As String, cartao As String)
+        Dim estado = Relogio.Abrir(Servidores.IP_REP)
+        estado.Empregados.RemoveAll(Function(e) e.Cartao = cartao)
+        estado.Empregados.Add(New Relogio.Empregado With {.Nome = nome, .Pis = pis, .Cartao = cartao})
+        estado.Salvar()
+    End Sub
+
+    <Fact>
+    Public Sub EnviarDataHora_AcertaORelogio()
+        Dim estado = Relogio.Abrir(Servidores.IP_REP)
+        estado.DiferencaSegundos = -7200
+        estado.Salvar()
+
+        Assert.Equal("", s.Comandar("EnviarDataHora", 1))
+
+        Assert.InRange(Relogio.Abrir(Servidores.IP_REP).DiferencaSegundos, -120, 120)
+    End Sub
+
+    <Fact>
+    Public Sub ReceberPessoas_GravaNoGatewayAsPessoasDoRelogio()
+        IncluirNoRelogio("Davi Rocha", "034567890125", "777")
+
+        Assert.Equal("", s.Comandar("ReceberPessoas", 1))
+
+        Assert.Contains(s.Banco()("Pessoas"), Function(p) p.ToString().Contains("34567890125"))
+    End Sub
+
+    <Fact>
+    Public Sub ListarPessoas_InformaAoGatewayQuemEstaNoRelogio()
+        IncluirNoRelogio("Eva Melo", "045678901236", "778")
+
+        Assert.Equal("", s.Comandar("ListarPessoas", 1))
+
+        Assert.Contains(s.Banco()("PessoasEquipamento"), Function(p) p("Pessoa").ToString().Contains("45678901236"))
+    End Sub
+
+    <Fact>
+    Public Sub ApagarPessoas_TiraDoRelogioOPisDado()
+        IncluirNoRelogio("Fabio Reis", "056789012346", "779")
+
+        Assert.Equal("", s.Comandar("ApagarPessoas", 1, New List(Of String) From {"56789012346"}))
+
+        Assert.DoesNotContain(Relogio.Abrir(Servidores.IP_REP).Empregados, Function(e) e.Cartao = "779")
+    End Sub
+
+    <Fact>
+    Public Sub ReceberStatusEquipamentos_InformaOEstadoDoRelogio()
+        Dim antes = DateTime.Now.AddSeconds(-1)
+
+        s.Invocar("ReceberStatusEquipamentos")
+
+        Servidores.Esperar(Function() s.Banco()("StatusEquipamentos")?.Any(Function(x) CInt(x("EquipamentoId")) = 1 AndAlso CDate(x("DataHora")) >= antes AndAlso CBool(x("Conectado"))), 20)
+    End Sub
+End Class
+
+''' <summary>The rules of the local store and of the gateway token.</summary>
+<Collection("servico")>
+Public Class RegrasTests
+    Public Sub New(servidores As Servidores)
+    End Sub
+
+    <Fact>
+    Public Sub SalvarUsuario_GuardaSoUmUsuario()
+        ' Mono's SqlClient pool keeps the fixture's finished migration transaction on its connection.
+        Data.SqlClient.SqlConnection.ClearAllPools()
+        Dim agente As New ServicoAgente()
+        Dim atual = agente.RetornarDadosUsuario()
+        agente.SalvarUsuario(New Usuario With {.Nome = "Outro", .Email = "outro@gateway.local", .Senha = "x", .BancoIdentificadorSelecionado = "DEMO", .HamsterSelecionado = 255})
+        agente.SalvarUsuario(New Usuario With {.Nome = atual.Nome, .Email = atual.Email, .Senha = atual.Senha, .BancoIdentificadorSelecionado = atual.BancoIdentificadorSelecionado, .HamsterSelecionado = atual.HamsterSelecionado})
+
+        Using contexto As New GatewayClienteContexto()
+            Assert.Equal("demo@gateway.local", contexto.Usuarios.Single().Email)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Token_RenovadoTrintaSegundosAntesDeExpirarComORefreshToken()
+        Dim requisicao As New RequisicaoHttp()
+        Assert.False(requisicao.RequisitarTokenAutenticacao(New Usuario With {.Email = "demo@gateway.local", .Senha = "demo123"}).Erro)
+        Dim primeiro = requisicao.Token
+
+        Dim temporizador = CType(GetType(RequisicaoHttp).GetProperty("m_temporizadorRefreshToken", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(requisicao), Timers.Timer)
+        Assert.Equal(3600 * 1000 - 30000, temporizador.Interval)
+        Assert.True(temporizador.Enabled)
+
+        Assert.False(requisicao.RequisitarTokenAutenticacaoPorRefreshToken().Erro)
+        Assert.NotEqual(primeiro, requisicao.Token)
+        temporizador.Enabled = False
+    End Sub
+End Class
