@@ -118,7 +118,7 @@ Partial Public Class ServicoComunicacao
         Reconectando = 2
 
         <Description("Desconectado")>
-        Desconectado = 4
+        Desconectado = 3
     End Enum
 
 End Class

@@ -49,7 +49,11 @@ Public Class WcfServicoTests
         Dim binding As New NetTcpBinding()
         binding.Security.Mode = SecurityMode.None
         Using fabrica As New DuplexChannelFactory(Of IWcfServicoComunicacao)(agente, binding, "net.tcp://localhost:18810")
-            Dim canal = fabrica.CreateChannel()
+            ' Mono's DuplexChannelFactory.CreateChannel leaves a completed TransactionScope as its thread's ambient
+            ' transaction (SqlClient then refuses to open there), so the channel is made on a thread of its own.
+            Dim canal As IWcfServicoComunicacao = Nothing
+            Dim criacao As New Threading.Thread(Sub() canal = fabrica.CreateChannel())
+            criacao.Start() : criacao.Join()
             canal.IncluirClienteContexto()
             agente.Esperar("Gateway Conectado")
             agente.Esperar("Informacoes 1 REP Recepcao " & Servidores.IP_REP)
@@ -139,8 +143,6 @@ Public Class RegrasTests
 
     <Fact>
     Public Sub SalvarUsuario_GuardaSoUmUsuario()
-        ' Mono's SqlClient pool keeps the fixture's finished migration transaction on its connection.
-        Data.SqlClient.SqlConnection.ClearAllPools()
         Dim agente As New ServicoAgente()
         Dim atual = agente.RetornarDadosUsuario()
         agente.SalvarUsuario(New Usuario With {.Nome = "Outro", .Email = "outro@gateway.local", .Senha = "x", .BancoIdentificadorSelecionado = "DEMO", .HamsterSelecionado = 255})
