@@ -113,7 +113,7 @@ Public Class frmSTATUS_COMUNICACAO
 
             ' A duplex factory needs a callback instance even though this screen ignores every
             ' callback.
-            channelFactory = New DuplexChannelFactory(Of IServidorComunicacao)(New ComunicacaoCallback, binding, "net.tcp://" & ipServidor & ":")
+            channelFactory = New DuplexChannelFactory(Of IServidorComunicacao)(New ComunicacaoCallback, binding, "net.tcp://" & ipServidor & ":" & ClienteWcfOnline.Porta)
             proxy = channelFactory.CreateChannel
 
             For Each row As DataRow In dt.Rows

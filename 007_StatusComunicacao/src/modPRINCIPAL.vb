@@ -2,6 +2,11 @@ Module modPRINCIPAL
 
     Public Traducao As New Galnelia.Traducao.Traducao
 
+    Sub Main()
+        Inicia_APP()
+        Application.Run(New frmSTATUS_COMUNICACAO)
+    End Sub
+
     Public Sub Inicia_APP()
         ' Must run before any screen calls TraduzTela or TraduzPalavra.
         Traducao.LerArquivoIdioma()

@@ -4,7 +4,7 @@ Module Modulo
 
     Function RetornarNomeServico() As String
 
-        Dim oCon As New ConexaoBancoDados.ConexaoBancoDados(IO.Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly.Location) & "\")
+        Dim oCon As New Ponto4Online.Dados(IO.Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly.Location) & "\")
         Dim NomeInstanciaServicos As String = oCon.LerConfig("NomeInstanciaServicos")
         Dim NomeServico As String = "Ponto4Online"
 

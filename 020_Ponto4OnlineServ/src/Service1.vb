@@ -62,7 +62,7 @@ Public Class Service1
 
         Try
 
-            oOnline = New Ponto4Online.Online(System.Windows.Forms.Application.StartupPath)
+            oOnline = New Ponto4Online.Online(My.Application.Info.DirectoryPath)
             oOnline.Iniciar()
 
         Catch ex As Exception

@@ -168,10 +168,10 @@ Public Class MonitorarWcfServico
         ' The service side must use the same security mode, or the net.tcp handshake fails.
         binding.Security.Mode = SecurityMode.None
         binding.OpenTimeout = New TimeSpan(0, 0, 10)
-        ' With unlimited send and receive timeouts, an idle duplex session is never closed for
-        ' inactivity.
-        binding.SendTimeout = TimeSpan.MaxValue
-        binding.ReceiveTimeout = TimeSpan.MaxValue
+        ' With the longest send and receive timeouts Mono accepts (about 24 days), an idle duplex
+        ' session is not closed for inactivity.
+        binding.SendTimeout = TimeSpan.FromMilliseconds(Integer.MaxValue)
+        binding.ReceiveTimeout = TimeSpan.FromMilliseconds(Integer.MaxValue)
 
         m_duplexFactory = New DuplexChannelFactory(Of IWcfServicoComunicacao)(m_contextoCallback, binding, String.Format("net.tcp://localhost:{0}", BuscarPortaInstancia))
 

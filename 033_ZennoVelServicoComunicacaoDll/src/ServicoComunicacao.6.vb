@@ -45,7 +45,12 @@ Partial Public Class ServicoComunicacao
         End Try
     End Sub
 
-    Public Async Function EstabelecerConexaoAgente() As Task Implements IWcfServicoComunicacao.EstabelecerConexaoAgente
+    ''' <summary>The agent's call: one-way, so the agent does not wait while the gateway is informed.</summary>
+    Private Sub EstabelecerConexaoAgenteWcf() Implements IWcfServicoComunicacao.EstabelecerConexaoAgente
+        EstabelecerConexaoAgente()
+    End Sub
+
+    Public Async Function EstabelecerConexaoAgente() As Task
         Try
             If ValidarConexaoHub() Then
                 Dim infConfigs As New InformarEquipamentosDTO With {

@@ -129,8 +129,8 @@ End Class
 <ServiceContract(CallbackContract:=GetType(IWcfServicoComunicacaoCallback))>
 Public Interface IWcfServicoComunicacao
 
-    <OperationContract()>
-    Function EstabelecerConexaoAgente() As Task
+    <OperationContract(IsOneWay:=True)>
+    Sub EstabelecerConexaoAgente()
 
     <OperationContract()>
     Sub IncluirClienteContexto()

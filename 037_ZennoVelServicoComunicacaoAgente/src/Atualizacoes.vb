@@ -11,7 +11,7 @@ Imports Galnelia.Traducao
 
 
 Public Class Atualizacoes
-    Dim m_traducao As Traducao.Traducao = New Traducao.Traducao
+    Dim m_traducao As Galnelia.Traducao.Traducao = New Galnelia.Traducao.Traducao
     Dim m_caminhoAtualizador As String
 
     Public WithEvents m_webDownloader As WebClient

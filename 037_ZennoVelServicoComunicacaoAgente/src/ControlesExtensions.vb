@@ -23,4 +23,18 @@ Module ControlesExtensions
         Return texto.Trim()
     End Function
 
+    ''' <summary>
+    ''' After the database changed: the service reloads the stored user and database, stops
+    ''' monitoring the devices of the previous database and tells the gateway its new list.
+    ''' </summary>
+    <Runtime.CompilerServices.Extension()> _
+    Public Sub CarregarTodosOsDados(monitor As ZennoVel.ServicoComunicacaoDll.MonitorarWcfServico, email As String, senha As String,
+                                    bancoIdentificador As String, hamster As Object, equipamentosAnteriores As IEnumerable(Of Integer))
+        monitor.InformarAlteracaoBanco()
+        For Each equipamentoId In equipamentosAnteriores
+            monitor.RemoverEquipamentoMonitoramento(equipamentoId)
+        Next
+        monitor.AtualizarListaEquipamentos()
+    End Sub
+
 End Module

@@ -59,7 +59,7 @@ Partial Public Class frmAGENTE
     Private Sub EstadoServico(estadoServico As GerenciarServico.TipoStatusServico) Handles m_monitoramentoComunicacaoServidor.EstadoServico
 
         Select Case estadoServico
-            Case GerenciarServico.TipoStatusServico.SERVICO_CONTINUAR_PENDENTE
+            Case GerenciarServico.TipoStatusServico.Continuando
                 Me.BeginInvoke(Sub()
                                    lblSTATUS.Text = m_traducao.TraduzPalavra("Continuando") & "..."
                                    imgSTATUS_SERVICO.Image = My.Resources.servico_iniciado
@@ -68,7 +68,7 @@ Partial Public Class frmAGENTE
                                    cmbTIPOSERVICO.Enabled = True
                                End Sub)
 
-            Case GerenciarServico.TipoStatusServico.SERVICO_PAUSADO
+            Case GerenciarServico.TipoStatusServico.Pausado
                 Me.BeginInvoke(Sub()
                                    lblSTATUS.Text = m_traducao.TraduzPalavra("Pausa")
                                    imgSTATUS_SERVICO.Image = My.Resources.servico_parado
@@ -77,7 +77,7 @@ Partial Public Class frmAGENTE
                                    cmbTIPOSERVICO.Enabled = True
                                End Sub)
 
-            Case GerenciarServico.TipoStatusServico.SERVICO_PAUSA_PENDENTE
+            Case GerenciarServico.TipoStatusServico.Pausando
                 Me.BeginInvoke(Sub()
                                    lblSTATUS.Text = m_traducao.TraduzPalavra("Pausando") & "..."
                                    imgSTATUS_SERVICO.Image = My.Resources.servico_aguarde
@@ -87,7 +87,7 @@ Partial Public Class frmAGENTE
                                    cmbTIPOSERVICO.Enabled = True
                                End Sub)
 
-            Case GerenciarServico.TipoStatusServico.SERVICO_EXECUTANDO
+            Case GerenciarServico.TipoStatusServico.Executando
                 Me.BeginInvoke(Sub()
                                    lblSTATUS.Text = m_traducao.TraduzPalavra("Em execução")
                                    imgSTATUS_SERVICO.Image = My.Resources.servico_iniciado
@@ -97,7 +97,7 @@ Partial Public Class frmAGENTE
                                    cmbTIPOSERVICO.Enabled = True
                                End Sub)
 
-            Case GerenciarServico.TipoStatusServico.SERVICO_INICIALIZANDO
+            Case GerenciarServico.TipoStatusServico.Iniciando
                 Me.BeginInvoke(Sub()
                                    lblSTATUS.Text = m_traducao.TraduzPalavra("Iniciando") & "..."
                                    imgSTATUS_SERVICO.Image = My.Resources.servico_aguarde
@@ -113,7 +113,7 @@ Partial Public Class frmAGENTE
                                    lblESTADO_HAMSTER.Text = m_traducao.TraduzPalavra("Desconectado")
                                End Sub)
 
-            Case GerenciarServico.TipoStatusServico.SERVICO_PARADO
+            Case GerenciarServico.TipoStatusServico.Parado
                 Me.BeginInvoke(Sub()
                                    lblSTATUS.Text = m_traducao.TraduzPalavra("Parado")
                                    imgSTATUS_SERVICO.Image = My.Resources.servico_parado
@@ -126,7 +126,7 @@ Partial Public Class frmAGENTE
                                    lblESTADO_HAMSTER.Text = "(" & m_traducao.TraduzPalavra("Serviço está parado") & ")"
                                End Sub)
 
-            Case GerenciarServico.TipoStatusServico.SERVICO_PARAR_PENDENTE
+            Case GerenciarServico.TipoStatusServico.Parando
                 Me.BeginInvoke(Sub()
                                    lblSTATUS.Text = m_traducao.TraduzPalavra("Parando") & "..."
                                    imgSTATUS_SERVICO.Image = My.Resources.servico_aguarde
@@ -140,7 +140,7 @@ Partial Public Class frmAGENTE
 
                                End Sub)
 
-            Case GerenciarServico.TipoStatusServico.SERVICO_PROCESSANDO
+            Case GerenciarServico.TipoStatusServico.Processando
                 Me.BeginInvoke(Sub()
                                    lblSTATUS.Text = m_traducao.TraduzPalavra("Processando") & "..."
                                    imgSTATUS_SERVICO.Image = My.Resources.servico_aguarde
@@ -149,7 +149,7 @@ Partial Public Class frmAGENTE
                                    btnCONFIG.Enabled = True
                                End Sub)
 
-            Case GerenciarServico.TipoStatusServico.SERVICO_DESINSTALADO
+            Case GerenciarServico.TipoStatusServico.Desinstalado
                 Me.BeginInvoke(Sub()
                                    lblSTATUS.Text = m_traducao.TraduzPalavra("Desinstalado")
                                    imgSTATUS_SERVICO.Image = My.Resources.servico_parado
@@ -274,7 +274,7 @@ Partial Public Class frmAGENTE
         ''' Only Conectado and Desconectado get their own image. Every other connection state shows
         ''' the waiting image.
         ''' </summary>
-        Public Sub StatusConexaoGateway(evento As ServicoComunicacao.EstadoConexaoSignalR) Implements IWcfServicoComunicacaoCallback.EstadoServidor
+        Public Sub StatusConexaoGateway(evento As ServicoComunicacao.EstadoConexaoSignalR) Implements IWcfServicoComunicacaoCallback.StatusConexaoGateway, IWcfServicoComunicacaoCallback.AtualizarEventoHub
             m_form.BeginInvoke(Sub()
                                    m_form.lblSTATUS_SERVIDOR.Text = m_traducao.TraduzPalavra(Estruturas.ModuloGeral.RetornarDescricaoValorEnum(evento))
 
@@ -290,7 +290,7 @@ Partial Public Class frmAGENTE
                                End Sub)
         End Sub
 
-        Public Sub StatusConexaoEquipamento(equipamentoId As Integer, conectado As Boolean) Implements IWcfServicoComunicacaoCallback.EstadoConexaoEquipamento
+        Public Sub StatusConexaoEquipamento(equipamentoId As Integer, conectado As Boolean) Implements IWcfServicoComunicacaoCallback.StatusConexaoEquipamento
 
             m_form.BeginInvoke(Sub()
                                    m_form.AtualizarStatusConexaoEquipamento(equipamentoId, conectado)
@@ -306,7 +306,7 @@ Partial Public Class frmAGENTE
 
         End Sub
 
-        Public Sub StatusConexaoHamster(conectado As Boolean, nome As String) Implements IWcfServicoComunicacaoCallback.EstadoConexaoHamster
+        Public Sub StatusConexaoHamster(conectado As Boolean, nome As String) Implements IWcfServicoComunicacaoCallback.StatusConexaoHamster
 
             m_form.BeginInvoke(Sub()
                                    m_form.AtualizarStatusConexaoHamster(conectado, nome)
@@ -400,7 +400,7 @@ Partial Public Class frmAGENTE
     ''' </summary>
     Private Async Sub BloquearAgente()
         Await PararServicoAsync()
-        EstadoServico(GerenciarServico.TipoStatusServico.SERVICO_PARADO)
+        EstadoServico(GerenciarServico.TipoStatusServico.Parado)
         ' Queued so the disable runs on the UI thread after the stopped state update.
         Me.BeginInvoke(Sub() HabilitarBotoes(False))
     End Sub

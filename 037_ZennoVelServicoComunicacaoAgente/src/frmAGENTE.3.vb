@@ -10,19 +10,19 @@ Partial Public Class frmAGENTE
     ''' These service calls run off the UI thread so the form stays responsive.
     ''' </summary>
     Private Async Function InstalarServicoAsync() As Task(Of GerenciarServicoRetorno)
-        Return Await Task.Run(Function() InstalarServico(SERVICO_NOME))
+        Return Await Task.Run(Function() InstallService())
     End Function
 
     Private Async Function DesinstalarServicoAsync() As Task(Of GerenciarServicoRetorno)
-        Return Await Task.Run(Function() DesinstalarServico(SERVICO_NOME))
+        Return Await Task.Run(Function() UninstallService())
     End Function
 
     Private Async Function IniciarServicoAsync() As Task(Of GerenciarServicoRetorno)
-        Return Await Task.Run(Function() IniciarServico(SERVICO_NOME))
+        Return Await Task.Run(Function() StartService())
     End Function
 
     Private Async Function PararServicoAsync() As Task(Of GerenciarServicoRetorno)
-        Return Await Task.Run(Function() PararServico(SERVICO_NOME))
+        Return Await Task.Run(Function() StopService())
     End Function
 
     Private Async Sub AdicionarEquipamentoLista()
@@ -34,9 +34,9 @@ Partial Public Class frmAGENTE
             SalvarEquipamentosSelecionados()
 
             If dgvEQUIPAMENTOS_SELECIONADOS.Rows.Count = 1 And m_usuario IsNot Nothing And btnINICIAR.Enabled Then
-                ' Queued rather than called, so INICIAR runs only after this method reaches its
+                ' Queued rather than called, so ShowStartButtonTip runs only after this method reaches its
                 ' first await, once the processing panel is up.
-                BeginInvoke(Sub() INICIAR())
+                BeginInvoke(Sub() ShowStartButtonTip())
             End If
 
             pnlEQUIPAMENTOS.Visible = False

@@ -85,7 +85,7 @@ Partial Public Class frmAGENTE
     Private m_mensagemIniciar As String
     Private m_deveBloquearAgente As Boolean
     Private m_desconsiderarEventoChangeComboBancos As Boolean
-    Private m_ultimoEstadoServico As ServicoComunicacaoDll.GerenciarServico.TipoStatusServico = ServicoComunicacaoDll.GerenciarServico.TipoStatusServico.Desconhecido
+    Private m_ultimoEstadoServico As ServicoComunicacaoDll.GerenciarServico.TipoStatusServico = CType(-1, ServicoComunicacaoDll.GerenciarServico.TipoStatusServico)
 
     Public Sub New()
         InitializeComponent()

@@ -3,6 +3,7 @@ Imports Galnelia.ControlsNet
 Imports ZennoVel.Estruturas
 Imports ZennoVel.ServicoComunicacaoDll
 Imports System.Windows.Forms
+Imports ModuloGeral = ZennoVel.ServicoComunicacaoDll.ModuloGeral
 
 Partial Public Class frmAGENTE
     Inherits Form
@@ -312,7 +313,7 @@ Partial Public Class frmAGENTE
     End Function
 
     Private Sub SalvarDadosAgente()
-        Dim bancoSelect As New Usuario()
+        Dim bancoSelect As New Usuario() With {.Nome = txtUSUARIO.Text, .Email = txtEMAIL.Text, .Senha = txtSENHA.Text, .HamsterSelecionado = CByte(Invoke(New ResultCallback(Of Object)(Function() cboLEITOR_BIOMETRICO.SelectedValue)))}
         Invoke(CType(Sub() bancoSelect.BancoIdentificadorSelecionado = cboBANCOS.SelectedValue, MethodInvoker))
 
         m_servicoAgente.SalvarUsuario(bancoSelect)

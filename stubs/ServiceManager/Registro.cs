@@ -56,11 +56,22 @@ namespace ServiceManager
             catch (IOException) { return null; }
         }
 
-        /// <summary>Win32_Service.State: Running while the host process lives, else Stopped.</summary>
+        /// <summary>
+        /// Win32_Service.State: Stopped without a host process; Start Pending until the service's OnStart has returned, as
+        /// the SCM does; then Running. mono-service sets up its control signals (TERM, USR1, USR2) right after OnStart.
+        /// </summary>
         public static string Estado(string nome)
         {
             LerExistente(nome);
-            return Processo(nome) != null ? "Running" : "Stopped";
+            var pid = Processo(nome);
+            if (pid == null) return "Stopped";
+            const ulong controle = (1UL << 14) | (1UL << 9) | (1UL << 11);   // bit n-1 of SigCgt for signals 15, 10, 12
+            try
+            {
+                var sigCgt = File.ReadLines($"/proc/{pid}/status").First(l => l.StartsWith("SigCgt:")).Substring(7).Trim();
+                return (Convert.ToUInt64(sigCgt, 16) & controle) == controle ? "Running" : "Start Pending";
+            }
+            catch (IOException) { return "Stopped"; }   // the host ended meanwhile
         }
 
         public static void Iniciar(string nome)

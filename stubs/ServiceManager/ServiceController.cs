@@ -11,7 +11,14 @@ namespace System.ServiceProcess
     {
         public string ServiceName { get; set; }
 
-        public ServiceControllerStatus Status => Registro.Estado(ServiceName) == "Running" ? ServiceControllerStatus.Running : ServiceControllerStatus.Stopped;
+        public ServiceControllerStatus Status
+        {
+            get
+            {
+                var estado = Registro.Estado(ServiceName);
+                return estado == "Running" ? ServiceControllerStatus.Running : estado == "Start Pending" ? ServiceControllerStatus.StartPending : ServiceControllerStatus.Stopped;
+            }
+        }
 
         public void Start() => Registro.Iniciar(ServiceName);
 

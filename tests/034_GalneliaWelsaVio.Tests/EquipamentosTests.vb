@@ -117,7 +117,7 @@ Public Class EquipamentosTests
 
     <Fact>
     Public Sub LocalizarEquipamentoRede_AchaORelogioNaFaixaDaRede()
-        Dim localizar As New LocalizarEquipamentoRede With {.Ip = "127.0.0.1", .Mascara = "255.255.255.252", .Porta = Porta}
+        Dim localizar As New LocalizarEquipamentoRede With {.Ip = "127.0.0.1", .Mascara = "255.255.255.252", .Porta = Porta, .TempoLimite = 5}
 
         Assert.True(localizar.BuscarEquipamentosNaRede().Wait(30000))
 
