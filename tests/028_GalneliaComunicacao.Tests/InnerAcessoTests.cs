@@ -118,7 +118,7 @@ namespace Galnelia.Comunicacao.Tests
             var equipamento = Equipamento();
 
             var recebendo = Task.Run(() => equipamento.ReceberRegistros(m_dados, TipoTarefa.ReceberRegistros));
-            for (var inicio = DateTime.Now; Linhas("bilhete").Length > 0 && DateTime.Now - inicio < TimeSpan.FromSeconds(10);) Thread.Sleep(100);
+            for (var inicio = DateTime.Now; equipamento.BuscarListaRegistros().Count < 2 && DateTime.Now - inicio < TimeSpan.FromSeconds(10);) Thread.Sleep(100);
             equipamento.Cancelar();
 
             var erro = Assert.Throws<AggregateException>(() => recebendo.Wait(TimeSpan.FromSeconds(10)));

@@ -167,6 +167,8 @@ Public Class AgenteTests
 
             t.Clicar("btnINICIAR")
             Servidores.Esperar(Function() t.Texto("lblSTATUS") = "Em execução", 60, "running")
+            ' Stopped only once the monitor has joined: under Mono a call cut off by the service's end waits out its timeout.
+            Servidores.Esperar(Function() t.Texto("lblSTATUS_SERVIDOR") = "Conectado", 60, "monitor joined")
 
             t.Clicar("btnPARAR")
             Servidores.Esperar(Function() t.Texto("lblSTATUS") = "Parado", 60, "stopped")
