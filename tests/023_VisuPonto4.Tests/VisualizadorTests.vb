@@ -25,11 +25,11 @@ Public Class VisualizadorTests
         Return visualizador
     End Function
 
-    ''' <summary>Releases the identifier at equipment 1 and waits until the access is shown (with its employee, when given).</summary>
+    ''' <summary>Releases the identifier at equipment 1 and waits until the access is shown: with its employee, when given; otherwise its refusal ("Liberado" shows before the department filter replaces it).</summary>
     Private Shared Sub Liberar(visualizador As VisualizadorDeAcessos, identificador As String, Optional comFuncionario As Boolean = False)
         visualizador.MensagemAcesso = "" : visualizador.Departamento = ""
         visualizador.SolicitarAcesso(identificador)
-        Assert.True(Ambiente.Esperar(Function() If(comFuncionario, visualizador.Departamento, visualizador.MensagemAcesso) <> ""))
+        Assert.True(Ambiente.Esperar(Function() If(comFuncionario, visualizador.Departamento <> "", visualizador.MensagemAcesso <> "" AndAlso visualizador.MensagemAcesso <> "Liberado")))
     End Sub
 
     <Fact>
