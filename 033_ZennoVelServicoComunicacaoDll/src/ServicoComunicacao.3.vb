@@ -297,8 +297,8 @@ Partial Public Class ServicoComunicacao
         ' Removing the header and trailer can leave the list empty. The NSR then stays 0, and
         ' every memory record with an NSR above 0 is kept.
         If registrosTexto.Count > 0 Then
-            If formato = DadosConfiguracoesExportacaoArquivo.TipoFormato.AFD Then
-                ' AFD lines hold the NSR in 12 characters at offset 264. The other format holds it
+            If formato = DadosConfiguracoesExportacaoArquivo.TipoFormato.Gateway Then
+                ' Gateway layout lines hold the NSR in 12 characters at offset 264. AFD lines hold it
                 ' in the first 9 characters.
                 nsrUltimoRegistro = CType(registrosTexto.Last().Substring(264, 12), Integer)
             Else
@@ -346,7 +346,7 @@ Partial Public Class ServicoComunicacao
     Private Function ConverterParaDadosRegistroOffline(registro As String, dadosEquipamento As DadosEquipamento, formato As DadosConfiguracoesExportacaoArquivo.TipoFormato, equipamentoUsaCpf As Boolean) As DadosRegistroOffline
         Dim retorno As DadosRegistroOffline
 
-        If formato = DadosConfiguracoesExportacaoArquivo.TipoFormato.AFD Then
+        If formato = DadosConfiguracoesExportacaoArquivo.TipoFormato.Gateway Then
             Dim equipamentoModelo As New EquipamentoModelo()
 
             Dim equipRep = equipamentoModelo.EhEquipamentoREP(dadosEquipamento.Tipo)
@@ -357,8 +357,8 @@ Partial Public Class ServicoComunicacao
 
             ' REP devices fill PIS and leave Matricula as Nothing, while other devices do the
             ' opposite. CPF is read only when the device uses CPF. Type and direction are parsed
-            ' from text as enum member names, and accents are stripped from the direction so it
-            ' can match names written without them.
+            ' from text as enum member names, and accents are stripped from both so they can
+            ' match names written without them.
             retorno = New DadosRegistroOffline() With {
                 .Nsr = CType(registro.Substring(264, 12), Integer),
                 .DataHora = dataHora,
@@ -366,7 +366,7 @@ Partial Public Class ServicoComunicacao
                 .Matricula = If(equipRep, Nothing, Comunicacao.ModuloGeral.TirarZerosEsquerda(registro.Substring(220, 20))),
                 .PIS = If(equipRep, Comunicacao.ModuloGeral.TirarZerosEsquerda(registro.Substring(242, 20)), Nothing),
                 .CPF = If(equipamentoUsaCpf, registro.Substring(276, 11), Nothing),
-                .Tipo = [Enum].Parse(GetType(DadosRegistroOffline.TipoAcesso), registro.Substring(179, 29)),
+                .Tipo = [Enum].Parse(GetType(DadosRegistroOffline.TipoAcesso), Comunicacao.ModuloGeral.TirarAcentos(registro.Substring(179, 29))),
                 .Sentido = [Enum].Parse(GetType(DadosRegistroOffline.TipoSentido), Comunicacao.ModuloGeral.TirarAcentos(registro.Substring(210, 8)))
             }
         Else

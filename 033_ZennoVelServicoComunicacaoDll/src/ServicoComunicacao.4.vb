@@ -237,7 +237,7 @@ Partial Class ServicoComunicacao
                 Return
             End If
 
-            listaRegistros = equipamento.BuscarListaRegistros()
+            listaRegistros = equipamento.BuscarListaRegistros().ToList()
             exportacao = RequisitarDadosConfiguracoesExportacaoArquivo(equipamentoId)
 
             ' Only records of the PontoMais event type are exported or forwarded. Other record

@@ -83,7 +83,7 @@ namespace ExportadorPontoWeb.Tests
             var execucao = Exportar();
 
             Assert.Empty(execucao.Erros);
-            Assert.Contains("Processo concluído com êxito", _s.Mensagens);
+            Assert.Contains("Processo concluído", _s.Log);
             // Company 1 is the program's own entry; a dismissed employee stays out by default.
             Assert.Equal(new[] { "Matriz Ltda", "Filial Ltda" }, Nomes("Empresas"));
             Assert.Equal(new[] { "Ana Souza", "Bruno Lima" }, Nomes("Funcionarios").OrderBy(x => x));
@@ -171,7 +171,7 @@ namespace ExportadorPontoWeb.Tests
             Assert.Empty(_s.Colecao("FonteDados"));
             Assert.Empty(_s.Colecao("Batidas"));
             Assert.Single(execucao.Ignorados);
-            Assert.Contains("Exportação cancelada pelo usuário", _s.Mensagens);
+            Assert.Contains("Cancelado pelo usuário", _s.Log);
         }
 
         [Fact]
@@ -212,7 +212,7 @@ namespace ExportadorPontoWeb.Tests
             Assert.Single(execucao.Erros);
             Assert.Contains("Linha: 3", execucao.Erros[0]);
             Assert.Equal(200, _s.Colecao("Batidas").Count);
-            Assert.Contains("Processo concluído com êxito", _s.Mensagens);
+            Assert.Contains("Processo concluído", _s.Log);
         }
 
         [Fact]

@@ -26,7 +26,6 @@ namespace ExportadorPontoWeb.Tests
         public const string Usuario = "ana@teste.local", Senha = "senha1", Banco = "BANCO1";
         public readonly string Raiz, Pasta;
         public readonly int PortaSql;
-        public readonly List<string> Mensagens = new List<string>();
         private readonly List<Process> _processos = new List<Process>();
         private readonly Thread _fechador;
         private volatile bool _parar;
@@ -79,7 +78,6 @@ namespace ExportadorPontoWeb.Tests
 
         private void FecharMensagens()
         {
-            var campo = typeof(MessageBox).GetNestedType("MessageBoxForm", BindingFlags.NonPublic)?.GetField("msgbox_text", BindingFlags.NonPublic | BindingFlags.Instance);
             var vistas = new HashSet<Form>();
             while (!_parar)
             {
@@ -89,7 +87,6 @@ namespace ExportadorPontoWeb.Tests
                     foreach (var f in Application.OpenForms.Cast<Form>().ToList())
                     {
                         if (!f.IsHandleCreated || !vistas.Add(f)) continue;
-                        lock (Mensagens) Mensagens.Add(campo?.GetValue(f) as string ?? f.Text);
                         f.BeginInvoke((Action)f.Close);
                     }
                 }
@@ -114,11 +111,15 @@ namespace ExportadorPontoWeb.Tests
             File.WriteAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "bc_config.ini"),
                 $"TIPO_BANCO: SQL SERVER\nSERVIDOR: 127.0.0.1,{PortaSql}\nNOME_BANCOS: {nome}\nCONEXAO: User ID=sa;Password=x\n");
             foreach (var f in Directory.GetFiles(Path.Combine(Pasta, "pw"), "*.json")) File.Delete(f);
-            lock (Mensagens) Mensagens.Clear();
+            File.Delete(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Log-Exportacao.txt"));
             NomeBanco = nome;
         }
 
         public string NomeBanco { get; private set; }
+
+        /// <summary>The program's export log since the test database was made. (Under Mono a message box shown on a reused
+        /// pool thread may close before it can be seen, so what the user is told is read from the log written with it.)</summary>
+        public string Log => File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Log-Exportacao.txt"));
 
         /// <summary>Runs a statement on the current test database.</summary>
         public void Executar(string sql)

@@ -144,19 +144,20 @@ Public NotInheritable Class Programa
         End Using
     End Sub
 
-    ''' <summary>Lays a finger on the reader (untouched: percent of the image the finger missed) until the reader takes it.</summary>
-    Public Sub Dedo(nome As String, Optional naoTocado As Integer = 0)
+    ''' <summary>Lays a finger on the reader (untouched: percent of the image the finger missed) until the reader takes it, and lifts it for pausa ms.</summary>
+    Public Sub Dedo(nome As String, Optional naoTocado As Integer = 0, Optional pausa As Integer = 600)
         Dim arquivo = Path.Combine(Sensor, "dedo")
         File.WriteAllText(arquivo, nome & " " & naoTocado)
         Esperar(Function() Not File.Exists(arquivo))
-        Thread.Sleep(600)
+        Thread.Sleep(pausa)
     End Sub
 
-    ''' <summary>Three readings of one finger after CADASTRAR, until the template is stored.</summary>
+    ''' <summary>Three readings of one finger after CADASTRAR, until the template is stored. The program takes one reading at a
+    ''' time (a new one overwrites the capture still being checked), so the finger stays off the reader for 2 s between them.</summary>
     Public Sub Cadastrar(servidor As Servidor, nIdentificador As String, nome As String)
         Comando("CADASTRAR " & nIdentificador)
         For i = 1 To 3
-            Dedo(nome)
+            Dedo(nome, pausa:=2000)
         Next
         Esperar(Function() CInt(servidor.Consulta("SELECT COUNT(*) FROM templates_usuario").Rows(0)(0)) = 1)
     End Sub

@@ -35,6 +35,30 @@ Public Class AgenteCallback
     End Sub
 End Class
 
+''' <summary>An agent's WCF channel to the service (net.tcp PortaInstanciaAgente) with its callbacks.</summary>
+Public NotInheritable Class CanalAgente
+    Implements IDisposable
+    Public ReadOnly Agente As New AgenteCallback()
+    Public ReadOnly Canal As IWcfServicoComunicacao
+    Private ReadOnly m_fabrica As DuplexChannelFactory(Of IWcfServicoComunicacao)
+
+    Public Sub New()
+        Dim binding As New NetTcpBinding()
+        binding.Security.Mode = SecurityMode.None
+        m_fabrica = New DuplexChannelFactory(Of IWcfServicoComunicacao)(Agente, binding, "net.tcp://localhost:18810")
+        ' Mono's DuplexChannelFactory.CreateChannel leaves a completed TransactionScope as its thread's ambient
+        ' transaction (SqlClient then refuses to open there), so the channel is made on a thread of its own.
+        Dim criado As IWcfServicoComunicacao = Nothing
+        Dim criacao As New Threading.Thread(Sub() criado = m_fabrica.CreateChannel())
+        criacao.Start() : criacao.Join()
+        Canal = criado
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        DirectCast(m_fabrica, IDisposable).Dispose()
+    End Sub
+End Class
+
 <Collection("servico")>
 Public Class WcfServicoTests
     Private ReadOnly s As Servidores
@@ -45,15 +69,8 @@ Public Class WcfServicoTests
 
     <Fact>
     Public Sub AgenteConectado_RecebeEstadosEComandaOMonitoramento()
-        Dim agente As New AgenteCallback()
-        Dim binding As New NetTcpBinding()
-        binding.Security.Mode = SecurityMode.None
-        Using fabrica As New DuplexChannelFactory(Of IWcfServicoComunicacao)(agente, binding, "net.tcp://localhost:18810")
-            ' Mono's DuplexChannelFactory.CreateChannel leaves a completed TransactionScope as its thread's ambient
-            ' transaction (SqlClient then refuses to open there), so the channel is made on a thread of its own.
-            Dim canal As IWcfServicoComunicacao = Nothing
-            Dim criacao As New Threading.Thread(Sub() canal = fabrica.CreateChannel())
-            criacao.Start() : criacao.Join()
+        Using conexao As New CanalAgente()
+            Dim agente = conexao.Agente, canal = conexao.Canal
             canal.IncluirClienteContexto()
             agente.Esperar("Gateway Conectado")
             agente.Esperar("Informacoes 1 REP Recepcao " & Servidores.IP_REP)
@@ -132,6 +149,54 @@ Public Class ComandosHubTests
         s.Invocar("ReceberStatusEquipamentos")
 
         Servidores.Esperar(Function() s.Banco()("StatusEquipamentos")?.Any(Function(x) CInt(x("EquipamentoId")) = 1 AndAlso CDate(x("DataHora")) >= antes AndAlso CBool(x("Conectado"))), 20)
+    End Sub
+
+    <Fact>
+    Public Sub ReceberDigitais_GravaNoGatewayAsDigitaisDoRelogio()
+        Dim estado = Relogio.Abrir(Servidores.IP_REP)
+        estado.Digitais("101") = {"FACE-ANA-1", "FACE-ANA-2"}
+        estado.Salvar()
+
+        Assert.Equal("", s.Comandar("ReceberDigitais", 1, New List(Of String) From {"12345678900"}))
+
+        Dim digitais = s.Banco()("Biometrias").Where(Function(b) CInt(b("pessoaid")) = 1).Select(Function(b) CStr(b("templatecodigo")) & " " & Text.Encoding.ASCII.GetString(CType(b("template"), Byte())))
+        Assert.Contains("101-1 FACE-ANA-1", digitais)
+        Assert.Contains("101-2 FACE-ANA-2", digitais)
+    End Sub
+
+    <Fact>
+    Public Sub CancelarComunicacao_InterrompeATarefaEDesbloquearLiberaOEquipamento()
+        IncluirNoRelogio("Gil Prado", "067890123455", "780")
+
+        ' The cancel reaches the listing under way: the clock stops it at its next step.
+        Assert.Contains("cancelada", s.ComandarSeguidoDe("CancelarComunicacao", "ListarPessoas", 1))
+
+        ' A cancel left on an idle clock would stop its next job; unblocking the device clears it.
+        s.Invocar("CancelarComunicacao", 1)
+        Threading.Thread.Sleep(1000)
+        s.Invocar("DesbloquearEquipamento", 1)
+        Threading.Thread.Sleep(1000)
+        Assert.Equal("", s.Comandar("ListarPessoas", 1))
+    End Sub
+
+    <Fact>
+    Public Sub CapturarDigital_LeitorDoAgenteEnviaADigitalAoGateway()
+        Dim leitor = Path.Combine(s.Pasta, "leitores", "L-0001")
+        Directory.CreateDirectory(leitor)
+        File.WriteAllText(Path.Combine(leitor, "dedo"), "polegar")
+        Using conexao As New CanalAgente()
+            conexao.Canal.IncluirClienteContexto()
+            conexao.Canal.MonitorarLeitorBiometrico(CByte(TipoBiometria.LC))
+            conexao.Agente.Esperar("Hamster True")
+            ' The agent reports its reader to the gateway, which then routes captures to it.
+            conexao.Canal.EstabelecerConexaoAgente()
+            Servidores.Esperar(Function() If(s.Banco()("StatusHamsters")?.Any(Function(x) CBool(x("Conectado"))), False), 20)
+
+            s.Invocar("CapturarDigital", TipoBiometria.LC, New Byte()() {})
+
+            Servidores.Esperar(Function() If(s.Banco()("DigitaisCapturadas")?.Any(Function(x) CInt(x("Biometria")("Tipo")) = TipoBiometria.LC AndAlso CType(x("Biometria")("Template"), Byte()).Length > 0), False), 20)
+            conexao.Canal.MonitorarLeitorBiometrico(255)
+        End Using
     End Sub
 End Class
 

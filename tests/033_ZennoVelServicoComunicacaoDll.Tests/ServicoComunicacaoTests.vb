@@ -42,6 +42,114 @@ Public Class ServicoComunicacaoTests
     End Sub
 End Class
 
+''' <summary>
+''' The punches of the Control iD REP clocks (stubs/RepCid) as ReceberRegistros takes them: posted to the gateway by NSR
+''' and written to the punch file that the device's export settings name.
+''' </summary>
+<Collection("servico")>
+Public Class RegistrosControlIdTests
+    Private ReadOnly s As Servidores
+
+    Public Sub New(servidores As Servidores)
+        s = servidores
+    End Sub
+
+    Private Shared Function RelogioComAna(equipamentoId As Integer) As RepCid.Relogio
+        Dim relogio = RepCid.Relogio.Abrir(Servidores.Ip(equipamentoId))
+        relogio.Usuarios.RemoveAll(Function(u) u.Codigo = 101)
+        relogio.Usuarios.Add(New RepCid.Relogio.Usuario With {.Pis = "12345678900", .Nome = "Ana Souza", .Codigo = 101, .Senha = "", .Digitais = New List(Of String)})
+        Return relogio
+    End Function
+
+    <Fact>
+    Public Sub ReceberRegistros_ArquivoPadraoGravadoPeloAgenteDeDestino()
+        RelogioComAna(2).Salvar()
+        RepCid.Relogio.Marcar(Servidores.Ip(2), 101)
+        Dim marcacao = RepCid.Relogio.Abrir(Servidores.Ip(2)).Registros.Last()
+
+        ' Device 2's file goes through the hub to the agent named in its settings (this one), which writes it.
+        Assert.Equal("", s.Comandar("ReceberRegistros", 2))
+
+        Dim arquivo = Path.Combine(s.Pasta, "REP Exportacao.txt")
+        Dim linha = File.ReadAllLines(arquivo).Single()
+        Dim data = DateTime.ParseExact(marcacao.Substring(10, 12), "ddMMyyyyHHmm", Globalization.CultureInfo.InvariantCulture)
+        Assert.Equal(data.ToString("dd/MM/yyyy") & "  " & data.ToString("HH:mm:ss"), linha.Substring(0, 20))
+        Assert.Equal({"REP Exportacao", "Ana Souza", "Automática", "Ambos", "", "12345678900", CInt(marcacao.Substring(0, 9)).ToString()},
+                     {linha.Substring(25, 52), linha.Substring(77, 102), linha.Substring(179, 31), linha.Substring(210, 10), linha.Substring(220, 22), linha.Substring(242, 22), linha.Substring(264, 12)}.Select(Function(c) c.Trim()))
+
+        ' The next file keeps the line already there, read back as it was written, and adds the new punch (AdicionarAoArquivoExistente).
+        RepCid.Relogio.Marcar(Servidores.Ip(2), 101)
+        Assert.Equal("", s.Comandar("ReceberRegistros", 2))
+        Dim linhas = File.ReadAllLines(arquivo)
+        Assert.Equal(2, linhas.Length)
+        Assert.Equal(linha, linhas(0))
+        Assert.Equal((CInt(marcacao.Substring(0, 9)) + 1).ToString(), linhas(1).Substring(264, 12).Trim())
+        ' Each receive's end is reported once, by the agent that wrote the file.
+        Assert.Equal(2, s.Banco()("LogComunicacao").Count(Function(l) CStr(l("Evento")) = "InformarTerminoComunicacao" AndAlso l("EquipamentoId").ToString() = "2"))
+    End Sub
+
+    <Fact>
+    Public Sub ReceberRegistros_MaisDeMilMarcacoesVaoEmLotesPorNsrEAoAfd()
+        Dim relogio = RelogioComAna(3)
+        For i = 1 To 1200
+            relogio.Registrar("3", "012345678900")
+        Next
+        relogio.Salvar()
+
+        Assert.Equal("", s.Comandar("ReceberRegistros", 3))
+
+        Assert.Equal(Enumerable.Range(1, 1200).Select(Function(n) CLng(n)), s.Banco()("Registros").Where(Function(r) CInt(r("equipamentoid")) = 3).Select(Function(r) CLng(r("nsr"))))
+        Dim afd = Path.Combine(s.Pasta, "afd-REP Lotes.txt")
+        Assert.Equal(1202, File.ReadAllLines(afd).Length)
+
+        ' A later punch is added after the records the file already holds (AdicionarAoArquivoExistente).
+        RepCid.Relogio.Marcar(Servidores.Ip(3), 101)
+        Assert.Equal("", s.Comandar("ReceberRegistros", 3))
+
+        Dim linhas = File.ReadAllLines(afd)
+        Assert.Equal(1203, linhas.Length)
+        Assert.Equal("000001200", linhas(1200).Substring(0, 9))
+        Assert.Equal("0000012013", linhas(1201).Substring(0, 10))
+        Assert.StartsWith("999999999000000000000001201", linhas(1202))
+    End Sub
+End Class
+
+''' <summary>
+''' What the service does on its own, on passes about 60 s apart, to a device whose last communication is a minute old:
+''' the automatic send queued for device 4 and the daily schedule of device 5 (both seeded). The intervals are fixed in
+''' the code, so these wait for the service's second pass.
+''' </summary>
+<Collection("servico")>
+Public Class TemporizadoresTests
+    Private ReadOnly s As Servidores
+
+    Public Sub New(servidores As Servidores)
+        s = servidores
+    End Sub
+
+    <Fact>
+    Public Sub EnvioAutomatico_LevaAPessoaDaFilaAoRelogio()
+        Servidores.Esperar(Function() Not s.Banco()("EnviosAutomaticos").Any(), 180)
+
+        Assert.Contains(RepCid.Relogio.Abrir(Servidores.Ip(4)).Usuarios, Function(u) u.Pis = "12345678900" AndAlso u.Codigo = 101)
+        Assert.Contains(s.Banco()("PessoasEnvio"), Function(x) CInt(x("equipamentoid")) = 4 AndAlso CInt(x("pessoaid")) = 1)
+    End Sub
+
+    <Fact>
+    Public Sub Agendamento_ExecutaAsTarefasComoOsComandosDoHub()
+        Dim tarefas = {TipoTarefa.EnvioAgendadoDataHora, TipoTarefa.EnvioAgendadoPessoas, TipoTarefa.RecebimentoAgendadoRegistros, TipoTarefa.RecebimentoAgendadoPessoas}
+        Servidores.Esperar(Function()
+                               Dim banco = s.Banco()
+                               Return banco("Agendamentos")(0)("Equipamentos")(0)("UltimaExecucao") IsNot Nothing AndAlso
+                                   tarefas.All(Function(t) banco("LogComunicacao").Any(Function(l) CStr(l("Evento")) = "InformarTerminoComunicacao" AndAlso l("EquipamentoId").ToString() = "5" AndAlso l("Tarefa").ToString() = CInt(t).ToString()))
+                           End Function, 180)
+
+        Assert.InRange(RepCid.Relogio.Abrir(Servidores.Ip(5)).DiferencaSegundos, -120, 120)
+        Assert.Contains(s.Banco()("Registros"), Function(r) CInt(r("equipamentoid")) = 5 AndAlso CStr(r("pis")) = Servidores.PIS_AGENDADO)
+        Assert.Contains(s.Banco()("Pessoas"), Function(p) p.ToString().Contains(Servidores.PIS_AGENDADO))
+    End Sub
+End Class
+
 ''' <summary>The AFD that the punch export writes (Portaria 1510 layout): header, one type-3 line per record, trailer.</summary>
 Public Class ServicoAFDTests
     <Fact>

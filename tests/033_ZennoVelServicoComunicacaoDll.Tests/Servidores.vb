@@ -5,9 +5,11 @@ Imports Newtonsoft.Json.Linq
 ''' <summary>
 ''' The communication service in its host (out/app/GatewayServicoComunicacao.exe, copied beside the tests so that it reads
 ''' GatewayServicoComunicacao.exe.config here) under mono-service, with what it talks to: the SQL Server
-''' stand-in (the local store, port 11434), the gateway stand-in (port 18093, seeded here with an Inner REP at 127.0.0.41)
-''' and the Inner REP clock stand-in (state in a folder of this run). Ports are those of app.config and
-''' GatewayServicoComunicacao.exe.config beside the tests.
+''' stand-in (the local store, port 11434), the gateway stand-in (port 18093, seeded here with an Inner REP, device 1, and
+''' four Control iD REP iDX, devices 2 to 5; device N at 127.0.0.4N), the clock stand-ins (Inner REP, RepCid) and the LC
+''' finger reader stand-in, their state in a folder of this run. Ports are those of app.config and
+''' GatewayServicoComunicacao.exe.config beside the tests. Device 2 sends its punch file to an agent (this one), device 3
+''' keeps an AFD of its punches, device 4 has an automatic send queued and device 5 a daily schedule.
 ''' </summary>
 Public NotInheritable Class Servidores
     Implements IDisposable
@@ -25,7 +27,16 @@ Public NotInheritable Class Servidores
         Loop
         Directory.CreateDirectory(Pasta)
         Environment.SetEnvironmentVariable("SDK_INNER_REP_DIR", Path.Combine(Pasta, "relogios"))
+        Environment.SetEnvironmentVariable("REPCID_DIR", Path.Combine(Pasta, "repcid"))
+        Environment.SetEnvironmentVariable("LCBIO_DIR", Path.Combine(Pasta, "leitores"))
         Try
+
+        ' What device 5's schedule finds on its clock: a person, a punch, and a clock an hour late.
+        Dim relogio5 = RepCid.Relogio.Abrir(Ip(5))
+        relogio5.DiferencaSegundos = -3600
+        relogio5.Usuarios.Add(New RepCid.Relogio.Usuario With {.Pis = PIS_AGENDADO, .Nome = "Gil Prado", .Codigo = 505, .Senha = "", .Digitais = New List(Of String)})
+        relogio5.Registrar("3", PIS_AGENDADO.PadLeft(12, "0"c))
+        relogio5.Salvar()
 
         Iniciar(Path.Combine(raiz, "out", "stubs", "SqlServer", "SqlServer.exe"), "listening",
                 "--port", "11434", "--data", Path.Combine(Pasta, "sql"), "--schema", Path.Combine(raiz, "schema"))
@@ -37,7 +48,7 @@ Public NotInheritable Class Servidores
         ZennoVel.ServicoComunicacaoDll.ModuloGeral.CriarObjetoTraducao()
         Dim agente As New ServicoAgente()
         agente.SalvarUsuario(New Usuario With {.Nome = "Usuario Demonstracao", .Email = "demo@gateway.local", .Senha = "demo123", .BancoIdentificadorSelecionado = "DEMO", .HamsterSelecionado = 255})
-        agente.SalvarListaEquipamentos(New List(Of Integer) From {1})
+        agente.SalvarListaEquipamentos(New List(Of Integer) From {1, 2, 3, 4, 5})
 
         Dim pastaTestes = AppDomain.CurrentDomain.BaseDirectory
         File.Copy(Path.Combine(raiz, "out", "app", "GatewayServicoComunicacao.exe"), Path.Combine(pastaTestes, "GatewayServicoComunicacao.exe"), True)
@@ -52,23 +63,44 @@ Public NotInheritable Class Servidores
         End Try
     End Sub
 
-    Private Shared Function Semente() As JObject
+    Public Const PIS_AGENDADO As String = "55566677788"
+
+    ''' <summary>The address of device N (1 to 5).</summary>
+    Public Shared Function Ip(equipamentoId As Integer) As String
+        Return "127.0.0.4" & equipamentoId
+    End Function
+
+    Private Function Semente() As JObject
         Dim conversor As New InnerRepConfiguracao()
         Dim configuracao = conversor.BuscarConfiguracaoPadrao(EquipamentoModelo.TipoEquipamento.TopdataInnerRep)
         configuracao.NumeroSerial = "00000000000000041"
         configuracao.DesativarICMP = True
+        Dim cid As New ControliDRepConfiguracao()
+        Dim configuracaoCid = cid.ConverterConfiguracao(cid.ConverterConfiguracao("", EquipamentoModelo.TipoEquipamento.ControlIdRepIdx))
+        Dim ana = New With {.Id = 1, .Nome = "Ana Souza", .Pis = "12345678900", .Cpf = "", .NumeroIdentificador = "101", .Senha = 1234, .Estado = 1, .Biometrias = New Object() {}}
+        Dim controlId = Function(id As Integer, descricao As String) New With {.Id = id, .Descricao = descricao, .Ip = Ip(id), .Tipo = 5, .TipoDeComunicacao = 1, .Configuracao = configuracaoCid, .RecebeuConfiguracao = True}
         Return JObject.FromObject(New With {
             .Versao = New With {.VersaoAtual = "1.0.0", .VersaoNaoPermitida = "0.0.1"},
             .Usuarios = {New With {.Nome = "Usuario Demonstracao", .Email = "demo@gateway.local", .Senha = "demo123", .Bancos = {"DEMO"}}},
             .Bancos = {New With {
                 .Identificador = "DEMO", .Nome = "Empresa Demonstracao", .Validade = "2099-12-31",
-                .Equipamentos = {New With {.Id = 1, .Descricao = "REP Recepcao", .Ip = IP_REP, .Tipo = 9, .TipoDeComunicacao = 1,
-                                           .Configuracao = conversor.ConverterConfiguracao(configuracao), .RecebeuConfiguracao = True}},
-                .Empregadores = {New With {.EquipamentoId = 1, .RazaoSocial = "Empresa Demonstracao Ltda", .Local = "Matriz", .TipoDeDocumento = 0, .Documento = "11222333000181", .Cei = ""}},
-                .Pessoas = {New With {.Id = 1, .Nome = "Ana Souza", .Pis = "12345678900", .Cpf = "", .NumeroIdentificador = "101", .Senha = 1234, .Estado = 1, .Biometrias = New Object() {}},
-                            New With {.Id = 2, .Nome = "Bruno Lima", .Pis = "12345678901", .Cpf = "", .NumeroIdentificador = "102", .Senha = 1234, .Estado = 1, .Biometrias = New Object() {}}},
-                .Horarios = New Object() {}, .Niveis = New Object() {}, .Agendamentos = New Object() {},
-                .ConfiguracoesExportacaoArquivo = New Object() {}, .Registros = New Object() {}}}})
+                .Equipamentos = New Object() {New With {.Id = 1, .Descricao = "REP Recepcao", .Ip = IP_REP, .Tipo = 9, .TipoDeComunicacao = 1,
+                                           .Configuracao = conversor.ConverterConfiguracao(configuracao), .RecebeuConfiguracao = True},
+                                  controlId(2, "REP Exportacao"), controlId(3, "REP Lotes"), controlId(4, "REP Envio"), controlId(5, "REP Agendado")},
+                .Empregadores = {New With {.EquipamentoId = 1, .RazaoSocial = "Empresa Demonstracao Ltda", .Local = "Matriz", .TipoDeDocumento = 0, .Documento = "11222333000181", .Cei = ""},
+                                 New With {.EquipamentoId = 3, .RazaoSocial = "Empresa Demonstracao Ltda", .Local = "Matriz", .TipoDeDocumento = 0, .Documento = "11222333000181", .Cei = ""}},
+                .Pessoas = {ana, New With {.Id = 2, .Nome = "Bruno Lima", .Pis = "12345678901", .Cpf = "", .NumeroIdentificador = "102", .Senha = 1234, .Estado = 1, .Biometrias = New Object() {}}},
+                .Horarios = New Object() {}, .Niveis = New Object() {},
+                .Agendamentos = {New With {.Id = 1, .Descricao = "Diario", .Frequencia = 0, .DataInicio = Date.Today.ToString("yyyy-MM-dd"), .HoraAgendamento = "00:00",
+                                           .RepetirMinutos = 0, .EnviarDataHora = True, .EnviarListaPessoas = True, .NaoEnviarBloqueados = False,
+                                           .SomenteVerificarBiometriaDesmarcado = False, .ReceberRegistros = True, .ReceberPessoas = True, .Equipamentos = {New With {.Id = 5}}}},
+                .EnviosAutomaticos = {New With {.Id = 1, .EquipamentoId = 4, .Tipo = 0, .Excluido = False, .Pessoa = ana}},
+                .ConfiguracoesExportacaoArquivo = New Object() {
+                    New With {.EquipamentoId = 2, .Caminho = Path.Combine(Pasta, "{nomeEquipamento}.txt"), .Formato = 0, .IncluirRodape = False,
+                              .NomeOutroComputador = Environment.MachineName, .AdicionarAoArquivoExistente = True},
+                    New With {.EquipamentoId = 3, .Caminho = Path.Combine(Pasta, "afd-{nomeEquipamento}.txt"), .Formato = 1, .IncluirRodape = True,
+                              .NomeOutroComputador = "", .AdicionarAoArquivoExistente = True}},
+                .Registros = New Object() {}}}})
     End Function
 
     Private Sub Iniciar(exe As String, pronto As String, ParamArray args() As String)
@@ -105,6 +137,11 @@ Public NotInheritable Class Servidores
 
     ''' <summary>A viewer on the gateway's hub (TipoCliente 1): it sends a device command and gets the agent's ComunicacaoConcluida message.</summary>
     Public Function Comandar(metodo As String, ParamArray args() As Object) As String
+        Return ComandarSeguidoDe(Nothing, metodo, args)
+    End Function
+
+    ''' <summary>Comandar, with a second command for the same device sent right after the first (Nothing: none).</summary>
+    Public Function ComandarSeguidoDe(seguinte As String, metodo As String, ParamArray args() As Object) As String
         Dim requisicao As New RequisicaoHttp()
         Dim token = requisicao.RequisitarTokenAutenticacao(New Usuario With {.Email = "demo@gateway.local", .Senha = "demo123"}, True)
         Assert.False(token.Erro, token.MensagemErro)
@@ -114,6 +151,7 @@ Public NotInheritable Class Servidores
             proxy.On(Of String)("ComunicacaoConcluida", Sub(m) concluidas.Add(If(m, "")))
             conexao.Start().Wait()
             proxy.Invoke(metodo, args).Wait()
+            If seguinte IsNot Nothing Then proxy.Invoke(seguinte, args(0)).Wait()
             Dim mensagem As String = Nothing
             Assert.True(concluidas.TryTake(mensagem, TimeSpan.FromSeconds(90)), metodo & ": no ComunicacaoConcluida")
             Return mensagem

@@ -1,4 +1,4 @@
-// Stand-in for the agent of the communication service (033, not built yet): a SignalR client with TipoCliente=2 on the gateway stand-in that answers the hub commands as 033's ServicoComunicacao does, its device kept in memory.
+// Stand-in for the agent of the communication service (033; AgenteReal.cs runs the real one): a SignalR client with TipoCliente=2 on the gateway stand-in that answers the hub commands as 033's ServicoComunicacao does, its device kept in memory.
 using System;
 using System.Collections.Generic;
 using System.Linq;

@@ -97,7 +97,7 @@ namespace ZennoVel.View.Tests
             }
         }
 
-        static string LinhaFunSai(string id, string nome, string pis, char situacao = 'A') =>
+        internal static string LinhaFunSai(string id, string nome, string pis, char situacao = 'A') =>
             id.PadLeft(20, '0') + "    " + nome.PadRight(50) + pis.PadRight(20) + "N" + situacao + "000000";
 
         // ---- in-process forms, on one UI thread; message boxes and dialogs are answered by Respondedor.
