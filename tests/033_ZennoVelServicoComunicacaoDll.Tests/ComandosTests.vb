@@ -1,6 +1,7 @@
 Imports System.Collections.Concurrent
 Imports System.ServiceModel
 Imports Sdk_Inner_Rep
+Imports RelogioWatchComm = org.cesar.dmplight.watchComm.simulador.Relogio
 
 ''' <summary>The agent's WCF channel to the service (net.tcp PortaInstanciaAgente) and the callbacks it receives.</summary>
 <CallbackBehavior(ConcurrencyMode:=ConcurrencyMode.Multiple, UseSynchronizationContext:=False)>
@@ -231,5 +232,82 @@ Public Class RegrasTests
         Assert.False(requisicao.RequisitarTokenAutenticacaoPorRefreshToken().Erro)
         Assert.NotEqual(primeiro, requisicao.Token)
         temporizador.Enabled = False
+    End Sub
+End Class
+
+''' <summary>The settings, employer and people commands on a Control iD REP (device 6, stubs/RepCid), which the Inner REP driver lacks
+''' (settings, employer), and the additional settings on a Dimep REP (device 7, stubs/WatchComm), which both lack.</summary>
+<Collection("servico")>
+Public Class ComandosControlIdTests
+    Private ReadOnly s As Servidores
+
+    Public Sub New(servidores As Servidores)
+        s = servidores
+    End Sub
+
+    Private Function NoGateway(colecao As String, campoId As String, campo As String) As String
+        Dim item = s.Banco()(colecao).Cast(Of Newtonsoft.Json.Linq.JObject)().Single(Function(x) CInt(x.GetValue(campoId, StringComparison.OrdinalIgnoreCase)) = 6)
+        Return CStr(item.GetValue(campo, StringComparison.OrdinalIgnoreCase))
+    End Function
+
+    <Fact>
+    Public Sub EnviarEReceberConfiguracoes_VeraoDoGatewayAoRelogioESerialDoRelogioAoGateway()
+        ' The clock holds a daylight-saving period that the device's settings on the gateway turn off.
+        Dim relogio = RepCid.Relogio.Abrir(Servidores.Ip(6))
+        relogio.HorarioVerao = {Date.Today.AddDays(30), Date.Today.AddDays(120)}
+        relogio.Salvar()
+
+        Assert.Equal("", s.Comandar("EnviarConfiguracoes", 6))
+        Assert.Null(RepCid.Relogio.Abrir(Servidores.Ip(6)).HorarioVerao)
+
+        Assert.Equal("", s.Comandar("ReceberConfiguracoes", 6))
+        Dim recebida = New ControliDRepConfiguracao().ConverterConfiguracao(NoGateway("Equipamentos", "Id", "Configuracao"), EquipamentoModelo.TipoEquipamento.ControlIdRepIdx)
+        Assert.Equal(RepCid.Relogio.Abrir(Servidores.Ip(6)).NumeroSerial, recebida.NumeroSerial)
+    End Sub
+
+    <Fact>
+    Public Sub ReceberEEnviarEmpregador_DoRelogioAoGatewayEDeVolta()
+        Dim relogio = RepCid.Relogio.Abrir(Servidores.Ip(6))
+        relogio.Empregador = New RepCid.Relogio.DadosEmpregador With {.Documento = "99888777000166", .TipoDocumento = 1, .Cei = "", .RazaoSocial = "Loja Centro Ltda", .Local = "Centro"}
+        relogio.Salvar()
+
+        Assert.Equal("", s.Comandar("ReceberEmpregador", 6))
+        Assert.Equal({"99888777000166", "Loja Centro Ltda", "Centro"}, {"Documento", "RazaoSocial", "Local"}.Select(Function(c) NoGateway("Empregadores", "EquipamentoId", c)))
+
+        ' A clock that lost its employer gets the gateway's back.
+        relogio = RepCid.Relogio.Abrir(Servidores.Ip(6))
+        relogio.Empregador = Nothing
+        relogio.Salvar()
+        Assert.Equal("", s.Comandar("EnviarEmpregador", 6))
+        Dim empregador = RepCid.Relogio.Abrir(Servidores.Ip(6)).Empregador
+        Assert.Equal({"99888777000166", "Loja Centro Ltda", "Centro"}, {empregador?.Documento, empregador?.RazaoSocial, empregador?.Local})
+    End Sub
+
+    <Fact>
+    Public Sub EnviarPessoas_ListaInteiraDoGatewayComUmPisInvalidoNaoGravaNada()
+        ' Every person of the gateway goes, Bruno too (PIS 12345678901, check digit wrong): the clock refuses the whole list.
+        Assert.Contains("Bruno Lima", s.Comandar("EnviarPessoas", 6, False, False))
+
+        Assert.DoesNotContain(RepCid.Relogio.Abrir(Servidores.Ip(6)).Usuarios, Function(u) u.Pis = "12345678901")
+    End Sub
+
+    <Fact>
+    Public Sub ConfiguracoesAdicionais_StatusDoRepAoGatewayEApagarCredenciaisNoRep()
+        Dim relogio = RelogioWatchComm.Abrir(Servidores.Ip(7))
+        relogio.Credenciais.Add(New org.cesar.dmplight.watchComm.impl.printpoint.PrintPointCredential With {.Credential = "101", .Pis = "12345678900"})
+        relogio.Salvar()
+        Dim dados = Function(operacao As Integer) New DadosConfiguracoesAdicionais With {.Operacao = operacao, .Tarefa = TipoTarefa.ReceberConfiguracoes, .Dados = New List(Of KeyValuePair(Of String, String))}
+
+        ' Operation 0 reads the clock's status (Dimep PrintPoint III, device 7) into the gateway.
+        Assert.Equal("", s.Comandar("EnviarReceberConfiguracoesAdicionais", 7, dados(0)))
+        Dim lista = s.Banco()("ConfiguracoesAdicionais").Single(Function(x) CInt(x("EquipamentoId")) = 7)("Lista").ToObject(Of List(Of KeyValuePair(Of String, String)))()
+        Assert.Contains(New KeyValuePair(Of String, String)("Nº de Série do REP", relogio.Status.SerialNumber), lista)
+        Assert.Contains(New KeyValuePair(Of String, String)("Ocupação de Credenciais", "1"), lista)
+
+        ' Operation 1 clears the clock's credentials.
+        Assert.Equal("", s.Comandar("EnviarReceberConfiguracoesAdicionais", 7, dados(1)))
+        Assert.Empty(RelogioWatchComm.Abrir(Servidores.Ip(7)).Credenciais)
+        ' A model without additional settings (Control iD REP) answers the viewer with the failure.
+        Assert.StartsWith("Houve um erro na comunicação", s.Comandar("EnviarReceberConfiguracoesAdicionais", 6, dados(0)))
     End Sub
 End Class

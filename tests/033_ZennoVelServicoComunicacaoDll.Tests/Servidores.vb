@@ -6,10 +6,11 @@ Imports Newtonsoft.Json.Linq
 ''' The communication service in its host (out/app/GatewayServicoComunicacao.exe, copied beside the tests so that it reads
 ''' GatewayServicoComunicacao.exe.config here) under mono-service, with what it talks to: the SQL Server
 ''' stand-in (the local store, port 11434), the gateway stand-in (port 18093, seeded here with an Inner REP, device 1, and
-''' four Control iD REP iDX, devices 2 to 5; device N at 127.0.0.4N), the clock stand-ins (Inner REP, RepCid) and the LC
-''' finger reader stand-in, their state in a folder of this run. Ports are those of app.config and
-''' GatewayServicoComunicacao.exe.config beside the tests. Device 2 sends its punch file to an agent (this one), device 3
-''' keeps an AFD of its punches, device 4 has an automatic send queued and device 5 a daily schedule.
+''' five Control iD REP iDX, devices 2 to 6, and a Dimep PrintPoint III, device 7; device N at 127.0.0.4N), the clock
+''' stand-ins (Inner REP, RepCid, WatchComm) and the LC finger reader stand-in, their state in a folder of this run.
+''' Ports are those of app.config and GatewayServicoComunicacao.exe.config beside the tests. Device 2 sends its punch file
+''' to an agent (this one), device 3 keeps an AFD of its punches, device 4 has an automatic send queued, device 5 a daily
+''' schedule and devices 6 and 7 nothing else.
 ''' </summary>
 Public NotInheritable Class Servidores
     Implements IDisposable
@@ -29,6 +30,7 @@ Public NotInheritable Class Servidores
         Environment.SetEnvironmentVariable("SDK_INNER_REP_DIR", Path.Combine(Pasta, "relogios"))
         Environment.SetEnvironmentVariable("REPCID_DIR", Path.Combine(Pasta, "repcid"))
         Environment.SetEnvironmentVariable("LCBIO_DIR", Path.Combine(Pasta, "leitores"))
+        Environment.SetEnvironmentVariable("WATCHCOMM_DIR", Path.Combine(Pasta, "watchcomm"))
         Try
 
         ' What device 5's schedule finds on its clock: a person, a punch, and a clock an hour late.
@@ -37,6 +39,7 @@ Public NotInheritable Class Servidores
         relogio5.Usuarios.Add(New RepCid.Relogio.Usuario With {.Pis = PIS_AGENDADO, .Nome = "Gil Prado", .Codigo = 505, .Senha = "", .Digitais = New List(Of String)})
         relogio5.Registrar("3", PIS_AGENDADO.PadLeft(12, "0"c))
         relogio5.Salvar()
+        org.cesar.dmplight.watchComm.simulador.Relogio.Instalar(Ip(7))
 
         Iniciar(Path.Combine(raiz, "out", "stubs", "SqlServer", "SqlServer.exe"), "listening",
                 "--port", "11434", "--data", Path.Combine(Pasta, "sql"), "--schema", Path.Combine(raiz, "schema"))
@@ -48,7 +51,7 @@ Public NotInheritable Class Servidores
         ZennoVel.ServicoComunicacaoDll.ModuloGeral.CriarObjetoTraducao()
         Dim agente As New ServicoAgente()
         agente.SalvarUsuario(New Usuario With {.Nome = "Usuario Demonstracao", .Email = "demo@gateway.local", .Senha = "demo123", .BancoIdentificadorSelecionado = "DEMO", .HamsterSelecionado = 255})
-        agente.SalvarListaEquipamentos(New List(Of Integer) From {1, 2, 3, 4, 5})
+        agente.SalvarListaEquipamentos(New List(Of Integer) From {1, 2, 3, 4, 5, 6, 7})
 
         Dim pastaTestes = AppDomain.CurrentDomain.BaseDirectory
         File.Copy(Path.Combine(raiz, "out", "app", "GatewayServicoComunicacao.exe"), Path.Combine(pastaTestes, "GatewayServicoComunicacao.exe"), True)
@@ -65,7 +68,7 @@ Public NotInheritable Class Servidores
 
     Public Const PIS_AGENDADO As String = "55566677788"
 
-    ''' <summary>The address of device N (1 to 5).</summary>
+    ''' <summary>The address of device N (1 to 7).</summary>
     Public Shared Function Ip(equipamentoId As Integer) As String
         Return "127.0.0.4" & equipamentoId
     End Function
@@ -77,6 +80,9 @@ Public NotInheritable Class Servidores
         configuracao.DesativarICMP = True
         Dim cid As New ControliDRepConfiguracao()
         Dim configuracaoCid = cid.ConverterConfiguracao(cid.ConverterConfiguracao("", EquipamentoModelo.TipoEquipamento.ControlIdRepIdx))
+        Dim watchComm As New WatchCommConfiguracao()
+        Dim configuracaoWatchComm = watchComm.ConverterConfiguracao(Nothing, EquipamentoModelo.TipoEquipamento.DimepPrintPointIII)
+        configuracaoWatchComm.Cpf = "52998224725"
         Dim ana = New With {.Id = 1, .Nome = "Ana Souza", .Pis = "12345678900", .Cpf = "", .NumeroIdentificador = "101", .Senha = 1234, .Estado = 1, .Biometrias = New Object() {}}
         Dim controlId = Function(id As Integer, descricao As String) New With {.Id = id, .Descricao = descricao, .Ip = Ip(id), .Tipo = 5, .TipoDeComunicacao = 1, .Configuracao = configuracaoCid, .RecebeuConfiguracao = True}
         Return JObject.FromObject(New With {
@@ -86,7 +92,9 @@ Public NotInheritable Class Servidores
                 .Identificador = "DEMO", .Nome = "Empresa Demonstracao", .Validade = "2099-12-31",
                 .Equipamentos = New Object() {New With {.Id = 1, .Descricao = "REP Recepcao", .Ip = IP_REP, .Tipo = 9, .TipoDeComunicacao = 1,
                                            .Configuracao = conversor.ConverterConfiguracao(configuracao), .RecebeuConfiguracao = True},
-                                  controlId(2, "REP Exportacao"), controlId(3, "REP Lotes"), controlId(4, "REP Envio"), controlId(5, "REP Agendado")},
+                                  controlId(2, "REP Exportacao"), controlId(3, "REP Lotes"), controlId(4, "REP Envio"), controlId(5, "REP Agendado"), controlId(6, "REP Configuracao"),
+                                  New With {.Id = 7, .Descricao = "REP Dimep", .Ip = Ip(7), .Tipo = 19, .TipoDeComunicacao = 1,
+                                            .Configuracao = watchComm.ConverterConfiguracao(configuracaoWatchComm), .RecebeuConfiguracao = True}},
                 .Empregadores = {New With {.EquipamentoId = 1, .RazaoSocial = "Empresa Demonstracao Ltda", .Local = "Matriz", .TipoDeDocumento = 0, .Documento = "11222333000181", .Cei = ""},
                                  New With {.EquipamentoId = 3, .RazaoSocial = "Empresa Demonstracao Ltda", .Local = "Matriz", .TipoDeDocumento = 0, .Documento = "11222333000181", .Cei = ""}},
                 .Pessoas = {ana, New With {.Id = 2, .Nome = "Bruno Lima", .Pis = "12345678901", .Cpf = "", .NumeroIdentificador = "102", .Senha = 1234, .Estado = 1, .Biometrias = New Object() {}}},
