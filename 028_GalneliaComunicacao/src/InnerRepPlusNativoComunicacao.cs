@@ -14,109 +14,42 @@ namespace Galnelia.Comunicacao
     /// settings of InnerRepPlusNativoConfiguracao; employer, employees and settings go to the SDK as DadosRB1 structures.
     /// On the 671 model the employee's document is the CPF.
     /// </summary>
-    public class InnerRepPlusNativoComunicacao : IEquipamentoRep, IEquipamentoBiometrico, IEquipamentoRepP
+    public class InnerRepPlusNativoComunicacao : RepComunicacaoBase, IEquipamentoRep, IEquipamentoBiometrico, IEquipamentoRepP
     {
-        readonly List<DadosRegistroOffline> m_registrosOffline = new List<DadosRegistroOffline>();
-        DadosEquipamento m_dadosEquipamento;
-        Thread m_threadComunicacao;
-        volatile bool m_pararComunicacao, m_pausarComunicacao, m_comunicacaoParado, m_cancelar;
-
-        public event EquipamentoMensagemEventHandler Mensagem;
-        public event EquipamentoEstadoConexaoEventHandler EstadoConexao;
-        public event EquipamentoEstadoBobinaEventHandler EstadoBobina;
+        public InnerRepPlusNativoComunicacao() : base("Inner Rep Plus")
+        {
+        }
 
         #region Conexão
-
-        public void IniciarComunicacao(DadosEquipamento dadosEquipamento)
-        {
-            m_dadosEquipamento = dadosEquipamento;
-            m_pararComunicacao = false;
-            m_threadComunicacao = new Thread(MonitorarComunicacao) { IsBackground = true, Name = $"Inner Rep Plus: {dadosEquipamento.Id}" };
-            m_threadComunicacao.Start();
-        }
-
-        public void PararComunicacao()
-        {
-            m_pararComunicacao = true;
-            m_threadComunicacao?.Join(TimeSpan.FromSeconds(5));
-        }
-
-        public void PausarComunicacao()
-        {
-            m_pausarComunicacao = true;
-            var inicio = DateTime.Now;
-            while (!m_comunicacaoParado)
-            {
-                if ((DateTime.Now - inicio).TotalSeconds > 45)
-                    throw new ComunicacaoException("Não foi possível pausar a comunicação com o equipamento.");
-                Thread.Sleep(100);
-            }
-        }
-
-        public void ContinuarComunicacao()
-        {
-            m_comunicacaoParado = false;
-            m_pausarComunicacao = false;
-            m_cancelar = false;
-        }
-
-        public void Cancelar()
-        {
-            m_cancelar = true;
-        }
 
         /// <summary>
         /// While running: connected means the SDK reaches the clock (and it answers ping every 3 s when the computer opens
         /// the connection and ICMP is on); the paper status is read on connecting and every 5 minutes.
         /// </summary>
-        void MonitorarComunicacao()
+        protected override void MonitorarComunicacao()
         {
-            bool estado = false, conectado = false;
             string bobinaAnterior = null;
             DateTime ultimoPing = default(DateTime), ultimaBobina = default(DateTime);
 
-            while (!m_pararComunicacao)
+            Monitorar(conectado =>
             {
-                Thread.Sleep(100);
-                if (m_pausarComunicacao)
+                var config = Configuracao(m_dadosEquipamento);
+                if (conectado && !config.DesativarIcmp && config.ModoConexao == InnerRepPlusNativoConfiguracao.TipoModoConexao.ComputadorIniciaConexao
+                    && DateTime.Now.Subtract(ultimoPing).TotalSeconds > 3)
                 {
-                    m_comunicacaoParado = true;
-                    continue;
+                    conectado = ModuloGeral.Pingar(m_dadosEquipamento.Ip);
+                    ultimoPing = DateTime.Now;
                 }
 
-                try
+                if (!conectado || DateTime.Now.Subtract(ultimaBobina).TotalMinutes > 5)
                 {
-                    var config = Configuracao(m_dadosEquipamento);
-                    if (conectado && !config.DesativarIcmp && config.ModoConexao == InnerRepPlusNativoConfiguracao.TipoModoConexao.ComputadorIniciaConexao
-                        && DateTime.Now.Subtract(ultimoPing).TotalSeconds > 3)
-                    {
-                        conectado = ModuloGeral.Pingar(m_dadosEquipamento.Ip);
-                        ultimoPing = DateTime.Now;
-                    }
-
-                    if (!conectado || DateTime.Now.Subtract(ultimaBobina).TotalMinutes > 5)
-                    {
-                        var bobina = ReceberStatusBobina(m_dadosEquipamento);
-                        ultimaBobina = DateTime.Now;
-                        conectado = true;
-                        if (bobina != bobinaAnterior)
-                        {
-                            EstadoBobina?.Invoke(m_dadosEquipamento.Id, bobina);
-                            bobinaAnterior = bobina;
-                        }
-                    }
+                    var bobina = ReceberStatusBobina(m_dadosEquipamento);
+                    ultimaBobina = DateTime.Now;
+                    conectado = true;
+                    AvisarBobina(bobina, ref bobinaAnterior);
                 }
-                catch (Exception)
-                {
-                    conectado = false;
-                }
-
-                if (estado != conectado)
-                {
-                    EstadoConexao?.Invoke(m_dadosEquipamento.Id, conectado);
-                    estado = conectado;
-                }
-            }
+                return conectado;
+            });
         }
 
         InnerRepPlusNativoConfiguracao Configuracao(DadosEquipamento dadosEquipamento) =>
@@ -144,15 +77,6 @@ namespace Galnelia.Comunicacao
                 throw new ComunicacaoException("Não foi possível conectar com o equipamento.");
             return sdk;
         }
-
-        void VerificarCancelamento()
-        {
-            if (m_cancelar)
-                throw new ComunicacaoException("Comunicação cancelada pelo usuário.");
-        }
-
-        void Informar(DadosEquipamento dadosEquipamento, string mensagem, TipoTarefa tarefa, params object[] args) =>
-            Mensagem?.Invoke(dadosEquipamento.Id, new MensagemComunicacao(mensagem, tarefa, MensagemComunicacao.TipoMensagem.Mensagem), args);
 
         #endregion
 
@@ -229,11 +153,6 @@ namespace Galnelia.Comunicacao
             var config = Configuracao(dadosEquipamento);
             config.NumeroSerial = Conectar(dadosEquipamento, config).LeNumeroSerialDoInnerRep();
             dadosEquipamento.Configuracao = InnerRepPlusNativoConfiguracao.ConverterConfiguracao(config);
-        }
-
-        public List<KeyValuePair<string, string>> EnviarReceberConfiguracoesAdicionais(DadosEquipamento dadosEquipamento, DadosConfiguracoesAdicionais dados)
-        {
-            throw new NotSupportedException();
         }
 
         public string BuscarNumeroSerial(DadosEquipamento dadosEquipamento)
@@ -332,7 +251,7 @@ namespace Galnelia.Comunicacao
         /// Sends the people given (their PIS, or CPF on the 671 model, as key) and keeps those only on the clock; a person
         /// deleted or not included goes off the clock. Invalid documents, identifiers or passwords stop the send.
         /// </summary>
-        public void EnviarPessoasHorarios(DadosEnvioPessoas dadosEnvio)
+        public override void EnviarPessoasHorarios(DadosEnvioPessoas dadosEnvio)
         {
             var dados = dadosEnvio.dadosEquipamento;
             var config = Configuracao(dados);
@@ -399,36 +318,7 @@ namespace Galnelia.Comunicacao
                 ApagarDigitais(sdk, apagar.Select(x => x.Identificador).ToList());
         }
 
-        public List<DadosHorario> ReceberDadosHorarios()
-        {
-            return new List<DadosHorario>();
-        }
-
-        /// <summary>
-        /// The person entries go out as one people send (a person deleted, or sent under another document, takes the
-        /// earlier one off the clock); then the templates of the people sent.
-        /// </summary>
-        public void ProcessarListaEnvioAutomatico(DadosEnvioAutomaticoGeral dadosEnvio)
-        {
-            var portaria671 = EhPortaria671(dadosEnvio.dadosEquipamento);
-            var pessoas = new List<DadosPessoa>();
-            foreach (var item in dadosEnvio.listaEnvios.Where(x => x.Tipo == DadosEnvioAutomatico.TipoTarefa.Pessoa))
-            {
-                var anterior = string.IsNullOrEmpty(item.ChaveAnterior) ? null : ModuloGeral.RetornarPisChaveAnterior(item.ChaveAnterior);
-                var atual = portaria671 ? item.Pessoa?.Cpf : item.Pessoa?.Pis;
-                if (anterior != null && (item.Excluido || anterior != atual))
-                    pessoas.Add(new DadosPessoa { Pis = anterior, Cpf = anterior, Excluido = true });
-                if (!item.Excluido && item.Pessoa != null)
-                    pessoas.Add(item.Pessoa);
-            }
-
-            if (pessoas.Count > 0)
-                EnviarPessoasHorarios(new DadosEnvioPessoas { dadosEquipamento = dadosEnvio.dadosEquipamento, dadosEmpregador = dadosEnvio.dadosEmpregador, listaPessoas = pessoas, tarefa = TipoTarefa.EnvioAutomaticoDados });
-
-            var comDigitais = dadosEnvio.listaEnvios.Where(x => !x.Excluido && x.Pessoa?.Biometrias?.Count > 0).Select(x => x.Pessoa).ToList();
-            if (comDigitais.Count > 0)
-                EnviarDigitais(dadosEnvio.dadosEquipamento, comDigitais, TipoTarefa.EnvioAutomaticoBiometrias);
-        }
+        protected override string ChaveAtual(DadosEquipamento dadosEquipamento, DadosPessoa pessoa) => EhPortaria671(dadosEquipamento) ? pessoa?.Cpf : pessoa?.Pis;
 
         #endregion
 
@@ -442,7 +332,7 @@ namespace Galnelia.Comunicacao
         /// <summary>
         /// Sends up to two templates per person, of the reader type set in the configuration, replacing those the clock held.
         /// </summary>
-        public void EnviarDigitais(DadosEquipamento dadosEquipamento, List<DadosPessoa> pessoas, TipoTarefa tarefa)
+        public override void EnviarDigitais(DadosEquipamento dadosEquipamento, List<DadosPessoa> pessoas, TipoTarefa tarefa)
         {
             var config = Configuracao(dadosEquipamento);
             var envio = pessoas.Select(p => new { p.NumeroIdentificador, Templates = (p.Biometrias ?? new List<DadosPessoaBiometria>()).Where(b => b.Tipo == config.TipoBiometria).Take(2).Select(b => TemplateParaTexto(b.Template)).ToList() })
@@ -606,16 +496,6 @@ namespace Galnelia.Comunicacao
                 Informar(dadosEquipamento, "{0} registros recebido(s).", tarefa, recebidos.Count);
             else
                 Informar(dadosEquipamento, "Não há registros a receber.", tarefa);
-        }
-
-        public List<DadosRegistroOffline> BuscarListaRegistros()
-        {
-            return m_registrosOffline;
-        }
-
-        public void LimparListaRegistrosOffline()
-        {
-            m_registrosOffline.Clear();
         }
 
         public int BuscarUltimoRegistroRecebido(DadosEquipamento dadosEquipamento)

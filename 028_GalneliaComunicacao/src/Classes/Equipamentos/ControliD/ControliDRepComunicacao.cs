@@ -1,7 +1,6 @@
 using System;
 using System.Collections.Generic;
 using System.Linq;
-using System.Threading;
 using Rep = RepCid.RepCid;
 
 namespace Galnelia.Comunicacao.Classes.Equipamentos.ControliD
@@ -11,114 +10,18 @@ namespace Galnelia.Comunicacao.Classes.Equipamentos.ControliD
     /// communication key of ControliDRepConfiguracao and disconnects at the end. Users are keyed by PIS; the bar code is
     /// the person's identifier, or the provisional number where the configuration sends it as bar code or RFID.
     /// </summary>
-    public class ControliDRepComunicacao : IEquipamentoRep, IEquipamentoBiometrico
+    public class ControliDRepComunicacao : ControliDRepComunicacaoBase<Rep>, IEquipamentoRep, IEquipamentoBiometrico
     {
-        readonly List<DadosRegistroOffline> m_registrosOffline = new List<DadosRegistroOffline>();
-        readonly object m_bloqueio = new object();
-        DadosEquipamento m_dadosEquipamento;
-        Thread m_threadComunicacao;
-        volatile bool m_pararComunicacao, m_pausarComunicacao, m_comunicacaoParado, m_cancelar;
-
-        public event EquipamentoMensagemEventHandler Mensagem;
-        public event EquipamentoEstadoConexaoEventHandler EstadoConexao;
-        public event EquipamentoEstadoBobinaEventHandler EstadoBobina;
+        public ControliDRepComunicacao() : base("Control iD REP")
+        {
+        }
 
         #region Conexão
-
-        public void IniciarComunicacao(DadosEquipamento dadosEquipamento)
-        {
-            m_dadosEquipamento = dadosEquipamento;
-            m_pararComunicacao = false;
-            m_threadComunicacao = new Thread(MonitorarComunicacao) { IsBackground = true, Name = $"Control iD REP: {dadosEquipamento.Id}" };
-            m_threadComunicacao.Start();
-        }
-
-        public void PararComunicacao()
-        {
-            m_pararComunicacao = true;
-            m_threadComunicacao?.Join(TimeSpan.FromSeconds(5));
-        }
-
-        public void PausarComunicacao()
-        {
-            m_pausarComunicacao = true;
-            var inicio = DateTime.Now;
-            while (!m_comunicacaoParado)
-            {
-                if ((DateTime.Now - inicio).TotalSeconds > 45)
-                    throw new ComunicacaoException("Não foi possível pausar a comunicação com o equipamento.");
-                Thread.Sleep(100);
-            }
-        }
-
-        public void ContinuarComunicacao()
-        {
-            m_comunicacaoParado = false;
-            m_pausarComunicacao = false;
-            m_cancelar = false;
-        }
-
-        public void Cancelar()
-        {
-            m_cancelar = true;
-        }
-
-        /// <summary>
-        /// While running, the clock's status is read every 5 seconds: reaching it is the connection state, and a change
-        /// of paper raises EstadoBobina.
-        /// </summary>
-        void MonitorarComunicacao()
-        {
-            bool estado = false, conectado = false;
-            string bobinaAnterior = null;
-            DateTime ultimaLeitura = default(DateTime);
-
-            while (!m_pararComunicacao)
-            {
-                Thread.Sleep(100);
-                if (m_pausarComunicacao)
-                {
-                    m_comunicacaoParado = true;
-                    continue;
-                }
-                if (DateTime.Now.Subtract(ultimaLeitura).TotalSeconds < 5)
-                    continue;
-
-                ultimaLeitura = DateTime.Now;
-                try
-                {
-                    var bobina = Executar(m_dadosEquipamento, (rep, config) =>
-                    {
-                        Validar(rep.LerInfo(out _, out _, out bool comPapel), "Falha ao ler o estado do equipamento.");
-                        return comPapel ? "Com papel." : "Sem papel.";
-                    });
-                    conectado = true;
-                    if (bobina != bobinaAnterior)
-                    {
-                        EstadoBobina?.Invoke(m_dadosEquipamento.Id, bobina);
-                        bobinaAnterior = bobina;
-                    }
-                }
-                catch (Exception)
-                {
-                    conectado = false;
-                }
-
-                if (estado != conectado)
-                {
-                    EstadoConexao?.Invoke(m_dadosEquipamento.Id, conectado);
-                    estado = conectado;
-                }
-            }
-        }
-
-        static ControliDRepConfiguracao Configuracao(DadosEquipamento dadosEquipamento) =>
-            new ControliDRepConfiguracao().ConverterConfiguracao(dadosEquipamento.Configuracao, dadosEquipamento.Tipo);
 
         /// <summary>
         /// Connects, runs the operation and disconnects; one operation at a time per device.
         /// </summary>
-        T Executar<T>(DadosEquipamento dadosEquipamento, Func<Rep, ControliDRepConfiguracao, T> operacao)
+        protected override T Executar<T>(DadosEquipamento dadosEquipamento, Func<Rep, ControliDRepConfiguracao, T> operacao)
         {
             var config = Configuracao(dadosEquipamento);
             if (!uint.TryParse(config.ChaveComunicacao, out var chave))
@@ -142,23 +45,17 @@ namespace Galnelia.Comunicacao.Classes.Equipamentos.ControliD
             }
         }
 
-        void Executar(DadosEquipamento dadosEquipamento, Action<Rep, ControliDRepConfiguracao> operacao) =>
-            Executar(dadosEquipamento, (rep, config) => { operacao(rep, config); return true; });
-
         static void Validar(Rep.ErrosRep retorno, string mensagem)
         {
             if (retorno != Rep.ErrosRep.OK)
                 throw new ComunicacaoException(mensagem);
         }
 
-        void VerificarCancelamento()
+        protected override bool LerPapel(Rep rep)
         {
-            if (m_cancelar)
-                throw new ComunicacaoException("Comunicação cancelada pelo usuário.");
+            Validar(rep.LerInfo(out _, out _, out bool comPapel), "Falha ao ler o estado do equipamento.");
+            return comPapel;
         }
-
-        void Informar(DadosEquipamento dadosEquipamento, string mensagem, TipoTarefa tarefa, params object[] args) =>
-            Mensagem?.Invoke(dadosEquipamento.Id, new MensagemComunicacao(mensagem, tarefa, MensagemComunicacao.TipoMensagem.Mensagem), args);
 
         #endregion
 
@@ -178,27 +75,10 @@ namespace Galnelia.Comunicacao.Classes.Equipamentos.ControliD
                 Validar(rep.GravarConfigHVerao(config.HabilitarHorarioVerao, config.VeraoInicio, config.VeraoFim), "Falha ao enviar o horário de verão."));
         }
 
-        /// <summary>
-        /// Reads the serial number and the last NSR written into the configuration's serial; the NSR already received stays.
-        /// </summary>
-        public void ReceberConfiguracoes(DadosEquipamento dadosEquipamento)
+        protected override string LerNumeroSerial(Rep rep)
         {
-            dadosEquipamento.Configuracao = Executar(dadosEquipamento, (rep, config) =>
-            {
-                Validar(rep.LerInfo(out string serial, out _, out _), "Falha ao receber configurações.");
-                config.NumeroSerial = serial;
-                return config.ConverterConfiguracao(config);
-            });
-        }
-
-        public List<KeyValuePair<string, string>> EnviarReceberConfiguracoesAdicionais(DadosEquipamento dadosEquipamento, DadosConfiguracoesAdicionais dados)
-        {
-            throw new NotSupportedException();
-        }
-
-        public string BuscarNumeroSerial(DadosEquipamento dadosEquipamento)
-        {
-            return Configuracao(dadosEquipamento).NumeroSerial;
+            Validar(rep.LerInfo(out string serial, out _, out _), "Falha ao receber configurações.");
+            return serial;
         }
 
         public void EnviarEmpregador(DadosEquipamento dadosEquipamento, DadosEmpregador dadosEmpregador)
@@ -262,7 +142,7 @@ namespace Galnelia.Comunicacao.Classes.Equipamentos.ControliD
         /// Includes or changes each person by PIS; a person deleted or not included goes off the clock. Invalid PIS or
         /// identifiers longer than the bar code digits stop the send before anything is written.
         /// </summary>
-        public void EnviarPessoasHorarios(DadosEnvioPessoas dadosEnvio)
+        public override void EnviarPessoasHorarios(DadosEnvioPessoas dadosEnvio)
         {
             var dados = dadosEnvio.dadosEquipamento;
             var config = Configuracao(dados);
@@ -321,79 +201,27 @@ namespace Galnelia.Comunicacao.Classes.Equipamentos.ControliD
         /// <summary>
         /// The identifiers are the PIS of the people to take off the clock; a PIS the clock does not hold is skipped.
         /// </summary>
-        public void ApagarPessoas(DadosEquipamento dadosEquipamento, List<string> listaIdentificadores, TipoTarefa tarefa)
+        protected override void RemoverPessoas(Rep rep, ControliDRepConfiguracao config, DadosEquipamento dadosEquipamento, List<string> listaIdentificadores)
         {
-            if (listaIdentificadores.Count == 0)
-                return;
-            Informar(dadosEquipamento, "Apagando {0} pessoa(s)...", tarefa, listaIdentificadores.Count);
-            Executar(dadosEquipamento, (rep, config) =>
+            foreach (var pis in listaIdentificadores)
             {
-                foreach (var pis in listaIdentificadores)
-                {
-                    VerificarCancelamento();
-                    var retorno = rep.RemoverUsuario(pis.TirarZerosEsquerda().PadLeft(11, '0'));
-                    if (retorno != Rep.ErrosRep.ErroNaoEncontrado)
-                        Validar(retorno, "Falha ao apagar pessoa.");
-                }
-            });
-        }
-
-        public List<DadosHorario> ReceberDadosHorarios()
-        {
-            return new List<DadosHorario>();
-        }
-
-        /// <summary>
-        /// Person entries go out as a people send (a person deleted, or sent under another PIS, takes the earlier PIS off
-        /// the clock); then the templates of the people sent.
-        /// </summary>
-        public void ProcessarListaEnvioAutomatico(DadosEnvioAutomaticoGeral dadosEnvio)
-        {
-            var pessoas = new List<DadosPessoa>();
-            foreach (var item in dadosEnvio.listaEnvios.Where(x => x.Tipo == DadosEnvioAutomatico.TipoTarefa.Pessoa))
-            {
-                var pisAnterior = string.IsNullOrEmpty(item.ChaveAnterior) ? null : ModuloGeral.RetornarPisChaveAnterior(item.ChaveAnterior);
-                if (pisAnterior != null && (item.Excluido || pisAnterior != item.Pessoa?.Pis))
-                    pessoas.Add(new DadosPessoa { Pis = pisAnterior, Nome = item.Pessoa?.Nome, Excluido = true });
-                if (!item.Excluido && item.Pessoa != null)
-                    pessoas.Add(item.Pessoa);
+                VerificarCancelamento();
+                var retorno = rep.RemoverUsuario(pis.TirarZerosEsquerda().PadLeft(11, '0'));
+                if (retorno != Rep.ErrosRep.ErroNaoEncontrado)
+                    Validar(retorno, "Falha ao apagar pessoa.");
             }
-            if (pessoas.Count > 0)
-                EnviarPessoasHorarios(new DadosEnvioPessoas { dadosEquipamento = dadosEnvio.dadosEquipamento, listaPessoas = pessoas, tarefa = TipoTarefa.EnvioAutomaticoDados });
-
-            var comDigitais = dadosEnvio.listaEnvios.Where(x => !x.Excluido && x.Pessoa?.Biometrias?.Count > 0).Select(x => x.Pessoa).ToList();
-            if (comDigitais.Count > 0)
-                EnviarDigitais(dadosEnvio.dadosEquipamento, comDigitais, TipoTarefa.EnvioAutomaticoBiometrias);
         }
 
         #endregion
 
         #region Digitais
 
-        public TipoBiometria BuscarTipoBiometria(DadosEquipamento dadosEquipamento)
-        {
-            return TipoBiometria.ControlId;
-        }
-
         /// <summary>
-        /// The Control iD templates of each person replace those the clock holds for that PIS.
+        /// The templates replace those the clock holds for the person's PIS.
         /// </summary>
-        public void EnviarDigitais(DadosEquipamento dadosEquipamento, List<DadosPessoa> pessoas, TipoTarefa tarefa)
+        protected override void GravarDigitais(Rep rep, DadosEquipamento dadosEquipamento, DadosPessoa pessoa, IEnumerable<string> templates)
         {
-            var envio = pessoas.Where(x => !x.Excluido && x.Biometrias != null && x.Biometrias.Any(b => b.Tipo == TipoBiometria.ControlId)).ToList();
-            if (envio.Count == 0)
-                return;
-            Informar(dadosEquipamento, "Enviando {0} digitais...", tarefa, envio.Sum(x => x.Biometrias.Count(b => b.Tipo == TipoBiometria.ControlId)));
-            Executar(dadosEquipamento, (rep, config) =>
-            {
-                foreach (var pessoa in envio)
-                {
-                    VerificarCancelamento();
-                    Validar(rep.GravarDigitais(pessoa.Pis.TirarZerosEsquerda().PadLeft(11, '0'),
-                                               pessoa.Biometrias.Where(b => b.Tipo == TipoBiometria.ControlId).Select(b => Convert.ToBase64String(b.Template)).ToArray()),
-                            "Falha ao enviar digitais de " + pessoa.Nome);
-                }
-            });
+            Validar(rep.GravarDigitais(pessoa.Pis.TirarZerosEsquerda().PadLeft(11, '0'), templates.ToArray()), "Falha ao enviar digitais de " + pessoa.Nome);
         }
 
         public List<DadosPessoaBiometria> ReceberDigitais(DadosEquipamento dadosEquipamento, ref List<DadosPessoa> listaPessoas, TipoTarefa tarefa)
@@ -425,20 +253,11 @@ namespace Galnelia.Comunicacao.Classes.Equipamentos.ControliD
         /// <summary>
         /// The identifiers are PIS; people the clock does not hold are skipped.
         /// </summary>
-        public void ApagarDigitais(DadosEquipamento dadosEquipamento, List<string> listaIdentificadores, TipoTarefa tarefa)
+        protected override void RemoverDigitais(Rep rep, DadosEquipamento dadosEquipamento, string pis)
         {
-            if (listaIdentificadores.Count == 0)
-                return;
-            Informar(dadosEquipamento, "Apagando digitais de {0} pessoa(s)...", tarefa, listaIdentificadores.Count);
-            Executar(dadosEquipamento, (rep, config) =>
-            {
-                foreach (var pis in listaIdentificadores)
-                {
-                    var retorno = rep.RemoverDigitais(pis.TirarZerosEsquerda().PadLeft(11, '0'));
-                    if (retorno != Rep.ErrosRep.ErroNaoEncontrado)
-                        Validar(retorno, "Falha ao apagar digitais.");
-                }
-            });
+            var retorno = rep.RemoverDigitais(pis.TirarZerosEsquerda().PadLeft(11, '0'));
+            if (retorno != Rep.ErrosRep.ErroNaoEncontrado)
+                Validar(retorno, "Falha ao apagar digitais.");
         }
 
         #endregion
@@ -483,28 +302,6 @@ namespace Galnelia.Comunicacao.Classes.Equipamentos.ControliD
                 }
             });
             Informar(dadosEquipamento, recebidos.Count > 0 ? "{0} registros recebido(s)." : "Não há registros a receber.", tarefa, recebidos.Count);
-        }
-
-        public List<DadosRegistroOffline> BuscarListaRegistros()
-        {
-            return m_registrosOffline;
-        }
-
-        public void LimparListaRegistrosOffline()
-        {
-            m_registrosOffline.Clear();
-        }
-
-        public int BuscarUltimoRegistroRecebido(DadosEquipamento dadosEquipamento)
-        {
-            return Convert.ToInt32(Configuracao(dadosEquipamento).UltimoNsr);
-        }
-
-        public string AtualizarUltimoRegistroRecebido(DadosEquipamento dadosEquipamento, int ultimoNSR)
-        {
-            var config = Configuracao(dadosEquipamento);
-            config.UltimoNsr = ultimoNSR.ToString();
-            return config.ConverterConfiguracao(config);
         }
 
         #endregion

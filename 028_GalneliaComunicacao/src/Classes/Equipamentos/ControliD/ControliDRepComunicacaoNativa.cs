@@ -3,7 +3,6 @@ using System.Collections.Generic;
 using System.IO;
 using System.Linq;
 using System.Net;
-using System.Threading;
 using Newtonsoft.Json;
 using Newtonsoft.Json.Linq;
 
@@ -15,107 +14,15 @@ namespace Galnelia.Comunicacao.Classes.Equipamentos.ControliD
     /// user and password of ControliDRepConfiguracao. Users are keyed by PIS, or by CPF on the 671 model, whose changes
     /// carry the responsible CPF of the configuration.
     /// </summary>
-    public class ControliDRepComunicacaoNativa : IEquipamentoRep, IEquipamentoBiometrico, IEquipamentoRepP
+    public class ControliDRepComunicacaoNativa : ControliDRepComunicacaoBase<Func<string, object, JToken>>, IEquipamentoRep, IEquipamentoBiometrico, IEquipamentoRepP
     {
         const int FUSO_HORARIO_PADRAO = 35;
 
-        readonly List<DadosRegistroOffline> m_registrosOffline = new List<DadosRegistroOffline>();
-        readonly object m_bloqueio = new object();
-        DadosEquipamento m_dadosEquipamento;
-        Thread m_threadComunicacao;
-        volatile bool m_pararComunicacao, m_pausarComunicacao, m_comunicacaoParado, m_cancelar;
-
-        public event EquipamentoMensagemEventHandler Mensagem;
-        public event EquipamentoEstadoConexaoEventHandler EstadoConexao;
-        public event EquipamentoEstadoBobinaEventHandler EstadoBobina;
+        public ControliDRepComunicacaoNativa() : base("Control iD iDClass")
+        {
+        }
 
         #region Conexão
-
-        public void IniciarComunicacao(DadosEquipamento dadosEquipamento)
-        {
-            m_dadosEquipamento = dadosEquipamento;
-            m_pararComunicacao = false;
-            m_threadComunicacao = new Thread(MonitorarComunicacao) { IsBackground = true, Name = $"Control iD iDClass: {dadosEquipamento.Id}" };
-            m_threadComunicacao.Start();
-        }
-
-        public void PararComunicacao()
-        {
-            m_pararComunicacao = true;
-            m_threadComunicacao?.Join(TimeSpan.FromSeconds(5));
-        }
-
-        public void PausarComunicacao()
-        {
-            m_pausarComunicacao = true;
-            var inicio = DateTime.Now;
-            while (!m_comunicacaoParado)
-            {
-                if ((DateTime.Now - inicio).TotalSeconds > 45)
-                    throw new ComunicacaoException("Não foi possível pausar a comunicação com o equipamento.");
-                Thread.Sleep(100);
-            }
-        }
-
-        public void ContinuarComunicacao()
-        {
-            m_comunicacaoParado = false;
-            m_pausarComunicacao = false;
-            m_cancelar = false;
-        }
-
-        public void Cancelar()
-        {
-            m_cancelar = true;
-        }
-
-        /// <summary>
-        /// While running, the device's information is read every 5 seconds: reaching it is the connection state, and a
-        /// change of paper raises EstadoBobina.
-        /// </summary>
-        void MonitorarComunicacao()
-        {
-            bool estado = false, conectado = false;
-            string bobinaAnterior = null;
-            DateTime ultimaLeitura = default(DateTime);
-
-            while (!m_pararComunicacao)
-            {
-                Thread.Sleep(100);
-                if (m_pausarComunicacao)
-                {
-                    m_comunicacaoParado = true;
-                    continue;
-                }
-                if (DateTime.Now.Subtract(ultimaLeitura).TotalSeconds < 5)
-                    continue;
-
-                ultimaLeitura = DateTime.Now;
-                try
-                {
-                    var bobina = Executar(m_dadosEquipamento, (sessao, config) => sessao("get_info.fcgi", null).Value<bool>("paper") ? "Com papel." : "Sem papel.");
-                    conectado = true;
-                    if (bobina != bobinaAnterior)
-                    {
-                        EstadoBobina?.Invoke(m_dadosEquipamento.Id, bobina);
-                        bobinaAnterior = bobina;
-                    }
-                }
-                catch (Exception)
-                {
-                    conectado = false;
-                }
-
-                if (estado != conectado)
-                {
-                    EstadoConexao?.Invoke(m_dadosEquipamento.Id, conectado);
-                    estado = conectado;
-                }
-            }
-        }
-
-        static ControliDRepConfiguracao Configuracao(DadosEquipamento dadosEquipamento) =>
-            new ControliDRepConfiguracao().ConverterConfiguracao(dadosEquipamento.Configuracao, dadosEquipamento.Tipo);
 
         static bool EhPortaria671(DadosEquipamento dadosEquipamento) => dadosEquipamento.Tipo == EquipamentoModelo.TipoEquipamento.ControlIdIdClass671;
 
@@ -123,7 +30,7 @@ namespace Galnelia.Comunicacao.Classes.Equipamentos.ControliD
         /// Opens a session, runs the operation with a function that posts to the device inside that session, and closes
         /// it; one operation at a time per device.
         /// </summary>
-        T Executar<T>(DadosEquipamento dadosEquipamento, Func<Func<string, object, JToken>, ControliDRepConfiguracao, T> operacao)
+        protected override T Executar<T>(DadosEquipamento dadosEquipamento, Func<Func<string, object, JToken>, ControliDRepConfiguracao, T> operacao)
         {
             var config = Configuracao(dadosEquipamento);
             var url = $"http://{dadosEquipamento.Ip}:{config.PortaTcp}/";
@@ -140,9 +47,6 @@ namespace Galnelia.Comunicacao.Classes.Equipamentos.ControliD
                 }
             }
         }
-
-        void Executar(DadosEquipamento dadosEquipamento, Action<Func<string, object, JToken>, ControliDRepConfiguracao> operacao) =>
-            Executar(dadosEquipamento, (sessao, config) => { operacao(sessao, config); return true; });
 
         /// <summary>
         /// POSTs the content as JSON (HTTP/1.0, as the access devices take it) and gives back the JSON answer, or the
@@ -182,14 +86,7 @@ namespace Galnelia.Comunicacao.Classes.Equipamentos.ControliD
             }
         }
 
-        void VerificarCancelamento()
-        {
-            if (m_cancelar)
-                throw new ComunicacaoException("Comunicação cancelada pelo usuário.");
-        }
-
-        void Informar(DadosEquipamento dadosEquipamento, string mensagem, TipoTarefa tarefa, params object[] args) =>
-            Mensagem?.Invoke(dadosEquipamento.Id, new MensagemComunicacao(mensagem, tarefa, MensagemComunicacao.TipoMensagem.Mensagem), args);
+        protected override bool LerPapel(Func<string, object, JToken> sessao) => sessao("get_info.fcgi", null).Value<bool>("paper");
 
         /// <summary>
         /// The key of a person on the device: the PIS, or the CPF on the 671 model, digits only and 11 long.
@@ -244,27 +141,7 @@ namespace Galnelia.Comunicacao.Classes.Equipamentos.ControliD
             }));
         }
 
-        /// <summary>
-        /// Reads the device's serial number into the configuration.
-        /// </summary>
-        public void ReceberConfiguracoes(DadosEquipamento dadosEquipamento)
-        {
-            dadosEquipamento.Configuracao = Executar(dadosEquipamento, (sessao, config) =>
-            {
-                config.NumeroSerial = sessao("get_info.fcgi", null).Value<string>("serial");
-                return config.ConverterConfiguracao(config);
-            });
-        }
-
-        public List<KeyValuePair<string, string>> EnviarReceberConfiguracoesAdicionais(DadosEquipamento dadosEquipamento, DadosConfiguracoesAdicionais dados)
-        {
-            throw new NotSupportedException();
-        }
-
-        public string BuscarNumeroSerial(DadosEquipamento dadosEquipamento)
-        {
-            return Configuracao(dadosEquipamento).NumeroSerial;
-        }
+        protected override string LerNumeroSerial(Func<string, object, JToken> sessao) => sessao("get_info.fcgi", null).Value<string>("serial");
 
         public void EnviarEmpregador(DadosEquipamento dadosEquipamento, DadosEmpregador dadosEmpregador)
         {
@@ -305,7 +182,7 @@ namespace Galnelia.Comunicacao.Classes.Equipamentos.ControliD
         /// Includes or changes each person; a person deleted or not included goes off the device. Invalid documents or
         /// identifiers longer than the bar code digits stop the send before anything is written.
         /// </summary>
-        public void EnviarPessoasHorarios(DadosEnvioPessoas dadosEnvio)
+        public override void EnviarPessoasHorarios(DadosEnvioPessoas dadosEnvio)
         {
             var dados = dadosEnvio.dadosEquipamento;
             var config = Configuracao(dados);
@@ -365,71 +242,23 @@ namespace Galnelia.Comunicacao.Classes.Equipamentos.ControliD
         /// <summary>
         /// The identifiers are the PIS (CPF on the 671 model) of the people to take off the device.
         /// </summary>
-        public void ApagarPessoas(DadosEquipamento dadosEquipamento, List<string> listaIdentificadores, TipoTarefa tarefa)
+        protected override void RemoverPessoas(Func<string, object, JToken> sessao, ControliDRepConfiguracao config, DadosEquipamento dadosEquipamento, List<string> listaIdentificadores)
         {
-            if (listaIdentificadores.Count == 0)
-                return;
-            Informar(dadosEquipamento, "Apagando {0} pessoa(s)...", tarefa, listaIdentificadores.Count);
-            Executar(dadosEquipamento, (sessao, config) =>
-                sessao("remove_users.fcgi", new { responsible_cpf = config.Cpf, users = listaIdentificadores.Select(x => Documento(dadosEquipamento, x, x)) }));
+            sessao("remove_users.fcgi", new { responsible_cpf = config.Cpf, users = listaIdentificadores.Select(x => Documento(dadosEquipamento, x, x)) });
         }
 
-        public List<DadosHorario> ReceberDadosHorarios()
-        {
-            return new List<DadosHorario>();
-        }
-
-        /// <summary>
-        /// Person entries go out as a people send (a person deleted, or sent under another document, takes the earlier
-        /// one off the device); then the templates of the people sent.
-        /// </summary>
-        public void ProcessarListaEnvioAutomatico(DadosEnvioAutomaticoGeral dadosEnvio)
-        {
-            var portaria671 = EhPortaria671(dadosEnvio.dadosEquipamento);
-            var pessoas = new List<DadosPessoa>();
-            foreach (var item in dadosEnvio.listaEnvios.Where(x => x.Tipo == DadosEnvioAutomatico.TipoTarefa.Pessoa))
-            {
-                var anterior = string.IsNullOrEmpty(item.ChaveAnterior) ? null : ModuloGeral.RetornarPisChaveAnterior(item.ChaveAnterior);
-                if (anterior != null && (item.Excluido || anterior != (portaria671 ? item.Pessoa?.Cpf : item.Pessoa?.Pis)))
-                    pessoas.Add(new DadosPessoa { Pis = anterior, Cpf = anterior, Nome = item.Pessoa?.Nome, Excluido = true });
-                if (!item.Excluido && item.Pessoa != null)
-                    pessoas.Add(item.Pessoa);
-            }
-            if (pessoas.Count > 0)
-                EnviarPessoasHorarios(new DadosEnvioPessoas { dadosEquipamento = dadosEnvio.dadosEquipamento, listaPessoas = pessoas, tarefa = TipoTarefa.EnvioAutomaticoDados });
-
-            var comDigitais = dadosEnvio.listaEnvios.Where(x => !x.Excluido && x.Pessoa?.Biometrias?.Count > 0).Select(x => x.Pessoa).ToList();
-            if (comDigitais.Count > 0)
-                EnviarDigitais(dadosEnvio.dadosEquipamento, comDigitais, TipoTarefa.EnvioAutomaticoBiometrias);
-        }
+        protected override string ChaveAtual(DadosEquipamento dadosEquipamento, DadosPessoa pessoa) => EhPortaria671(dadosEquipamento) ? pessoa?.Cpf : pessoa?.Pis;
 
         #endregion
 
         #region Digitais
 
-        public TipoBiometria BuscarTipoBiometria(DadosEquipamento dadosEquipamento)
-        {
-            return TipoBiometria.ControlId;
-        }
-
         /// <summary>
-        /// The Control iD templates of each person replace those the device holds for that person.
+        /// The templates replace those the device holds for that person.
         /// </summary>
-        public void EnviarDigitais(DadosEquipamento dadosEquipamento, List<DadosPessoa> pessoas, TipoTarefa tarefa)
+        protected override void GravarDigitais(Func<string, object, JToken> sessao, DadosEquipamento dadosEquipamento, DadosPessoa pessoa, IEnumerable<string> templates)
         {
-            var envio = pessoas.Where(x => !x.Excluido && x.Biometrias != null && x.Biometrias.Any(b => b.Tipo == TipoBiometria.ControlId)).ToList();
-            if (envio.Count == 0)
-                return;
-            Informar(dadosEquipamento, "Enviando {0} digitais...", tarefa, envio.Sum(x => x.Biometrias.Count(b => b.Tipo == TipoBiometria.ControlId)));
-            Executar(dadosEquipamento, (sessao, config) =>
-            {
-                foreach (var pessoa in envio)
-                {
-                    VerificarCancelamento();
-                    sessao("add_templates.fcgi", Usuario(dadosEquipamento, Documento(dadosEquipamento, pessoa.Pis, pessoa.Cpf),
-                        pessoa.Biometrias.Where(b => b.Tipo == TipoBiometria.ControlId).Select(b => Convert.ToBase64String(b.Template))));
-                }
-            });
+            sessao("add_templates.fcgi", Usuario(dadosEquipamento, Documento(dadosEquipamento, pessoa.Pis, pessoa.Cpf), templates));
         }
 
         public List<DadosPessoaBiometria> ReceberDigitais(DadosEquipamento dadosEquipamento, ref List<DadosPessoa> listaPessoas, TipoTarefa tarefa)
@@ -459,13 +288,9 @@ namespace Galnelia.Comunicacao.Classes.Equipamentos.ControliD
         /// <summary>
         /// The identifiers are PIS (CPF on the 671 model).
         /// </summary>
-        public void ApagarDigitais(DadosEquipamento dadosEquipamento, List<string> listaIdentificadores, TipoTarefa tarefa)
+        protected override void RemoverDigitais(Func<string, object, JToken> sessao, DadosEquipamento dadosEquipamento, string identificador)
         {
-            if (listaIdentificadores.Count == 0)
-                return;
-            Informar(dadosEquipamento, "Apagando digitais de {0} pessoa(s)...", tarefa, listaIdentificadores.Count);
-            Executar(dadosEquipamento, (sessao, config) =>
-                listaIdentificadores.ForEach(x => sessao("remove_templates.fcgi", Usuario(dadosEquipamento, Documento(dadosEquipamento, x, x)))));
+            sessao("remove_templates.fcgi", Usuario(dadosEquipamento, Documento(dadosEquipamento, identificador, identificador)));
         }
 
         #endregion
@@ -509,28 +334,6 @@ namespace Galnelia.Comunicacao.Classes.Equipamentos.ControliD
             });
             m_registrosOffline.AddRange(recebidos);
             Informar(dadosEquipamento, recebidos.Count > 0 ? "{0} registros recebido(s)." : "Não há registros a receber.", tarefa, recebidos.Count);
-        }
-
-        public List<DadosRegistroOffline> BuscarListaRegistros()
-        {
-            return m_registrosOffline;
-        }
-
-        public void LimparListaRegistrosOffline()
-        {
-            m_registrosOffline.Clear();
-        }
-
-        public int BuscarUltimoRegistroRecebido(DadosEquipamento dadosEquipamento)
-        {
-            return Convert.ToInt32(Configuracao(dadosEquipamento).UltimoNsr);
-        }
-
-        public string AtualizarUltimoRegistroRecebido(DadosEquipamento dadosEquipamento, int ultimoNSR)
-        {
-            var config = Configuracao(dadosEquipamento);
-            config.UltimoNsr = ultimoNSR.ToString();
-            return config.ConverterConfiguracao(config);
         }
 
         #endregion
