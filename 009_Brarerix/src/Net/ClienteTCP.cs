@@ -76,12 +76,13 @@ namespace Brarerix.Net
 
                         if (OnRecebeDados != null)
                         {
-                            // Each event gets its own copy, because the 200-byte buffer is reused
-                            // by the next read while the async handler may still be running.
+                            // Each event gets its own copy of the 200-byte buffer that the next read
+                            // reuses. It is raised on this thread, so the pieces of a split message
+                            // reach the handler in the order they arrived.
                             byte[] dadosRecebidos = new byte[inPointer];
                             Array.Copy(dados, dadosRecebidos, inPointer);
 
-                            OnRecebeDados.BeginInvoke(dadosRecebidos, null, null);
+                            OnRecebeDados(dadosRecebidos);
                         }
 
                         inPointer = 0;
