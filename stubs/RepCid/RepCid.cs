@@ -43,12 +43,6 @@ namespace RepCid
             return ErrosRep.OK;
         }
 
-        public ErrosRep LerDataHora(out DateTime dataHora)
-        {
-            dataHora = m_relogio?.Agora() ?? default(DateTime);
-            return m_relogio == null ? ErrosRep.ErroNaoConectado : ErrosRep.OK;
-        }
-
         /// <summary>Daylight saving from inicio to fim; habilitar false turns it off.</summary>
         public ErrosRep GravarConfigHVerao(bool habilitar, DateTime inicio, DateTime fim)
         {
