@@ -23,10 +23,16 @@ export PATH="$root/out/app:$PATH"
 export MONO_IOMAP=all
 # One X server for all test assemblies (WinForms needs a display); Xvfb picks a free display number itself.
 dfile=$(mktemp)
-Xvfb -displayfd 3 -screen 0 1280x1024x24 -nolisten tcp 3>"$dfile" >/dev/null 2>&1 &
+# -noreset: by default the server resets when its last client leaves, and a test assembly that starts in that moment
+# can't open the display.
+Xvfb -displayfd 3 -screen 0 1280x1024x24 -nolisten tcp -noreset 3>"$dfile" >/dev/null 2>&1 &
 xpid=$!
 for i in $(seq 50); do [ -s "$dfile" ] && break; sleep 0.1; done
 export DISPLAY=":$(head -1 "$dfile")"
+# The pointer starts in the middle of the screen, where the forms open. Mono's WinForms walks the windows under the
+# pointer with the server grabbed (Cursor.Position, CenterToScreen) and loops for ever on BadWindow when one of them is
+# closing, which stalls every X client; so the pointer goes to a corner that no form covers.
+python3 -c "import ctypes; x = ctypes.CDLL('libX11.so.6'); x.XOpenDisplay.restype = ctypes.c_void_p; d = ctypes.c_void_p(x.XOpenDisplay(None)); x.XDefaultRootWindow.restype = ctypes.c_ulong; x.XWarpPointer(d, ctypes.c_ulong(0), ctypes.c_ulong(x.XDefaultRootWindow(d)), 0, 0, 0, 0, 1279, 1023); x.XCloseDisplay(d)"
 trap 'kill $xpid 2>/dev/null; rm -f "$dfile"' EXIT
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: *//')
 runner="$packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
