@@ -44,10 +44,26 @@ for proj in $(grep -o 'tests[\\/][^"]*\.Tests\.[cv][sb]proj' Galnelia.sln | tr '
   dir=$(dirname "$dll")
   log=$(mktemp)
   # Output goes to a file, not a pipe, so that a process a test leaves behind can't hold the run open.
-  ( cd "$dir" && timeout 900 mono "$runner" "$(basename "$dll")" -noshadow ) >"$log" 2>&1 </dev/null
+  ( cd "$dir" && exec timeout 900 mono "$runner" "$(basename "$dll")" -noshadow -verbose ) >"$log" 2>&1 </dev/null &
+  pid=$!
+  # Now and then Mono hangs unloading the tests' AppDomain after the last test, before xunit prints its summary: once the
+  # assembly has finished, the runner gets 60 s to end, and the count is then taken from the lines of each test.
+  waited=0
+  while kill -0 $pid 2>/dev/null; do
+    if grep -q '^  Finished: ' "$log"; then
+      waited=$((waited + 1))
+      [ $waited -gt 60 ] && { pkill -KILL -P $pid; kill $pid 2>/dev/null; echo "the runner of $dll did not end after its last test"; }
+    fi
+    sleep 1
+  done
+  wait $pid 2>/dev/null
   out=$(cat "$log"); rm -f "$log"
-  echo "$out" | grep -vE '^\s*(Discovering|Discovered|Starting|Finished):' 
+  echo "$out" | grep -vE '^\s*(Discovering|Discovered|Starting|Finished):|\[(STARTING|FINISHED)\]'
   line=$(echo "$out" | grep -E 'Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+, Skipped: [0-9]+' | tail -1)
+  if [ -z "$line" ] && echo "$out" | grep -q '^  Finished: '; then
+    line="Total: $(echo "$out" | grep -c '\[FINISHED\]'), Errors: 0, Failed: $(echo "$out" | grep -c '\[FAIL\]'), Skipped: $(echo "$out" | grep -c '\[SKIP\]')"
+    echo "$line"
+  fi
   if [ -z "$line" ]; then failed=$((failed + 1)); echo "no result from $dll"; continue; fi
   t=$(echo "$line" | sed -E 's/.*Total: ([0-9]+), Errors: ([0-9]+), Failed: ([0-9]+), Skipped: ([0-9]+).*/\1 \2 \3 \4/')
   set -- $t

@@ -147,7 +147,9 @@ Public NotInheritable Class Programa
     ''' <summary>Lays a finger on the reader (untouched: percent of the image the finger missed) until the reader takes it, and lifts it for pausa ms.</summary>
     Public Sub Dedo(nome As String, Optional naoTocado As Integer = 0, Optional pausa As Integer = 600)
         Dim arquivo = Path.Combine(Sensor, "dedo")
-        File.WriteAllText(arquivo, nome & " " & naoTocado)
+        ' Laid whole: the reader takes (and removes) a "dedo" that it finds still empty as no finger.
+        File.WriteAllText(arquivo & ".novo", nome & " " & naoTocado)
+        File.Move(arquivo & ".novo", arquivo)
         Esperar(Function() Not File.Exists(arquivo))
         Thread.Sleep(pausa)
     End Sub
