@@ -118,6 +118,8 @@ Public Class EquipamentosTests
     <Fact>
     Public Sub LocalizarEquipamentoRede_AchaORelogioNaFaixaDaRede()
         Dim localizar As New LocalizarEquipamentoRede With {.Ip = "127.0.0.1", .Mascara = "255.255.255.252", .Porta = Porta, .TempoLimite = 5}
+        ' No window: without xunit's synchronization context each clock found is added before the search's task ends.
+        System.Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
 
         Assert.True(localizar.BuscarEquipamentosNaRede().Wait(30000))
 
