@@ -154,24 +154,14 @@ Public NotInheritable Class Programa
         Thread.Sleep(pausa)
     End Sub
 
-    ''' <summary>Readings of one finger after CADASTRAR, until the template is stored: three, then one more (three more at
-    ''' most) while the screen still asks for the finger 5 s after the last, as a person does when a reading was missed.
-    ''' The program takes one reading at a time (a new one overwrites the capture still being checked), so the finger stays
-    ''' off the reader for 2 s between them.</summary>
+    ''' <summary>Three readings of one finger after CADASTRAR, until the template is stored. The program takes one reading at a
+    ''' time (a new one overwrites the capture still being checked), so the finger stays off the reader for 2 s between them.</summary>
     Public Sub Cadastrar(servidor As Servidor, nIdentificador As String, nome As String)
         Comando("CADASTRAR " & nIdentificador)
-        Dim gravado = Function() CInt(servidor.Consulta("SELECT COUNT(*) FROM templates_usuario").Rows(0)(0)) = 1
-        For i = 1 To 6
-            Dedo(nome, pausa:=If(i < 3, 2000, 0))
-            If i < 3 Then Continue For
-            Dim limite = Date.Now.AddSeconds(5)
-            Do Until gravado()
-                If Date.Now > limite Then Continue For
-                Thread.Sleep(100)
-            Loop
-            Return
+        For i = 1 To 3
+            Dedo(nome, pausa:=2000)
         Next
-        Assert.True(gravado(), "the template was not stored")
+        Esperar(Function() CInt(servidor.Consulta("SELECT COUNT(*) FROM templates_usuario").Rows(0)(0)) = 1)
     End Sub
 
     ''' <summary>The next line the program sent to 3103.</summary>

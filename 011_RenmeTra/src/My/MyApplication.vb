@@ -18,6 +18,9 @@ Namespace My
         Protected Overrides Sub OnCreateMainForm()
             MensagemAguarde(True, "Aguarde...")
             Me.MainForm = Global.RenmeTra.frmPrincipal
+            ' Its window is made here, before Load opens the command port: Mono takes a form's thread from when its
+            ' window is made, and a command that came during Load would otherwise run on the port's thread.
+            Dim janela As IntPtr = Me.MainForm.Handle
         End Sub
 
         ''' <summary>Folder of the executable with a closing "\", where cfg_pelvarix.ini lives (set by frmPrincipal).</summary>
