@@ -60,7 +60,7 @@ Partial Public Class ReceberAfdWindow
         ' The download runs on its own thread so the window stays responsive. The worker reads
         ' only the fields filled just before, never the controls, and every UI change after it
         ' is sent back through Dispatcher.BeginInvoke.
-        Dim receberAfd = New System.Threading.Thread(
+        Dim threadReceberAfd = New System.Threading.Thread(
              Sub()
                 Dim resultado As Boolean = ReceberAFD()
                 Dispatcher.BeginInvoke(New Action(
@@ -86,7 +86,7 @@ Partial Public Class ReceberAfdWindow
 
                     End Sub))
                 End Sub)
-        receberAfd.Start()
+        threadReceberAfd.Start()
 
     End Sub
 
