@@ -23,6 +23,8 @@ Namespace My.Resources
             Get
                 If Object.ReferenceEquals(resourceMan, Nothing) Then
                     Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("ZennoVel.Traducao.Espanhol", GetType(Espanhol).Assembly)
+                    ' The texts are the names, and resource names are unique with case ignored ("Apenas Senha", "Apenas senha").
+                    temp.IgnoreCase = True
                     resourceMan = temp
                 End If
                 Return resourceMan
