@@ -6,7 +6,7 @@ namespace Brarerix.Tests
     public class ConversorTests
     {
         [Fact]
-        public void InttoBcd_PacksTwoDigitsPerByte_MostSignificantFirstByDefault()
+        public void InttoBcd_DoisDigitosPorByte_MaisSignificativoPrimeiroPorPadrao()
         {
             Assert.Equal(new byte[] { 0x00, 0x12, 0x34 }, Conversor.InttoBcd(1234, 3));
             Assert.Equal(new byte[] { 0x34, 0x12, 0x00 }, Conversor.InttoBcd(1234, 3, true));
@@ -19,7 +19,7 @@ namespace Brarerix.Tests
         }
 
         [Fact]
-        public void BcdToInt_ReadsBothOrders_AndOnlyTheFirstEightBytes()
+        public void BcdToInt_LeAsDuasOrdens_ESoOsOitoPrimeirosBytes()
         {
             Assert.Equal(1234L, Conversor.BcdToInt(new byte[] { 0x00, 0x12, 0x34 }));
             Assert.Equal(1234L, Conversor.BcdToInt(new byte[] { 0x34, 0x12 }, true));
@@ -29,7 +29,7 @@ namespace Brarerix.Tests
         }
 
         [Fact]
-        public void Hex_UppercaseDottedBytes_EmptyArrayGivesEmptyString()
+        public void Hex_BytesMaiusculosSeparadosPorPonto_VetorVazioDaTextoVazio()
         {
             Assert.Equal("0A.FF.10", Conversor.ByteArrayToHexStr(new byte[] { 0x0A, 0xFF, 0x10 }));
             Assert.Equal("", Conversor.ByteArrayToHexStr(new byte[0]));

@@ -159,9 +159,12 @@ namespace ZennoVel.View.Tests
             relogio.DiferencaSegundos = -3 * 86400;
             relogio.Salvar();
             a.Configurar();
-            File.WriteAllLines(Path.Combine(a.App, "fun_sai.txt"), new[] { ZennoVelViewTests.LinhaFunSai("7", "Bruno Lima", "12034567899") });
+            File.WriteAllLines(Path.Combine(a.App, "fun_sai.txt"), new[] { ZennoVelViewTests.LinhaFunSai("7", "Bruno Lima", "12034567899"), ZennoVelViewTests.LinhaFunSai("8", "Carla Dias", "12034567890") });
 
-            Assert.Contains("Envio concluído.", a.Executar("enviar 1 /datahora /lista"));
+            var log = a.Executar("enviar 1 /datahora /lista");
+            Assert.Contains("Funcionário rejeitado: 8 Carla Dias 12034567890 - PIS inválido.", log);
+            Assert.Contains("Envio concluído.", log);
+            Assert.Equal(new[] { "12034567899" }, File.ReadAllLines(Path.Combine(a.App, "envio_ok.txt")));
 
             relogio = Relogio.Abrir(AgenteReal.IpRelogio);
             Assert.InRange((relogio.Agora() - DateTime.Now).TotalMinutes, -2, 2);

@@ -30,7 +30,6 @@ namespace ZennoVel.View.Tests
         readonly string m_pasta = Path.Combine(Path.GetTempPath(), "zv035-" + Guid.NewGuid().ToString("N"));
         readonly string m_app;
         readonly Process m_gateway;
-        readonly AgenteFalso m_agente = new AgenteFalso(URL);
 
         public ZennoVelViewTests()
         {
@@ -50,7 +49,6 @@ namespace ZennoVel.View.Tests
 
         public void Dispose()
         {
-            m_agente.Dispose();
             m_gateway.Kill();
             m_gateway.WaitForExit();
             Directory.Delete(m_pasta, true);
@@ -215,23 +213,6 @@ namespace ZennoVel.View.Tests
             });
         }
         [Fact]
-        public async Task Enviar_AgendadoPeloHub_DataHoraEListaComOsRejeitadosNoLog()
-        {
-            Gateway("Equipamentos/1", HttpMethod.Put, new JObject { ["EhRep"] = true });
-            await m_agente.ConectarAsync(1, 2, 3);
-            Configurar(1, 0);
-            File.WriteAllLines(Arquivo("fun_sai.txt"), new[] { LinhaFunSai("7", "Bruno Lima", "12034567899"), LinhaFunSai("8", "Carla Dias", "12034567890") });
-
-            var log = Executar("enviar 1 /datahora /lista");
-
-            Assert.Equal(new[] { "EnviarDataHora 1", "EnviarPessoas 1 False False" }, m_agente.Comandos);
-            Assert.Equal(new[] { "Ana Souza|12345678919", "Bruno Lima|12034567899" }, m_agente.Pessoas.Select(x => $"{x["Nome"]}|{x["Pis"]}"));
-            Assert.Equal(new[] { "12034567899" }, File.ReadAllLines(Arquivo("envio_ok.txt")));
-            Assert.Contains("Funcionário rejeitado: 8 Carla Dias 12034567890 - PIS inválido.", log);
-            Assert.Contains("Envio concluído.", log);
-        }
-
-        [Fact]
         public void Enviar_PeloGateway_EmpregadorEFuncionarios_RejeitadosMostradosESalvos()
         {
             NaInterface(() =>
@@ -273,32 +254,14 @@ namespace ZennoVel.View.Tests
         }
 
         [Fact]
-        public async Task Receber_PeloHub_GravaRegistrosESegundaVezSoOsNovos()
-        {
-            var inicio = new DateTime(2025, 3, 10, 8, 0, 0);
-            for (var nsr = 1; nsr <= 3; nsr++) m_agente.Marcar(1, nsr, inicio.AddMinutes(nsr), "12345678919");
-            await m_agente.ConectarAsync(1, 2, 3);
-            Configurar(1, 0);
-
-            Executar("receber 1 /coleta");
-
-            Assert.Equal(new[] { "ReceberRegistros 1" }, m_agente.Comandos);
-            Assert.Equal(new[] { "0000000013100320250801" + "12345678919", "0000000023100320250802" + "12345678919", "0000000033100320250803" + "12345678919" }, File.ReadAllLines(Arquivo("registros.txt")));
-            Assert.Equal(3, (int)JObject.Parse(File.ReadAllText(Arquivo("configuracao00001.json")))["UltimoRegistro"]);
-
-            m_agente.Marcar(1, 4, inicio.AddHours(9), "12034567899");
-            Executar("receber 1 /coleta");
-            Assert.Equal(new[] { "0000000043100320251700" + "12034567899" }, File.ReadAllLines(Arquivo("registros.txt")));
-        }
-
-        [Fact]
         public void Receber_DoGateway_PaginasAposOUltimoRegistro_FalhaAgendadaAnotada()
         {
             Gateway("Registros", HttpMethod.Post, new JArray(Enumerable.Range(1, 1002).Select(n => new JObject { ["Nsr"] = n, ["DataHora"] = "2025-03-10T08:00:00", ["CPF"] = "12345678909", ["EquipamentoId"] = 1 })));
             Configurar(1, 1, ultimoRegistro: 1, senha: "errada");
+            File.WriteAllText(Arquivo("registros.txt"), "anterior");
             Executar("receber 1 /coleta");
             Assert.Equal(new[] { "1 - O e-mail ou a senha estão incorretos." }, File.ReadAllLines(Arquivo("FalhaAgendamento.txt")));
-            Assert.False(File.Exists(Arquivo("registros.txt")));
+            Assert.Equal(new[] { "anterior" }, File.ReadAllLines(Arquivo("registros.txt")));
 
             Configurar(1, 1, ultimoRegistro: 1);
             var log = Executar("receber 1 /coleta");
