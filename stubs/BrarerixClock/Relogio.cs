@@ -58,9 +58,12 @@ namespace BrarerixClock
             return true;
         }
 
-        /// <summary>The pen drive goes into the clock: it runs the queued requests, then leaves its records and employees.</summary>
+        /// <summary>The pen drive goes into the clock: it runs the queued requests, then leaves its records and employees.
+        /// One that a communicator ejected (/e: the folder became &lt;folder&gt;.ejetado) is plugged again.</summary>
         public static void PenDrive(string numero, string pasta)
         {
+            pasta = pasta.TrimEnd('/', '\\');
+            if (!Directory.Exists(pasta) && Directory.Exists(pasta + ".ejetado")) Directory.Move(pasta + ".ejetado", pasta);
             string fila = Path.Combine(pasta, numero + ".cmd");
             if (File.Exists(fila))
             {

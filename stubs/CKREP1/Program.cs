@@ -1,4 +1,4 @@
-// Stand-in for CKREP1.exe: runs one command on a REP clock, "<command> /NR<serial> [/net /ip<ip[:port]> /s<password> /to<s> /web path file]"; exit 0, 16002 failure, 16006 bad arguments.
+// Stand-in for CKREP1.exe: runs one command on a REP clock, "<command> /NR<serial> [/net /ip<ip[:port]> /s<password> /to<s> /e /web[<dir>] path file]"; exit 0, 16002 failure, 16006 bad arguments.
 using System;
 using System.IO;
 using System.Reflection;
@@ -28,7 +28,8 @@ namespace CKREP1
                 else if (l.StartsWith("/ip")) { string[] s = a.Substring(3).Split(':'); p.EnderecoIP = s[0]; p.PortaComunicacao = s.Length > 1 ? s[1] : ""; }
                 else if (l.StartsWith("/to")) p.TimeOut = a.Substring(3);
                 else if (l.StartsWith("/s")) p.SenhaDados = a.Substring(2);
-                else if (l.StartsWith("/web")) p.ModoOculto = true;
+                else if (l.StartsWith("/e")) p.EjetarPenDrive = true;
+                else if (l.StartsWith("/web")) { p.ModoOculto = true; p.CaminhoWeb = a.Substring(4); p.ModoWeb = p.CaminhoWeb.Length > 0; }
                 else if (a.Contains("\\") || a.Contains(":")) p.CaminhoArquivo = p.CaminhoColeta = a;
                 else p.NomeArquivoColeta = a;
             }

@@ -58,8 +58,17 @@ namespace CKREPII
 
         void Enviar(Cmd cmd, byte[] dados)
         {
-            if (p.ModoUSB) PenDrive.Enfileirar(p.NumeroSerie, cmd, dados);
+            if (p.ModoUSB) { PenDrive.Enfileirar(p.NumeroSerie, cmd, dados); Ejetar(); }
             else Con.Pedir(cmd, dados);
+        }
+
+        /// <summary>/e: after a pen-drive command the pen drive is ejected. Its folder (BRARERIX_PENDRIVE) becomes &lt;folder&gt;.ejetado,
+        /// gone for the next pen-drive command until the pen drive is plugged again (BrarerixClock pendrive).</summary>
+        void Ejetar()
+        {
+            if (!p.EjetarPenDrive) return;
+            string pasta = Environment.GetEnvironmentVariable("BRARERIX_PENDRIVE").TrimEnd('/', '\\');
+            Directory.Move(pasta, pasta + ".ejetado");
         }
 
         /// <summary>Web mode writes the result to &lt;CaminhoWeb&gt;\&lt;serial&gt;.txt; otherwise a window shows it for TimeOut seconds ("i": until closed), unless hidden.</summary>
@@ -98,7 +107,7 @@ namespace CKREPII
 
         public int Coletar() => Executar(() => Gravar(Con.Registros(Inicio())));
 
-        public int ColetarUSB() => Executar(() => Gravar(PenDrive.Ler(p.NumeroSerie, ".afd")));
+        public int ColetarUSB() => Executar(() => { Gravar(PenDrive.Ler(p.NumeroSerie, ".afd")); Ejetar(); });
 
         string ArquivoColeta => Path.Combine(p.CaminhoColeta ?? "", string.IsNullOrEmpty(p.NomeArquivoColeta) ? p.NumeroSerie + ".txt" : p.NomeArquivoColeta);
 
@@ -160,6 +169,7 @@ namespace CKREPII
         {
             string[] funcionarios = p.ModoUSB ? PenDrive.Ler(p.NumeroSerie, ".fun") : Conexao.Linhas(Con.Pedir(Cmd.LerFuncionarios, ""));
             File.WriteAllLines(Arquivo(p.NumeroSerie + ".sin"), funcionarios);
+            if (p.ModoUSB) Ejetar();
             Mostrar(string.Format("{0} funcionários em {1}.", funcionarios.Length, Arquivo(p.NumeroSerie + ".sin")));
         });
 

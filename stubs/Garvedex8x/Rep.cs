@@ -1,7 +1,8 @@
 // Stand-in for the Garvedex REP terminals (Prisma, Primme Ponto, Hexa, Ponto E and the 671 models): what they add to the 8x terminal
-// of Garvedex8x.cs, on the same state folder: the employer (EE/RE), the serial (RQ "NS") and the paper roll (RQ "BOB": one ticket is
-// printed a punch). People are users keyed by PIS (CPF on the 671 models); a punch is an event whose card field holds that key
-// (Garvedex8x marcar <ip>_<port> <PIS>).
+// of Garvedex8x.cs, on the same state folder: the employer (EE/RE), the serial (RQ "NS"), the paper roll (RQ "BOB": one ticket is
+// printed a punch; "PP" paper low), the MRP's state (RQ "MRP": in error until it holds an employer) and whether the clock is blocked
+// (RQ "TP": no employer or no paper); a state answers "H" when it holds, "D" when not. People are users keyed by PIS (CPF on the 671
+// models); a punch is an event whose card field holds that key (Garvedex8x marcar <ip>_<port> <PIS>).
 using System;
 using System.Collections.Generic;
 using System.IO;
@@ -11,7 +12,7 @@ namespace Garvedex8x
 {
     public static class Rep
     {
-        public const int CAPACIDADE_BOBINA = 3000;
+        public const int CAPACIDADE_BOBINA = 3000, POUCO_PAPEL = CAPACIDADE_BOBINA / 10;
         const string DOCUMENTO_INVALIDO = "30", TIPO_DOCUMENTO_INVALIDO = "31";
 
         public static void Registrar(Dictionary<string, Comando> comandos)
@@ -21,9 +22,17 @@ namespace Garvedex8x
             var status = comandos["RQ"];
             comandos["RQ"] = (t, v, d) =>
                 d == "NS" ? new Resposta("NS]" + Serial(t)) :
-                d == "BOB" ? new Resposta("BOB]" + Math.Max(0, CAPACIDADE_BOBINA - t.Lista("eventos").Count)) :
+                d == "BOB" ? new Resposta("BOB]" + Bobina(t)) :
+                d == "PP" ? new Resposta("PP]" + Sinal(Bobina(t) <= POUCO_PAPEL)) :
+                d == "MRP" ? new Resposta("MRP]" + Sinal(!t.Lista("empregador").Any())) :
+                d == "TP" ? new Resposta("TP]" + Sinal(Bobina(t) <= 0 || !t.Lista("empregador").Any())) :
                 status(t, v, d);
         }
+
+        /// <summary>The tickets left on the roll.</summary>
+        static int Bobina(Terminal t) => Math.Max(0, CAPACIDADE_BOBINA - t.Lista("eventos").Count);
+
+        static string Sinal(bool ativo) => ativo ? "H" : "D";
 
         /// <summary>"type[document[CEI[name[place": type 1 is a CNPJ of 14 digits, 2 a CPF of 11; otherwise error 31 (type) or 30 (document).</summary>
         static Resposta GravarEmpregador(Terminal t, string versao, string dados)

@@ -374,10 +374,12 @@ namespace Gateway
             }
         }
 
+        /// <summary>A template replaces the person's one of the same type and finger; without a finger, the one of the same code.</summary>
         private static void SalvarBiometria(string banco, JObject bio)
         {
             var lista = E.Colecao(banco, "Biometrias");
-            foreach (var igual in lista.Where(x => N(x, "PessoaId") == N(bio, "PessoaId") && N(x, "Tipo") == N(bio, "Tipo") && S(x, "Dedo") == S(bio, "Dedo")).ToList())
+            var chave = string.IsNullOrEmpty(S(bio, "Dedo")) ? "TemplateCodigo" : "Dedo";
+            foreach (var igual in lista.Where(x => N(x, "PessoaId") == N(bio, "PessoaId") && N(x, "Tipo") == N(bio, "Tipo") && S(x, "Dedo") == S(bio, "Dedo") && S(x, chave) == S(bio, chave)).ToList())
                 igual.Remove();
             lista.Add(bio);
         }

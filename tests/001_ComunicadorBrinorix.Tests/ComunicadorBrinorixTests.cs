@@ -105,6 +105,9 @@ namespace ComunicadorBrinorix.Tests
             try { Assert.Equal(0, Web("/rr", opcoes)); }
             finally { File.Delete(ativa); }
             Assert.Contains("01/02/2024 10:2", Ler("00008002430000021.txt"));
+            // REP (CKREP1.exe): /web<dir> writes the answer in <dir>.
+            Assert.Equal(0, Web("/rr", "/NR00008000200000024 /net " + Ip + " /s5555", "/web" + Pasta));
+            Assert.StartsWith("Data e hora do equipamento: " + DateTime.Now.ToString("dd/MM/yyyy"), Ler("00008000200000024.txt"));
 
             // 373: the date read is shown in FExibirMensagem.
             string o373 = "/NR00373000500000022 /net " + Ip + " /s1234";
@@ -169,6 +172,25 @@ namespace ComunicadorBrinorix.Tests
             Relogio.PenDrive("00008002430000061", Pasta + "/pen");
             Assert.Equal(0, Web("/c", opcoes, P(), "usb.afd"));
             Assert.EndsWith("012345678919", Ler("usb.afd").Trim());
+        }
+
+        [Theory]
+        [InlineData("00008002430000081")]
+        [InlineData("00008003900000082")]
+        [InlineData("00008000200000083")]
+        public void Coleta_pelo_pen_drive_com_e_ejeta_o_pen_drive(string serial)
+        {
+            string opcoes = "/NR" + serial + " /web" + Pasta;   // not "/web\...": Mono drops the backslashes of an unquoted argument on its way to CKREP1.exe
+            Assert.Equal(0, Web("/a", opcoes, P("func.txt")));
+            Relogio.PenDrive(serial, Pasta + "/pen");
+            Assert.True(Relogio.Marcar(serial, "12345678919"));
+            Relogio.PenDrive(serial, Pasta + "/pen");
+            Assert.Equal(0, Web("/c", opcoes, "/e", P(), serial + ".afd"));
+            Assert.EndsWith("012345678919", Ler(serial + ".afd").Trim());
+            // Ejected: gone for the next pen-drive command until it is plugged again.
+            Assert.False(Directory.Exists(Pasta + "/pen"));
+            Assert.NotEqual(0, Web("/c", opcoes, P(), serial + ".afd"));   // 16002; only its low byte from CKREP1.exe
+            Relogio.PenDrive(serial, Pasta + "/pen");
         }
 
         [Fact]

@@ -100,10 +100,11 @@ Public Class Comunicacao8xTests
         Assert.Equal(Comunicacao8x.ResultadoComunicacao.OK, comunicacao.RecebeStatus(Comunicacao8x.TipoStatus.SituacaoEmpregador, valor))
         Assert.Equal("H", valor)
 
-        ' A status the clock does not know: its error code is kept, the value left as it was.
-        Assert.Equal(Comunicacao8x.ResultadoComunicacao.RespostaInvalida, comunicacao.RecebeStatus(Comunicacao8x.TipoStatus.SituacaoMRP, valor))
-        Assert.Equal("63", comunicacao.UltimoErroEquipamento)
+        ' No employer: its MRP is in error. One ticket printed: the paper is not low.
+        Assert.Equal(Comunicacao8x.ResultadoComunicacao.OK, comunicacao.RecebeStatus(Comunicacao8x.TipoStatus.SituacaoMRP, valor))
         Assert.Equal("H", valor)
+        Assert.Equal(Comunicacao8x.ResultadoComunicacao.OK, comunicacao.RecebeStatus(Comunicacao8x.TipoStatus.Autent_PouPapel, valor))
+        Assert.Equal("D", valor)
         comunicacao.Desconectar()
     End Sub
 

@@ -236,7 +236,8 @@ Public Class RegrasTests
 End Class
 
 ''' <summary>The settings, employer and people commands on a Control iD REP (device 6, stubs/RepCid), which the Inner REP driver lacks
-''' (settings, employer), and the additional settings on a Dimep REP (device 7, stubs/WatchComm), which both lack.</summary>
+''' (settings, employer), the templates of a Control iD REP (device 3), and the additional settings on a Dimep REP (device 7,
+''' stubs/WatchComm), which both lack.</summary>
 <Collection("servico")>
 Public Class ComandosControlIdTests
     Private ReadOnly s As Servidores
@@ -289,6 +290,22 @@ Public Class ComandosControlIdTests
         Assert.Contains("Bruno Lima", s.Comandar("EnviarPessoas", 6, False, False))
 
         Assert.DoesNotContain(RepCid.Relogio.Abrir(Servidores.Ip(6)).Usuarios, Function(u) u.Pis = "12345678901")
+    End Sub
+
+    <Fact>
+    Public Sub ReceberDigitais_CadaDigitalSemDedoChegaAoGateway()
+        ' The driver sends each template with no finger, told apart by its TemplateCodigo: Ana's two and Bruno's one all reach the gateway.
+        Dim relogio = RepCid.Relogio.Abrir(Servidores.Ip(3))
+        Dim digitais = {"ANA-1", "ANA-2", "BRUNO-1"}.Select(Function(d) Convert.ToBase64String(Text.Encoding.ASCII.GetBytes(d))).ToList()
+        relogio.Usuarios.RemoveAll(Function(u) u.Codigo = 101 OrElse u.Codigo = 102)
+        relogio.Usuarios.Add(New RepCid.Relogio.Usuario With {.Pis = "12345678900", .Nome = "Ana Souza", .Codigo = 101, .Senha = "", .Digitais = digitais.Take(2).ToList()})
+        relogio.Usuarios.Add(New RepCid.Relogio.Usuario With {.Pis = "12345678901", .Nome = "Bruno Lima", .Codigo = 102, .Senha = "", .Digitais = digitais.Skip(2).ToList()})
+        relogio.Salvar()
+
+        Assert.Equal("", s.Comandar("ReceberDigitais", 3, New List(Of String) From {"12345678900", "12345678901"}))
+
+        Dim recebidas = s.Banco()("Biometrias").Where(Function(b) CInt(b("tipo")) = TipoBiometria.ControlId).Select(Function(b) CInt(b("pessoaid")) & " " & Text.Encoding.ASCII.GetString(CType(b("template"), Byte())))
+        Assert.Equal({"1 ANA-1", "1 ANA-2", "2 BRUNO-1"}, recebidas.OrderBy(Function(x) x))
     End Sub
 
     <Fact>

@@ -1,0 +1,39 @@
+Imports Garvedex8x
+
+''' <summary>
+''' The status grid of the settings screen (FormConfiguracoesEquipamento.ReceberStatus): every item its ConfigurarListaStatus and
+''' paper check ask, in turn, on the equipment's connection object. Its code-behind can't be built here (no markup compiler), so
+''' its loop is restated: a failed item ends the grid there.
+''' </summary>
+Public Class StatusTests
+    Inherits Ambiente
+
+    Private Shared Function ReceberStatus(equipamento As Equipamento) As String()
+        Dim comunicacao = equipamento.CriarObjetoComunicacao()
+        Assert.Equal(Comunicacao8x.ResultadoConectar.Normal, comunicacao.Conectar())
+        Dim valores = [Enum].GetValues(GetType(Comunicacao8x.TipoStatus)).Cast(Of Comunicacao8x.TipoStatus)().Select(
+            Function(tipo)
+                Dim valor As String = Nothing
+                Assert.Equal(Comunicacao8x.ResultadoComunicacao.OK, comunicacao.RecebeStatus(tipo, valor))
+                Return valor
+            End Function).ToArray()
+        comunicacao.Desconectar()
+        Return valores
+    End Function
+
+    ''' <summary>
+    ''' In the order of TipoStatus: templates, people, records, employer missing, MRP in error, tickets, blocked, no paper, paper low
+    ''' ("H" is what the screen shows as Não Cadastrado, Erro, Bloqueado, Sem Papel, Pouco Papel).
+    ''' </summary>
+    <Fact>
+    Public Sub ReceberStatus_TodasAsLinhasSeguemORelogio()
+        Dim equipamento = NovoEquipamento(modelo:=Comunicacao8x.ModeloEquipamento.PrismaSuperFacil)
+        Relogio.Marcar("12345678919")
+        Assert.Equal({"0", "0", "1", "H", "H", "2999", "H", "D", "D"}, ReceberStatus(equipamento))
+
+        Relogio.Gravar("empregador", {New String() {"1", "11222333000181", "", "Padaria", "Centro"}})
+        Relogio.Gravar("eventos", Enumerable.Range(1, Rep.CAPACIDADE_BOBINA - Rep.POUCO_PAPEL).Select(Function(nsr) {nsr.ToString(), "1", "12345678919", "01/01/2025 08:00:00", "1", "1", "0"}))
+        Assert.Equal({"0", "0", "2700", "D", "D", "300", "D", "D", "H"}, ReceberStatus(equipamento))
+    End Sub
+
+End Class
