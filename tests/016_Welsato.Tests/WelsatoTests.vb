@@ -127,4 +127,27 @@ Public Class WelsatoTests
         Assert.False(File.Exists(Path.Combine(Pasta, "envio_ok.txt")))
     End Sub
 
+    <Fact>
+    Public Sub Config_TelaEmInglesEEspanholConformeCfglan()
+        Preparar()
+        Dim pasta = Path.Combine(Path.GetTempPath(), "cfglan016-" & Guid.NewGuid().ToString("N")) & "/"
+        Directory.CreateDirectory(pasta)
+        Dim textos As New List(Of String)
+        Try
+            For Each idioma In {"1", "2"}
+                File.WriteAllText(pasta & "cfglan.ini", idioma)
+                modPRINCIPAL.Traducao.CaminhoApp = pasta
+                modPRINCIPAL.Traducao.LerArquivoIdioma()
+                Dim f As New FrmCONFIG
+                Rodar(f, Sub() textos.AddRange({f.Text, f.Label2.Text, f.btnRECEBER.Text, f.dgvGRADE.Columns(0).HeaderText, f.dgvGRADE.Rows(0).Cells(0).Value.ToString()}))
+            Next
+        Finally
+            Directory.Delete(pasta, True)
+            modPRINCIPAL.Traducao.LerArquivoIdioma()
+        End Try
+
+        Assert.Equal({"Device settings", "Subnet mask", "Receive", "Information", "Number of people",
+                      "Configuración del equipo", "Máscara de subred", "Recibir", "Información", "Cantidad de personas"}, textos)
+    End Sub
+
 End Class

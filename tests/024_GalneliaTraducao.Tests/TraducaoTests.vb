@@ -1,11 +1,12 @@
 Public Class TraducaoTests
 
-    ' The texts of key P1 as shipped in ResourcePT/ResourceEN (the only Portuguese text before the first gap).
+    ' The texts of key P1 as shipped in ResourcePT/ResourceEN/ResourceES.
     Private Shared ReadOnly PT As String = Texto("ResourcePT")
     Private Shared ReadOnly EN As String = Texto("ResourceEN")
+    Private Shared ReadOnly ES As String = Texto("ResourceES")
 
-    Private Shared Function Texto(recurso As String) As String
-        Return New Resources.ResourceManager("Galnelia.Traducao." & recurso, GetType(Traducao).Assembly).GetString("P1")
+    Private Shared Function Texto(recurso As String, Optional chave As String = "P1") As String
+        Return New Resources.ResourceManager("Galnelia.Traducao." & recurso, GetType(Traducao).Assembly).GetString(chave)
     End Function
 
     ' A Traducao on a folder of its own with the given cfglan.ini.
@@ -64,14 +65,28 @@ Public Class TraducaoTests
 
     <Fact>
     Public Sub TraduzPalavra_SemParFicaComoEstaERegistraNoLog()
-        ' Spanish has no texts, so P1 has no pair and stays as it is.
         Dim t = Criar("2" & vbLf & "TRUE")
-        Assert.Equal(PT & " |", t.TraduzPalavra(PT & " |"))
+        Assert.Equal(ES, t.TraduzPalavra(PT))
+        Assert.Equal("Gravar |", t.TraduzPalavra("Gravar |"))
         Assert.Equal("Salvar", t.TraduzPalavra("Salvar"))
         Assert.Equal("salvar", t.TraduzPalavra("salvar"))
         Assert.Equal("Outra", t.TraduzPalavra("Outra", True))
         ' The first entry of a new file has no form name; a repeat is not logged again.
-        Assert.Equal(PT & vbLf & ";Salvar" & vbLf, Log(t))
+        Assert.Equal("Gravar" & vbLf & ";Salvar" & vbLf, Log(t))
+    End Sub
+
+    <Fact>
+    Public Sub Dicionarios_CadaTextoTemParEmInglesEEspanhol()
+        ' The loader stops at the first missing P key of ResourcePT and skips a text without a pair.
+        Dim n = 1
+        While Texto("ResourcePT", "P" & n) IsNot Nothing
+            Assert.False(String.IsNullOrEmpty(Texto("ResourceEN", "P" & n)), "P" & n)
+            Assert.False(String.IsNullOrEmpty(Texto("ResourceES", "P" & n)), "P" & n)
+            n += 1
+        End While
+        Assert.True(n > 300)
+        Assert.Null(Texto("ResourceEN", "P" & n))
+        Assert.Null(Texto("ResourceES", "P" & n))
     End Sub
 
     <Fact>
@@ -89,7 +104,7 @@ Public Class TraducaoTests
             Dim rotulo As New Label With {.Text = PT & " |"}
             Dim botao As New Button With {.Text = "Gravar"}
             Dim ignorado As New Label With {.Text = "lblNome"}
-            Dim nome As New Label With {.Text = "Nome"}
+            Dim nome As New Label With {.Text = "Sobrenome"}
             painel.Controls.AddRange({rotulo, botao, ignorado, nome})
             dica.SetToolTip(botao, PT)
             Dim menu As New MenuStrip()
@@ -119,7 +134,7 @@ Public Class TraducaoTests
             Assert.Equal(PT, grade.Columns(1).HeaderText)
             ' Words without a pair stay and are logged; after the file's first line with the form name.
             Assert.Equal("Gravar", botao.Text)
-            Assert.Equal("Gravar" & vbLf & "frmTESTE;Nome" & vbLf, Log(t))
+            Assert.Equal("Gravar" & vbLf & "frmTESTE;Sobrenome" & vbLf, Log(t))
         End Using
     End Sub
 
