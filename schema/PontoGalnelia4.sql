@@ -556,10 +556,10 @@ CREATE TABLE agenda_comunicacao_equips (
   equipamento_id INT NOT NULL
 )
 GO
--- 003: time clocks; config is the settings line, values ending in a backslash.
+-- 003: time clocks; codigo is text (023 shows codigo + ' - ' + descricao); config is the settings line, values ending in a backslash.
 CREATE TABLE equipamentos (
   id INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
-  codigo INT NULL,
+  codigo NVARCHAR(20) NULL,
   descricao NVARCHAR(100) NULL,
   tipo INT NULL,
   tipo_com INT NULL,

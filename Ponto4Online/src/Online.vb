@@ -5,7 +5,9 @@ Imports Galnelia.Comunicacao
 ''' <summary>
 ''' The online engine that the Ponto4Online service runs: keeps the online devices (equipamentos where on_line)
 ''' connected through Galnelia.Comunicacao's GerenciamentoComunicacao, and serves IServidorComunicacao on net.tcp
-''' to the status monitor, the access viewer and WatchComm.
+''' to the status monitor, the access viewer and WatchComm. The new records of each connected device are read as the
+''' communication service reads them (paused, ReceberRegistros, BuscarListaRegistros) and go to the subscribed clients
+''' as accesses.
 ''' </summary>
 <ServiceBehavior(InstanceContextMode:=InstanceContextMode.Single, ConcurrencyMode:=ConcurrencyMode.Multiple)>
 Public Class Online
@@ -15,6 +17,9 @@ Public Class Online
     Private WithEvents m_gerenciamento As New GerenciamentoComunicacao
     Private ReadOnly m_clientes As New List(Of IComunicacaoCallback)
     Private m_host As ServiceHost
+    Private ReadOnly m_leituras As New List(Of Threading.Thread)
+    Private m_parar As Boolean
+    Private m_inicio As Date
 
     ''' <summary>
     ''' The device codes of this database (equipamentos.tipo) that Galnelia.Comunicacao numbers otherwise, as the
@@ -42,10 +47,21 @@ Public Class Online
         Transactions.Transaction.Current = Nothing
 
         GerenciamentoComunicacao.PermitirIniciarComunicacaoEquipamento = True
-        m_gerenciamento.IniciarGerenciamento(BuscarEquipamentosOnline())
+        m_inicio = Date.Now
+        Dim equipamentos As List(Of DadosEquipamento) = BuscarEquipamentosOnline()
+        m_gerenciamento.IniciarGerenciamento(equipamentos)
+        For Each equipamento As DadosEquipamento In equipamentos
+            Dim leitura As New Threading.Thread(AddressOf LerAcessos) With {.IsBackground = True, .Name = "Acessos: " & equipamento.Id}
+            m_leituras.Add(leitura)
+            leitura.Start(equipamento)
+        Next
     End Sub
 
     Public Sub Finalizar()
+        m_parar = True
+        For Each leitura As Threading.Thread In m_leituras
+            leitura.Join(TimeSpan.FromSeconds(10))
+        Next
         m_gerenciamento.PararGerenciamento()
         Try
             m_host.Close(TimeSpan.FromSeconds(5))
@@ -95,6 +111,70 @@ Public Class Online
             acesso.PIS = funcionario.Rows(0)("n_pis").ToString()
         End If
 
+        EnviarAcesso(acesso)
+    End Sub
+
+    ''' <summary>
+    ''' Reads the new records of a device once a second while it is connected. The records of the first reading that
+    ''' were made before the server started (by the device's clock, in whole seconds or minutes) were already there and
+    ''' are not sent; the device's record pointer, kept in its settings line, makes each record come once.
+    ''' </summary>
+    Private Sub LerAcessos(estado As Object)
+        Dim dados As DadosEquipamento = DirectCast(estado, DadosEquipamento)
+        Dim primeiraLeitura As Boolean = True
+        Do Until m_parar
+            Threading.Thread.Sleep(1000)
+            If m_parar OrElse Not m_gerenciamento.ConsultarStatus(dados.Id) Then Continue Do
+            Try
+                m_gerenciamento.PausarComunicacao(dados.Id)
+                Dim equipamento As IEquipamento = m_gerenciamento.BuscarInstanciaEquipamento(dados)
+                equipamento.LimparListaRegistrosOffline()
+                equipamento.ReceberRegistros(dados, TipoTarefa.ReceberRegistros)
+                Dim registros As List(Of DadosRegistroOffline) = equipamento.BuscarListaRegistros().ToList()
+                equipamento.LimparListaRegistrosOffline()
+                For Each registro As DadosRegistroOffline In registros.Where(Function(r) Not primeiraLeitura OrElse r.DataHora >= m_inicio)
+                    EnviarAcesso(CriarAcesso(registro, dados.Id))
+                Next
+                primeiraLeitura = False
+            Catch ex As Exception
+                GravarErro(ex)
+            Finally
+                m_gerenciamento.ContinuarComunicacao(dados.Id)
+            End Try
+        Loop
+    End Sub
+
+    ''' <summary>
+    ''' A device's record as the clients see it: the person's identifier and PIS (the one the device did not give comes
+    ''' from funcionarios), denied with the device's reason.
+    ''' </summary>
+    Private Function CriarAcesso(registro As DadosRegistroOffline, equipamentoId As Integer) As DadosAcessoOnline
+        Dim acesso As New DadosAcessoOnline With {.NIdentificador = registro.Matricula, .PIS = registro.PIS, .EquipamentoId = equipamentoId,
+                                                  .Data = registro.DataHora.Date, .Hora = registro.DataHora.ToString("HH:mm:ss")}
+        Select Case registro.Tipo
+            Case DadosRegistroOffline.TipoAcesso.Negado, DadosRegistroOffline.TipoAcesso.NegadoPorBloqueioPessoa, DadosRegistroOffline.TipoAcesso.NegadoPorHorario
+                acesso.Negado = True
+                acesso.Mensagem = ModuloGeral.RetornarDescricaoValorEnum(registro.Tipo)
+        End Select
+
+        Dim conexao As Galnelia.DBA.IDBConnection = New Dados(m_caminhoApp).RetornarConexao()
+        If Not String.IsNullOrEmpty(acesso.NIdentificador) Then
+            conexao.PreparaSelectComando("SELECT n_identificador, n_pis FROM funcionarios WHERE n_identificador = @valor")
+            conexao.Insere_Parametro("@valor", acesso.NIdentificador.Trim().TrimStart("0"c), Galnelia.DBA.TiposCampos.Texto)
+        Else
+            conexao.PreparaSelectComando("SELECT n_identificador, n_pis FROM funcionarios WHERE n_pis = @valor")
+            conexao.Insere_Parametro("@valor", If(acesso.PIS, "").Trim().TrimStart("0"c), Galnelia.DBA.TiposCampos.Texto)
+        End If
+        Dim funcionario As DataTable = conexao.RetornaSelectComando()
+        If funcionario.Rows.Count > 0 Then
+            If String.IsNullOrEmpty(acesso.NIdentificador) Then acesso.NIdentificador = funcionario.Rows(0)("n_identificador").ToString()
+            If String.IsNullOrEmpty(acesso.PIS) Then acesso.PIS = funcionario.Rows(0)("n_pis").ToString()
+        End If
+        Return acesso
+    End Function
+
+    ''' <summary>Sends an access to every subscribed client.</summary>
+    Private Sub EnviarAcesso(acesso As DadosAcessoOnline)
         SyncLock m_clientes
             For Each cliente As IComunicacaoCallback In m_clientes.ToList()
                 Try
