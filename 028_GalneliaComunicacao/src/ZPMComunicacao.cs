@@ -539,6 +539,7 @@ namespace Galnelia.Comunicacao
                 resultado.Cei = cei.ToString();
                 resultado.RazaoSocial = razaoSocial.ToString();
                 resultado.Local = local.ToString();
+                resultado.EquipamentoId = dadosEquipamento.Id;
             }
             catch (Exception ex) when (!(ex is ComunicacaoException))
             {

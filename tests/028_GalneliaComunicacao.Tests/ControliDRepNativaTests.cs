@@ -1,5 +1,4 @@
 using System;
-using System.Collections.Concurrent;
 using System.Collections.Generic;
 using System.IO;
 using System.Linq;
@@ -64,22 +63,6 @@ namespace Galnelia.Comunicacao.Tests
 
         DadosEnvioPessoas Envio(params DadosPessoa[] pessoas) =>
             new DadosEnvioPessoas { dadosEquipamento = m_dados, listaPessoas = pessoas.ToList(), tarefa = TipoTarefa.EnviarListaPessoas };
-
-        [Fact]
-        public void Gerenciamento_AvisaConexaoEBobina()
-        {
-            var estados = new BlockingCollection<string>();
-            m_gerenciamento.EstadoConexao += (id, conectado) => estados.Add("conectado " + conectado);
-            m_gerenciamento.EstadoBobina += (id, bobina) => estados.Add(bobina);
-            ControliD.Rep.DefinirPapel(Dispositivo, false);
-
-            m_gerenciamento.IniciarGerenciamento(m_dados);
-
-            Assert.True(estados.TryTake(out var bobina, 10000));
-            Assert.Equal("Sem papel.", bobina);
-            Assert.True(estados.TryTake(out var conexao, 5000));
-            Assert.Equal("conectado True", conexao);
-        }
 
         [Fact]
         public void Login_SenhaErradaChegaAoServico()

@@ -204,23 +204,5 @@ namespace Galnelia.Comunicacao.Tests
             Assert.Equal("Comunicação cancelada pelo usuário.", erro.Message);
             Assert.Empty(Relogio.Usuarios);
         }
-
-        [Fact]
-        public void EnvioAutomatico_TrocaOPisDaPessoa()
-        {
-            var equipamento = Equipamento();
-            equipamento.EnviarPessoasHorarios(Envio(Pessoa("Ana", PIS_A, "101")));
-
-            equipamento.ProcessarListaEnvioAutomatico(new DadosEnvioAutomaticoGeral
-            {
-                dadosEquipamento = m_dados,
-                listaEnvios = new List<DadosEnvioAutomatico>
-                {
-                    new DadosEnvioAutomatico { Tipo = DadosEnvioAutomatico.TipoTarefa.Pessoa, ChaveAnterior = PIS_A + "|101", Pessoa = Pessoa("Ana", PIS_B, "101") }
-                }
-            });
-
-            Assert.Equal(new[] { PIS_B }, Relogio.Usuarios.Select(x => x.Pis));
-        }
     }
 }

@@ -102,7 +102,7 @@ namespace Galnelia.Comunicacao.Tests
 
             Assert.Equal(new[] { "J|11222333000181||Empresa Teste|Matriz" }, Linhas("empregador"));
             var recebido = equipamento.ReceberEmpregador(m_dados);
-            Assert.Equal("CNPJ 11222333000181 Empresa Teste Matriz", $"{recebido.TipoDeDocumento} {recebido.Documento} {recebido.RazaoSocial} {recebido.Local}");
+            Assert.Equal($"CNPJ 11222333000181 Empresa Teste Matriz {m_dados.Id}", $"{recebido.TipoDeDocumento} {recebido.Documento} {recebido.RazaoSocial} {recebido.Local} {recebido.EquipamentoId}");
         }
 
         [Fact]
