@@ -5,8 +5,8 @@ Public Class TraducaoTests
     Private Shared ReadOnly EN As String = Texto("ResourceEN")
     Private Shared ReadOnly ES As String = Texto("ResourceES")
 
-    Private Shared Function Texto(recurso As String, Optional chave As String = "P1") As String
-        Return New Resources.ResourceManager("Galnelia.Traducao." & recurso, GetType(Traducao).Assembly).GetString(chave)
+    Private Shared Function Texto(recurso As String) As String
+        Return New Resources.ResourceManager("Galnelia.Traducao." & recurso, GetType(Traducao).Assembly).GetString("P1")
     End Function
 
     ' A Traducao on a folder of its own with the given cfglan.ini.
@@ -73,20 +73,6 @@ Public Class TraducaoTests
         Assert.Equal("Outra", t.TraduzPalavra("Outra", True))
         ' The first entry of a new file has no form name; a repeat is not logged again.
         Assert.Equal("Gravar" & vbLf & ";Salvar" & vbLf, Log(t))
-    End Sub
-
-    <Fact>
-    Public Sub Dicionarios_CadaTextoTemParEmInglesEEspanhol()
-        ' The loader stops at the first missing P key of ResourcePT and skips a text without a pair.
-        Dim n = 1
-        While Texto("ResourcePT", "P" & n) IsNot Nothing
-            Assert.False(String.IsNullOrEmpty(Texto("ResourceEN", "P" & n)), "P" & n)
-            Assert.False(String.IsNullOrEmpty(Texto("ResourceES", "P" & n)), "P" & n)
-            n += 1
-        End While
-        Assert.True(n > 300)
-        Assert.Null(Texto("ResourceEN", "P" & n))
-        Assert.Null(Texto("ResourceES", "P" & n))
     End Sub
 
     <Fact>

@@ -1,9 +1,8 @@
 Imports Garvedex8x
 
 ''' <summary>
-''' The status grid of the settings screen (FormConfiguracoesEquipamento.ReceberStatus): every item its ConfigurarListaStatus and
-''' paper check ask, in turn, on the equipment's connection object. Its code-behind can't be built here (no markup compiler), so
-''' its loop is restated: a failed item ends the grid there.
+''' The settings screen's status grid (FormConfiguracoesEquipamento.ReceberStatus, whose code-behind can't be built here): every
+''' item it asks, in turn, on the equipment's connection object; a failed item ends the grid there.
 ''' </summary>
 Public Class StatusTests
     Inherits Ambiente
