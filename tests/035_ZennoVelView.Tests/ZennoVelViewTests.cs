@@ -72,12 +72,12 @@ namespace ZennoVel.View.Tests
             return File.ReadAllText(Arquivo("log.txt"));
         }
 
-        /// <summary>configuracao00001.json as frmCONFIG saves it.</summary>
-        void Configurar(int equipamentoId, int metodo, int ultimoRegistro = 0, string senha = "demo123", string arquivo = null) =>
+        /// <summary>configuracao00001.json as frmCONFIG saves it, sending and receiving through the gateway (method 1).</summary>
+        void Configurar(int equipamentoId, int ultimoRegistro = 0, string senha = "demo123", string arquivo = null) =>
             File.WriteAllText(arquivo ?? Arquivo("configuracao00001.json"), new JObject
             {
                 ["Email"] = "demo@gateway.local", ["Senha"] = Criptografia.Criptografar(senha), ["BancoId"] = "DEMO", ["EquipamentoId"] = equipamentoId,
-                ["UltimoRegistro"] = ultimoRegistro, ["MetodoEnvio"] = metodo, ["MetodoRecebimento"] = metodo, ["UsarNiveisParaSepararEmpresas"] = true,
+                ["UltimoRegistro"] = ultimoRegistro, ["MetodoEnvio"] = 1, ["MetodoRecebimento"] = 1, ["UsarNiveisParaSepararEmpresas"] = true,
             }.ToString());
 
         /// <summary>The gateway's REST API as the demo user on DEMO.</summary>
@@ -219,7 +219,7 @@ namespace ZennoVel.View.Tests
             {
                 NovaSessao(90002);
                 var arquivos = new[] { "configuracao90002.json", "fun_sai.txt", "emp_sai.txt", "envio_ok.txt", "rejeitados.txt" }.Select(x => Path.Combine(Bin, x)).ToArray();
-                Configurar(2, 1, arquivo: arquivos[0]);
+                Configurar(2, arquivo: arquivos[0]);
                 File.WriteAllLines(arquivos[1], new[] { LinhaFunSai("5", "Dora Melo", "17012345673"), LinhaFunSai("6", "", "10987654320") });
                 File.WriteAllText(arquivos[2], "0" + "11222333000181".PadRight(70) + "Portaria".PadRight(200) + "111111111118   " + "Empresa Nova Ltda");
                 var linhas = new List<string>();
@@ -257,13 +257,13 @@ namespace ZennoVel.View.Tests
         public void Receber_DoGateway_PaginasAposOUltimoRegistro_FalhaAgendadaAnotada()
         {
             Gateway("Registros", HttpMethod.Post, new JArray(Enumerable.Range(1, 1002).Select(n => new JObject { ["Nsr"] = n, ["DataHora"] = "2025-03-10T08:00:00", ["CPF"] = "12345678909", ["EquipamentoId"] = 1 })));
-            Configurar(1, 1, ultimoRegistro: 1, senha: "errada");
+            Configurar(1, ultimoRegistro: 1, senha: "errada");
             File.WriteAllText(Arquivo("registros.txt"), "anterior");
             Executar("receber 1 /coleta");
             Assert.Equal(new[] { "1 - O e-mail ou a senha estão incorretos." }, File.ReadAllLines(Arquivo("FalhaAgendamento.txt")));
             Assert.Equal(new[] { "anterior" }, File.ReadAllLines(Arquivo("registros.txt")));
 
-            Configurar(1, 1, ultimoRegistro: 1);
+            Configurar(1, ultimoRegistro: 1);
             var log = Executar("receber 1 /coleta");
 
             var linhas = File.ReadAllLines(Arquivo("registros.txt"));
