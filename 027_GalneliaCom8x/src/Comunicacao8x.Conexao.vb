@@ -458,7 +458,7 @@ Partial Public Class Comunicacao8x
     End Function
 
     ''' <summary>
-    ''' The counters the clock keeps (D templates, U people, R records, BOB tickets left, TP blocked, MRP its memory's state);
+    ''' The counters the clock keeps (D templates, U people, R records, BOB tickets left, first of its fields, TP blocked, MRP its memory's state);
     ''' the employer's state is whether the clock answers one (RE), the paper's whether tickets are left ("H" when the
     ''' condition the screen asks about holds, "D" when not).
     ''' </summary>
@@ -477,7 +477,7 @@ Partial Public Class Comunicacao8x
                         Dim empregador = Enviar(PC_CMD_RECEBER_EMPREGADOR, "", "242")
                         lido = BoolParaProtocolo(empregador.Split("["c).Length < 5)
                     Case TipoStatus.Autent_SemPapel
-                        lido = BoolParaProtocolo(CInt(Status("BOB")) <= 0)
+                        lido = BoolParaProtocolo(CInt(Status("BOB").Split("["c)(0)) <= 0)
                     Case TipoStatus.Autent_PouPapel
                         lido = Status("PP")
                 End Select

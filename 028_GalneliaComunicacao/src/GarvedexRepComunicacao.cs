@@ -268,7 +268,7 @@ namespace Galnelia.Comunicacao
             return resposta.Substring(item.Length + 1);
         }
 
-        private string ReceberStatusBobina() => Status(STATUS_BOBINA) + " tickets restantes";
+        private string ReceberStatusBobina() => Status(STATUS_BOBINA).Split('[')[0] + " tickets restantes";
 
         /// <summary>
         /// Every 30 s (the first pass at once) reads the paper roll on the open connection; a

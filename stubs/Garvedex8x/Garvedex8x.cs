@@ -3,6 +3,7 @@
 // terminal's state (clock, settings, users, cards, schedules, periods, templates, messages, events with NSR) in files under
 // $GARVEDEX8X_DIR/<ip>_<port>/. A frame whose checksum does not match is dropped unanswered. Commands live in Servidor.Comandos.
 // Usage: Garvedex8x [port=3000] [ip=127.0.0.1] | conectar <pc ip> <pc port> <ip>_<port> | marcar <ip>_<port> <card> [event=1] [direction=1]
+// | modelo <ip>_<port> <n> (the REP model it plays, Rep.cs)
 using System;
 using System.Collections.Generic;
 using System.Globalization;
@@ -340,6 +341,14 @@ namespace Garvedex8x
             if (args.Length >= 3 && args[0] == "marcar")
             {
                 Console.WriteLine(new Terminal(args[1]).Marcar(args[2], args.Length > 3 ? int.Parse(args[3]) : 1, args.Length > 4 ? int.Parse(args[4]) : 1));
+                return 0;
+            }
+            if (args.Length == 3 && args[0] == "modelo")
+            {
+                var terminal = new Terminal(args[1]);
+                var rep = terminal.Valores("rep");
+                rep["MODELO"] = args[2];
+                terminal.Gravar("rep", rep);
                 return 0;
             }
             if (args.Length == 4 && args[0] == "conectar")

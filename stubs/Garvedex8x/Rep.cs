@@ -2,9 +2,12 @@
 // of Garvedex8x.cs, on the same state folder: the employer (EE/RE), the serial (RQ "NS"), the paper roll (RQ "BOB": one ticket is
 // printed a punch; "PP" paper low), the MRP's state (RQ "MRP": in error until it holds an employer) and whether the clock is blocked
 // (RQ "TP": no employer or no paper); a state answers "H" when it holds, "D" when not. People are users keyed by PIS (CPF on the 671
-// models); a punch is an event whose card field holds that key (Garvedex8x marcar <ip>_<port> <PIS>).
+// models); a punch is an event whose card field holds that key (Garvedex8x marcar <ip>_<port> <PIS>). The model it plays (027's
+// ModeloEquipamento number, set by Garvedex8x modelo <ip>_<port> <n>) shapes "BOB": the tickets alone on the Super Fácil models and
+// where none is set, "tickets[metres left[roll metres" (a ticket 0.1 m, '.' the decimal mark) on the others.
 using System;
 using System.Collections.Generic;
+using System.Globalization;
 using System.IO;
 using System.Linq;
 
@@ -13,6 +16,7 @@ namespace Garvedex8x
     public static class Rep
     {
         public const int CAPACIDADE_BOBINA = 3000, POUCO_PAPEL = CAPACIDADE_BOBINA / 10;
+        static readonly string[] SUPER_FACIL = { "2", "3", "6" };
         const string DOCUMENTO_INVALIDO = "30", TIPO_DOCUMENTO_INVALIDO = "31";
 
         public static void Registrar(Dictionary<string, Comando> comandos)
@@ -22,7 +26,7 @@ namespace Garvedex8x
             var status = comandos["RQ"];
             comandos["RQ"] = (t, v, d) =>
                 d == "NS" ? new Resposta("NS]" + Serial(t)) :
-                d == "BOB" ? new Resposta("BOB]" + Bobina(t)) :
+                d == "BOB" ? new Resposta("BOB]" + Bobina(t) + Metros(t)) :
                 d == "PP" ? new Resposta("PP]" + Sinal(Bobina(t) <= POUCO_PAPEL)) :
                 d == "MRP" ? new Resposta("MRP]" + Sinal(!t.Lista("empregador").Any())) :
                 d == "TP" ? new Resposta("TP]" + Sinal(Bobina(t) <= 0 || !t.Lista("empregador").Any())) :
@@ -31,6 +35,11 @@ namespace Garvedex8x
 
         /// <summary>The tickets left on the roll.</summary>
         static int Bobina(Terminal t) => Math.Max(0, CAPACIDADE_BOBINA - t.Lista("eventos").Count);
+
+        /// <summary>"[metres left[roll metres" on the models that answer them; "" on the Super Fácil ones or with no model set.</summary>
+        static string Metros(Terminal t) =>
+            !t.Valores("rep").TryGetValue("MODELO", out string modelo) || SUPER_FACIL.Contains(modelo) ? "" :
+            string.Format(CultureInfo.InvariantCulture, "[{0:0.0}[{1}", Bobina(t) / 10.0, CAPACIDADE_BOBINA / 10);
 
         static string Sinal(bool ativo) => ativo ? "H" : "D";
 

@@ -66,6 +66,7 @@ namespace Galnelia.Comunicacao.Tests
         [Fact]
         public void Gerenciamento_AvisaConexaoEBobina()
         {
+            Servidor.Main(new[] { "modelo", "127.0.0.1_" + s_porta, "0" });   // a plain Prisma: "tickets[metres[metres"
             Terminal.Marcar(PIS_A);
             var estados = new BlockingCollection<string>();
             m_gerenciamento.EstadoConexao += (id, conectado) => estados.Add("conectado " + conectado);

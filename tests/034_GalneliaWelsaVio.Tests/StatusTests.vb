@@ -33,6 +33,10 @@ Public Class StatusTests
         Relogio.Gravar("empregador", {New String() {"1", "11222333000181", "", "Padaria", "Centro"}})
         Relogio.Gravar("eventos", Enumerable.Range(1, Rep.CAPACIDADE_BOBINA - Rep.POUCO_PAPEL).Select(Function(nsr) {nsr.ToString(), "1", "12345678919", "01/01/2025 08:00:00", "1", "1", "0"}))
         Assert.Equal({"0", "0", "2700", "D", "D", "300", "D", "D", "H"}, ReceberStatus(equipamento))
+
+        ' A plain Prisma adds the metres left and the roll's; the tickets come first, and the paper rows still answer.
+        Servidor.Main({"modelo", "127.0.0.1_" & Porta, CStr(Comunicacao8x.ModeloEquipamento.Prisma)})
+        Assert.Equal({"0", "0", "2700", "D", "D", "300[30.0[300", "D", "D", "H"}, ReceberStatus(NovoEquipamento("Recepcao")))
     End Sub
 
 End Class
