@@ -102,8 +102,10 @@ namespace ComunicadorBrinorix.Classes
                 }
                 mdData = sBuilder.ToString();
             }
-            long result = long.Parse(mdData.Substring(mdData.Length - 18, 17), System.Globalization.NumberStyles.HexNumber);
-            return result % 10000000;
+            long result = 0;
+            foreach (char ch in mdData.Substring(mdData.Length - 18, 17))
+                result = (result * 16 + Convert.ToInt32(ch.ToString(), 16)) % 10000000;
+            return result;
         }
 
         internal static string ApenasDigitos(string str)
