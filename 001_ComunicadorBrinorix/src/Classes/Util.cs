@@ -151,7 +151,7 @@ namespace ComunicadorBrinorix.Classes
                 new DirectoryInfo(diretorio);
 
                 // Pode acessar o diretório, verifica se existe
-                if (!Directory.Exists(caminhoNomeArquivo))
+                if (!Directory.Exists(diretorio))
                     return false;
 
                 return true;
