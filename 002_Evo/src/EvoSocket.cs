@@ -316,10 +316,11 @@ namespace Evo
             var timeout = TimeSpan.FromSeconds(timeoutSegundos);
             while (stopWatch.Elapsed < timeout)
             {
-                if (ProcessoCancelado&& ignoraCancelamento)
+                if (ProcessoCancelado&& !ignoraCancelamento)
                 {
                     EvoSocket.ProcessoCancelado = false;
                     EvoServer.ProcessoCancelado = false;
+                    m_mensagensAguardando.TryRemove(mensagem, out _);
                     throw new EvoCancellationException();
                 }
                 if (!m_mensagensAguardando.ContainsKey(mensagem))
@@ -328,6 +329,7 @@ namespace Evo
                 }
                 Thread.Sleep(10);
             }
+            m_mensagensAguardando.TryRemove(mensagem, out _);
             throw new EvoException("Tempo limite excedido.");
         }
 

@@ -171,6 +171,30 @@ namespace Evo.Tests
         }
 
         [Fact]
+        public void Recebimento_CanceladoDevolveOsRegistrosJaLidos()
+        {
+            // In process, as frmRECEBER runs it: the clock marks each page it sends as read.
+            Relogio("punch 1 2 40 1 2");
+            var relogio = Iniciar(Path.Combine(Bin, "EvoClock.exe"), $"{SERIAL} connect {m_porta} 30 2");
+            var servidor = new EvoServer(new EvoServerOptions { Porta = m_porta });
+            try
+            {
+                servidor.Iniciar();
+                var socket = servidor.BuscarSocket(SERIAL);
+
+                // Cancel pressed while receiving: the page already read comes back instead of being lost.
+                EvoSocket.ProcessoCancelado = true;
+                var registros = socket.ReceberRegistros(new RecebimentoRegistroService());
+                Assert.Equal(new[] { "0000000001", "0000000002" }, registros.Select(r => r.NumeroIdentificador));
+            }
+            finally
+            {
+                servidor.Parar();
+                if (!relogio.WaitForExit(10000)) relogio.Kill();
+            }
+        }
+
+        [Fact]
         public void SemRelogio_TempoLimiteInformado()
         {
             Assert.Contains("Tempo limite de conexão excedido.", Evo("env 1 /datahora", comRelogio: false));
