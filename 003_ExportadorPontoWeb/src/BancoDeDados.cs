@@ -50,9 +50,10 @@ namespace ExportadorPontoWeb
             {
                 while (!arq.EndOfStream)
                 {
-                    // Keys and values are upper-cased, so server, database and connection text all
-                    // reach the connection string in upper case.
-                    var linha = arq.ReadLine().ToUpper().Trim();
+                    // Keys are matched upper-cased; server, database and connection text keep
+                    // their original case in the connection string.
+                    var linhaOriginal = arq.ReadLine().Trim();
+                    var linha = linhaOriginal.ToUpper();
                     // The empty check runs first, so Substring(0, 1) never sees an empty line.
                     if (string.IsNullOrEmpty(linha.Trim()) || linha.Substring(0, 1) == "#")
                         continue;
@@ -74,7 +75,7 @@ namespace ExportadorPontoWeb
                     }
                     else if (linha.StartsWith("SERVIDOR"))
                     {
-                        dados.Servidor = linha.Substring(linha.IndexOf(':') + 1);
+                        dados.Servidor = linhaOriginal.Substring(linha.IndexOf(':') + 1);
                     }
                     else if (linha.StartsWith("CONEXAO-X"))
                     {
@@ -82,11 +83,11 @@ namespace ExportadorPontoWeb
                     }
                     else if (linha.StartsWith("CONEXAO"))
                     {
-                        dados.Conexao = linha.Substring(linha.IndexOf(':') + 1).Trim();
+                        dados.Conexao = linhaOriginal.Substring(linha.IndexOf(':') + 1).Trim();
                     }
                     else if (linha.StartsWith("NOME_BANCOS"))
                     {
-                        dados.NomeBanco = linha.Substring(linha.IndexOf(':') + 1).Trim();
+                        dados.NomeBanco = linhaOriginal.Substring(linha.IndexOf(':') + 1).Trim();
                     }
                     else if (linha.StartsWith("PROVEDOR") && linha.Substring(linha.IndexOf(':') + 1).Trim() == "MICROSOFT")
                         dados.UsaOracleMS = true;
