@@ -59,6 +59,10 @@ namespace ExportadorPontoWeb {
                                     string sqlIdsOrdenados = this.RetornarConsultaSqlFonteDeDadosIdsOrdenados(dataEncerramentoCalculos, ultimoIdEnviado);
 
                                     using (DataTable tabelaIdsOrdenados = this._conexao.RetornaTabela(sqlIdsOrdenados, 100000)) {
+                                        if (tabelaIdsOrdenados.Rows.Count == 0) {
+                                            break;
+                                        }
+
                                         // Splits the ordered ids into slices of TAMANHO_LOTE. Each
                                         // slice is loaded in full and sent as a single post.
                                         for (int i = 0; i < tabelaIdsOrdenados.Rows.Count; i += TAMANHO_LOTE) {
