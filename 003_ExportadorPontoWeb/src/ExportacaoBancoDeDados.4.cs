@@ -517,7 +517,7 @@ namespace ExportadorPontoWeb
                         new ConfiguracaoDTO
                         {
                             Chave = "ExibirHorasTotaisEmDecimal",
-                            Valor = "0"
+                            Valor = "1"
                         }
                     );
                 }
