@@ -421,7 +421,8 @@ namespace ExportadorPontoWeb
                     }
 
                     //Incluir o Responsável da Tabela Principal
-                    if (dr["pessoa_responsavel_id"] != DBNull.Value)
+                    // n_pis is null when the join found no exported responsible person.
+                    if (dr["n_pis"] != DBNull.Value)
                     {
                         estrutura.Responsaveis.Add(new EstruturaDTO.EstruturaFuncionarioDTO
                         {

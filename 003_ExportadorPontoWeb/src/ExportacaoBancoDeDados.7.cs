@@ -197,11 +197,13 @@ namespace ExportadorPontoWeb
 			sql.Append("FROM (estruturas e ");
 			// LEFT JOIN keeps structures that have no responsible person. For those rows, f.n_pis
 			// comes back as null.
-			sql.Append("LEFT JOIN funcionarios f ON e.pessoa_responsavel_id = f.id) ");
-
 			if (!ExportacaoFiltros.ExportarFuncionariosDemitidos)
 			{
-				sql.Append("WHERE f.demissao IS NULL AND f.invisivel = " + _conexao.BooleanSQL(false) + " ");
+				sql.Append("LEFT JOIN (SELECT * FROM funcionarios WHERE demissao IS NULL AND invisivel = " + _conexao.BooleanSQL(false) + ") f ON e.pessoa_responsavel_id = f.id) ");
+			}
+			else
+			{
+				sql.Append("LEFT JOIN funcionarios f ON e.pessoa_responsavel_id = f.id) ");
 			}
 
 			// Esta ordenação é utilizada para montar a hierarquia
@@ -752,9 +754,11 @@ namespace ExportadorPontoWeb
 		private string BuscarCnpjEmpresaPrincipal()
 		{
 			// The trailing 1 is passed to PreparaSelectComando together with the query. Only the
-			// first cell of the first row is read.
-			_conexao.PreparaSelectComando("SELECT cnpj FROM empresas WHERE id > 1", 1);
-			return _conexao.RetornaSelectComando().Rows[0][0].ToString();
+			// first cell of the first row is read. Company 1 is the program's own entry; with no
+			// other company there is no main CNPJ.
+			_conexao.PreparaSelectComando("SELECT cnpj FROM empresas WHERE id > 1 ORDER BY id", 1);
+			var tabela = _conexao.RetornaSelectComando();
+			return tabela.Rows.Count > 0 ? tabela.Rows[0][0].ToString() : null;
 		}
 
 		/// <summary>
