@@ -324,12 +324,8 @@ namespace ExportadorPontoWeb
             }
 
             string mensagemTotal = mensagemAgrupada.ToString();
-            // Takes everything before the last ", " in the built text. With no Informacoes, every
-            // block ends in a space, a line break and 20 spaces, so the ", " cut is the one
-            // written after the row number. That drops the final block's error texts as well as
-            // the padding. With an empty Erros list no ", " exists, LastIndexOf returns -1 and
-            // Remove throws.
-            return mensagemTotal.Remove(mensagemTotal.LastIndexOf(", ")); 
+            // Drops the trailing padding, line break and the last ", " separator, if any.
+            return mensagemTotal.TrimEnd().TrimEnd(','); 
         }
     }
 
@@ -379,14 +375,13 @@ namespace ExportadorPontoWeb
                 return string.Empty;
             }
 
-            // Any text whose length is at most length is returned whole, whatever startIndex is.
-            // Longer text goes to Substring, which throws when startIndex + length runs past the
-            // end. Example: "abcdef" with (4, 3) throws.
-            if (texto.Length <= length)
+            // A startIndex at or past the end gives an empty string. A field running past the
+            // end is cut at the end of the text. Example: "abcdef" with (4, 3) gives "ef".
+            if (texto.Length <= startIndex)
             {
-                return texto;
+                return string.Empty;
             }
-            return texto.Substring(startIndex, length);
+            return texto.Substring(startIndex, Math.Min(length, texto.Length - startIndex));
         }
 
         public static int SafeInt(this object texto)
