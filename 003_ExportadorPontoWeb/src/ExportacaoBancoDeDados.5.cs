@@ -134,7 +134,11 @@ namespace ExportadorPontoWeb
                 // group, Configuracao is "coluna=evento" pairs joined by "|". For example, rows
                 // (A, E1) and (B, E2) in list L give "A=E1|B=E2".
                 var ltListaCamposExportacaoCalculo = listaCamposExportacaoCalculo.Rows.Cast<DataRow>().Select(x => new { Coluna = x.Field<string>("coluna"), Evento = x.Field<string>("evento"), NomeLista = x.Field<string>("lista") }).GroupBy(x => x.NomeLista).ToList();
-                for (int i = RetornarIndicePrimeiraLinhaExportacao(); i < ltListaCamposExportacaoCalculo.Count; i++)
+                // This step posts the layouts first, so its resume row counts them before the lists.
+                int totalLayouts;
+                using (var layouts = _conexao.RetornaTabela("select distinct nome from layouts"))
+                    totalLayouts = layouts.Rows.Count;
+                for (int i = Math.Max(0, RetornarIndicePrimeiraLinhaExportacao() - totalLayouts); i < ltListaCamposExportacaoCalculo.Count; i++)
                 {
                     AtualizarUltimoPassoExportacao(listaCamposExportacaoCalculo.Rows.Count);
                     var item = ltListaCamposExportacaoCalculo[i];
@@ -151,7 +155,7 @@ namespace ExportadorPontoWeb
                         List<string> dadosExtra = new List<string>() {
                         $"{_traducao.TraduzPalavra("Nome")}: {listaCamposExportacaoCalculoDto.NomeLista}",
                         };
-                        LancarErro(resposta, _passoExportacao, i, dadosExtra);
+                        LancarErro(resposta, _passoExportacao, totalLayouts + i, dadosExtra);
                     }
                 }
             }

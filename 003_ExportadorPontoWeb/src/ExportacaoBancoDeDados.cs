@@ -431,6 +431,7 @@ namespace ExportadorPontoWeb
 			_passoExportacao = PassosExportacao.Horarios;
 			_mensagemProgresso = _traducao.TraduzPalavra("Exportando") + " " + _traducao.TraduzPalavra("horários").ToLower();
 			List<HorarioDTO> cadastrosEscalaMensal = new List<HorarioDTO>();
+			int indicePrimeiraLinha = RetornarIndicePrimeiraLinhaExportacao();
 			// Read once per step and applied to every schedule. When set, it forces blank days to
 			// be filled as days off, overriding the value from BuscarOpcoesHorario.
 			bool preencherFolga = RetornaPreencherFolgaConfigs();
@@ -441,7 +442,7 @@ namespace ExportadorPontoWeb
 				source = dataTable.Rows.Cast<DataRow>().GroupBy((DataRow x) => x["numero"])
 					.Select((IGrouping<object, DataRow> x) => x.Select((DataRow y) => y).ToList())
 					.ToList<List<DataRow>>();
-				for (int i = RetornarIndicePrimeiraLinhaExportacao(); i <= source.Count - 1; i++)
+				for (int i = 0; i <= source.Count - 1; i++)
 				{
 					AtualizarUltimoPassoExportacao(dataTable.Rows.Count);
 					List<DataRow> list = source[i];
@@ -470,8 +471,8 @@ namespace ExportadorPontoWeb
 						using DataTable dataTableTolerancia = _conexao.RetornaTabela($"select * from tolerancia_especifica where horario_num = {horarioDTO.Numero}");
 						horarioDTO.ToleranciaEspecifica = BuscarToleranciasEspecificaHorario(dataTableTolerancia);
 					}
-					RequisicaoHttpResultado requisicaoHttpResultado = _requisicaoIntegracaoExterna.Post("Horarios", horarioDTO);
-					if (requisicaoHttpResultado.Erro)
+					RequisicaoHttpResultado requisicaoHttpResultado = (i >= indicePrimeiraLinha) ? _requisicaoIntegracaoExterna.Post("Horarios", horarioDTO) : null;
+					if (requisicaoHttpResultado != null && requisicaoHttpResultado.Erro)
 					{
 						List<string> list2 = new List<string>
 						{
@@ -500,7 +501,7 @@ namespace ExportadorPontoWeb
 				return;
 			}
 			_mensagemProgresso = _traducao.TraduzPalavra("Exportando") + " " + _traducao.TraduzPalavra("horários de escalas mensais").ToLower();
-			for (int j = 0; j < cadastrosEscalaMensal.Count; j++)
+			for (int j = Math.Max(0, indicePrimeiraLinha - source.Count); j < cadastrosEscalaMensal.Count; j++)
 			{
 				Progresso(_mensagemProgresso, j + 1, cadastrosEscalaMensal.Count);
 				HorarioDTO horarioEscalaMensal = cadastrosEscalaMensal[j];
@@ -517,9 +518,9 @@ namespace ExportadorPontoWeb
 						_traducao.TraduzPalavra("Número") + " " + _traducao.TraduzPalavra("do").ToLower() + " " + _traducao.TraduzPalavra("Horário") + ": " + horarioEscalaMensal.Numero
 					};
 					List<string> linhaBaseEscalaMensal = list3;
-					// This error carries index j from the copy list, not a row of the horarios
-					// table.
-					LancarErro(requisicaoHttpResultadoEscalaMensal, _passoExportacao, j, linhaBaseEscalaMensal);
+					// This error carries index j from the copy list offset by the group count, so
+					// a resume skips every group and continues in the copy list.
+					LancarErro(requisicaoHttpResultadoEscalaMensal, _passoExportacao, source.Count + j, linhaBaseEscalaMensal);
 				}
 			}
 		}

@@ -140,12 +140,15 @@ namespace ExportadorPontoWeb.Tests
 
             var portaria = _s.Colecao("Equipamentos")[0];
             Assert.Equal(37, (int)portaria["tipo"]);
+            // Equipment without a company goes out under the first company, not the program's own entry (id 1).
+            Assert.Equal("11222333000181", (string)_s.Colecao("Equipamentos")[1]["empresaCnpjCpf"]);
             Assert.Equal(new[] { "11222333000181", "44555666000172" }, portaria["empresasRelacionadasCnpjCpf"].Select(x => (string)x));
             Assert.Equal(new[] { "NUMEROSERIAL=00014003500001", "TIPOCOMUNICACAO=5", "IP=127.0.0.1", "PORTA=3000" },
                 _s.Colecao("ConfiguracaoEquipamento")[0]["configuracoes"].Select(x => (string)x));
 
             Assert.Equal(new[] { "ExtrasNoturnasAteUltimaBatida=1", "ColunasPontoDiario=Entrada 1|Saída 1|Entrada 2|Saída 2" },
                 _s.Colecao("Configuracoes").Take(2).Select(c => $"{c["chave"]}={c["valor"]}"));
+            Assert.Equal("1", (string)_s.Colecao("Configuracoes").Single(c => (string)c["chave"] == "ExibirHorasTotaisEmDecimal")["valor"]);
             Assert.Equal(new[] { "{3}-{5}", "{7}" }, _s.Colecao("ColunasMix").Select(c => (string)c["formula"]));
             Assert.Equal(new[] { 3, 2 }, _s.Colecao("LayoutImportacaoFuncionario")[0]["itens"].Select(x => (int)x["tipoCampo"]));
             Assert.Equal(new[] { 1, 3 }, _s.Colecao("ExtrasEspecificas")[0]["extra"].Select(x => (int)x["numero"]));
@@ -200,6 +203,25 @@ namespace ExportadorPontoWeb.Tests
         }
 
         [Fact]
+        public void RetomaHorariosComAsCopiasDeEscalaMensal()
+        {
+            // Schedule 3 has no name, so the service refuses it after 1 and 2 went out; the copy
+            // of schedule 2 (Bruno's monthly rotation) is due at the end of the step.
+            _s.NovoBanco("INSERT INTO horarios (numero, nome, dia_semana, entrada1, saida1, carga) VALUES (3, NULL, 1, '08:00', '17:00', 480)");
+            var execucao = Exportar(new[] { Opcao.Repetir }, antesDeResponder: n =>
+            {
+                var estado = _s.Estado;
+                foreach (JObject h in estado["Horarios"]) h["enviadoAntes"] = true;
+                _s.Estado = estado;
+                _s.Executar("UPDATE horarios SET nome = 'Extra' WHERE numero = 3");
+            });
+
+            Assert.Single(execucao.Erros);
+            Assert.Equal(new[] { "1 0 Comercial:True", "2 0 Noturno:True", "3 0 Extra:", "2 2 Noturno - Escala Mensal:", "4 1 12x36:", "5 1 Revezamento:" },
+                _s.Colecao("Horarios").Select(h => $"{h["numero"]} {h["tipo"]} {h["descricao"]}:{h["enviadoAntes"]}"));
+        }
+
+        [Fact]
         public void LotesDeDuzentasBatidas()
         {
             // 201 punch-card days of Ana after the two of the small database; the last one is of
@@ -213,6 +235,30 @@ namespace ExportadorPontoWeb.Tests
             Assert.Contains("Linha: 3", execucao.Erros[0]);
             Assert.Equal(200, _s.Colecao("Batidas").Count);
             Assert.Contains("Processo concluído", _s.Log);
+        }
+
+        [Fact]
+        public void EstruturasSemResponsavelExportado()
+        {
+            // Comercial has no responsible person and Logistica's (Caio) is dismissed; Vendas hangs under Comercial.
+            _s.NovoBanco("INSERT INTO estruturas (descricao, cod_estrutura, pessoa_responsavel_id) VALUES ('Comercial', '002', NULL)",
+                "INSERT INTO estruturas (descricao, cod_estrutura, pessoa_responsavel_id) VALUES ('Logistica', '003', 3)",
+                "INSERT INTO estruturas (descricao, cod_estrutura, pessoa_responsavel_id) VALUES ('Vendas', '002001', 1)");
+            Exportar();
+
+            Assert.Contains("Processo concluído", _s.Log);
+            Assert.Equal(new[] { "Comercial::0", "Diretoria::1", "Fabrica:Diretoria:2", "Logistica::0", "Vendas:Comercial:1" },
+                _s.Colecao("Estruturas").Select(e => $"{e["descricao"]}:{e["estruturaPaiDescricao"]}:{e["responsaveis"].Count()}").OrderBy(x => x));
+        }
+
+        [Fact]
+        public void BancoSemEmpresasAlemDaDoSistema()
+        {
+            _s.NovoBanco("DELETE FROM empresas WHERE id > 1");
+            Exportar(new[] { Opcao.IgnorarTodos });
+
+            Assert.Contains("Processo concluído", _s.Log);
+            Assert.Equal(2, _s.Colecao("Equipamentos").Count);
         }
 
         [Fact]
