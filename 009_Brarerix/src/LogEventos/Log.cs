@@ -59,7 +59,7 @@ namespace Brarerix.LogEventos {
 
                     if (readFile == true)
                     {
-                        fileLog = new FileStream(caminhoNomeLog, FileMode.Open);
+                        fileLog = new FileStream(caminhoNomeLog, FileMode.Open, FileAccess.Read, FileShare.ReadWrite);
                     }
                     else if (File.Exists(caminhoNomeLog) == true && forceCreate == false)
                     {
@@ -156,11 +156,12 @@ namespace Brarerix.LogEventos {
                 try
                 {
                     mtx.WaitOne();
-                    //Maneira de abrir o arquivo para ler e liberar em seguida
-                    this.CriarAbrirArquivo(false,true);
 
                     try
                     {
+                        //Maneira de abrir o arquivo para ler e liberar em seguida
+                        this.CriarAbrirArquivo(false,true);
+
                         if (arrConteudo == null)
                         {
                             throw new ArgumentException("O array informado esta inválido.", "arrConteudo");
@@ -188,8 +189,14 @@ namespace Brarerix.LogEventos {
                     {
                         // Reopens the file for writing before releasing the mutex, so later writes
                         // find a writable stream.
-                        CriarAbrirArquivo(false, false);
-                        mtx.ReleaseMutex();
+                        try
+                        {
+                            CriarAbrirArquivo(false, false);
+                        }
+                        finally
+                        {
+                            mtx.ReleaseMutex();
+                        }
                     }
                 }
 
@@ -241,7 +248,10 @@ namespace Brarerix.LogEventos {
 
                         if (OnExcecao != null)
                         {
-                            OnExcecao.BeginInvoke(excecaoLog.GetType().FullName,excecaoLog.Message, null, null);
+                            foreach (ExcecaoDelegate handler in OnExcecao.GetInvocationList())
+                            {
+                                handler.BeginInvoke(excecaoLog.GetType().FullName,excecaoLog.Message, null, null);
+                            }
                         }
                         return;
                     }
@@ -271,8 +281,8 @@ namespace Brarerix.LogEventos {
                             case TipoMensagem.Excecao:
                                 Texto = string.Format("<{0}> {1} - {2}", debug, "EXCEÇÃO", mensagem);
 
-                                // Skips this frame. GetFrame(2) assumes at least three frames
-                                // exist above GravarInfoLog.
+                                // Skips this frame. GetFrame(1) is the method that called
+                                // AdicionarExcecao.
                                 StackTrace st = new StackTrace(1, true);
                                 StackFrame[] sfArray = st.GetFrames();
 
@@ -288,7 +298,7 @@ namespace Brarerix.LogEventos {
 
                                 if (excecao != null)
                                 {
-                                    Texto += string.Format("\r\nFunção: {0} \r\nTipo: {1} \r\nMensagem: {2}", st.GetFrame(2).GetMethod().Name,
+                                    Texto += string.Format("\r\nFunção: {0} \r\nTipo: {1} \r\nMensagem: {2}", st.GetFrame(1).GetMethod().Name,
                                                                                                                   excecao.GetType().FullName,
                                                                                                                   excecao.Message);
                                 }
@@ -351,7 +361,10 @@ namespace Brarerix.LogEventos {
                         // the async OnExcecao event.
                         if (OnExcecao != null)
                         {
-                            OnExcecao.BeginInvoke(excecaoGeral.GetType().FullName,excecaoGeral.Message, null, null);
+                            foreach (ExcecaoDelegate handler in OnExcecao.GetInvocationList())
+                            {
+                                handler.BeginInvoke(excecaoGeral.GetType().FullName,excecaoGeral.Message, null, null);
+                            }
                         }
                     }
                 }
