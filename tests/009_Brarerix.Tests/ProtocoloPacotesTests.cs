@@ -97,6 +97,29 @@ namespace Brarerix.Tests
         }
 
         [Fact]
+        public void ClienteTCP_ModuloCai_AvisaOsDoisAssinantesDeOnDesconecta()
+        {
+            var cliente = new ClienteTCP();
+            var aviso1 = new ManualResetEventSlim();
+            var aviso2 = new ManualResetEventSlim();
+            cliente.OnDesconecta += () => aviso1.Set();
+            cliente.OnDesconecta += () => aviso2.Set();
+            var aceite = servidor.AcceptTcpClientAsync();
+            cliente.Conectar("127.0.0.1", ((IPEndPoint)servidor.LocalEndpoint).Port, 3000);
+            Assert.True(aceite.Wait(5000));
+            modulo = aceite.Result;
+
+            modulo.Client.LingerState = new LingerOption(true, 0);
+            modulo.Close();
+            try { for (int i = 0; i < 50; i++, Thread.Sleep(100)) cliente.Enviar("x"); }
+            catch (Exception) { }
+
+            Assert.True(aviso1.Wait(5000));
+            Assert.True(aviso2.Wait(5000));
+            Assert.False(cliente.ConexaoAberta);
+        }
+
+        [Fact]
         public void Conectar_Recusado_E_EnviarSemConexao_LancamClienteTCPException()
         {
             int porta = ((IPEndPoint)servidor.LocalEndpoint).Port;

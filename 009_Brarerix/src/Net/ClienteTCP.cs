@@ -50,7 +50,7 @@ namespace Brarerix.Net
                 // Raised asynchronously on a thread-pool thread, so handlers must not touch UI
                 // controls directly. It fires on every check that finds the link closed, including
                 // after Desconectar.
-                if (OnDesconecta != null) OnDesconecta.BeginInvoke(null, null);
+                if (OnDesconecta != null) foreach (DesconectaDelegate chamada in OnDesconecta.GetInvocationList()) chamada.BeginInvoke(null, null);
             }
         }
 
@@ -97,7 +97,7 @@ namespace Brarerix.Net
                 }
 
                 // Stream and client are closed only when the loop exits normally. On an exception
-                // they stay open and only OnExcecao is raised.
+                // they stay open, and OnExcecao and then OnDesconecta are raised.
                 if (streamDados != null)
                     streamDados.Close();
 
@@ -108,12 +108,16 @@ namespace Brarerix.Net
 
             catch(Exception excecao)
             {
+                conexaoAberta = false;
+
                 if (OnExcecao != null)
                 {
                     // Only the type name and message reach the handler. The loop does not restart,
                     // so reception stops after any exception.
-                    OnExcecao.BeginInvoke(excecao.GetType().FullName, excecao.Message, null, null);
+                    foreach (ExcecaoDelegate chamada in OnExcecao.GetInvocationList()) chamada.BeginInvoke(excecao.GetType().FullName, excecao.Message, null, null);
                 }
+
+                if (OnDesconecta != null) foreach (DesconectaDelegate chamada in OnDesconecta.GetInvocationList()) chamada.BeginInvoke(null, null);
             }
         }
 
