@@ -59,7 +59,7 @@ namespace Brarerix.Net
 				if(!String.IsNullOrEmpty(CaminhoNomeLog))
 					GravarInfoLog(msg);
 				if(OnRecebeDados!=null)
-					OnRecebeDados.BeginInvoke(idPacote,DateTime.Now,dados,null,null);
+					foreach(MonitorPacoteDelegate chamada in OnRecebeDados.GetInvocationList()) chamada.BeginInvoke(idPacote,DateTime.Now,dados,null,null);
 			}
 		}
 
@@ -77,7 +77,7 @@ namespace Brarerix.Net
 				if(!String.IsNullOrEmpty(CaminhoNomeLog))
 					GravarInfoLog(msg);
 				if(OnEnviaDados!=null)
-					OnEnviaDados.BeginInvoke(idPacote,DateTime.Now,dados,null,null);
+					foreach(MonitorPacoteDelegate chamada in OnEnviaDados.GetInvocationList()) chamada.BeginInvoke(idPacote,DateTime.Now,dados,null,null);
 			}
 		}
 
@@ -98,7 +98,7 @@ namespace Brarerix.Net
 				if(!String.IsNullOrEmpty(CaminhoNomeLog))
 					GravarInfoLog(msg);
 				if(OnStatus!=null)
-					OnStatus.BeginInvoke(idPacote,DateTime.Now,dados,null,null);
+					foreach(MonitorPacoteDelegate chamada in OnStatus.GetInvocationList()) chamada.BeginInvoke(idPacote,DateTime.Now,dados,null,null);
 			}
 		}
 
@@ -112,7 +112,7 @@ namespace Brarerix.Net
 				if(!String.IsNullOrEmpty(CaminhoNomeLog))
 					GravarInfoLog(msg);
 				if(OnConexaoEstabelecida!=null)
-					OnConexaoEstabelecida.BeginInvoke(DateTime.Now,host,porta,null,null);
+					foreach(MonitorConexaoEstabelecidaDelegate chamada in OnConexaoEstabelecida.GetInvocationList()) chamada.BeginInvoke(DateTime.Now,host,porta,null,null);
 			}
 		}
 
@@ -126,7 +126,7 @@ namespace Brarerix.Net
 				if(!String.IsNullOrEmpty(CaminhoNomeLog))
 					GravarInfoLog(msg);
 				if(OnConexaoEncerrada!=null)
-					OnConexaoEncerrada.BeginInvoke(DateTime.Now,null,null);
+					foreach(MonitorConexaoEncerradaDelegate chamada in OnConexaoEncerrada.GetInvocationList()) chamada.BeginInvoke(DateTime.Now,null,null);
 			}
 		}
 
@@ -170,7 +170,7 @@ namespace Brarerix.Net
 					}
 				}catch(Exception e){
 					if(OnExcecao!=null){
-						OnExcecao.BeginInvoke(e.GetType().FullName,e.Message,null,null);
+						foreach(ExcecaoDelegate chamada in OnExcecao.GetInvocationList()) chamada.BeginInvoke(e.GetType().FullName,e.Message,null,null);
 					}				
 				}
 			}

@@ -171,7 +171,7 @@ namespace Brarerix.Net.Protocolo
 			}
 			catch(Exception e){
 				if(OnExcecao!=null){
-					OnExcecao.BeginInvoke(e.GetType().FullName,e.Message,null,null);
+					TratarExcecao(e.GetType().FullName,e.Message);
 				}
 				if(monitor!=null){
 					monitor.ExibeStatus("Monitor.ProcessaByte: "+e.Message);
