@@ -3,6 +3,7 @@ using System.Diagnostics;
 using System.Net;
 using System.Net.Sockets;
 using System.Text;
+using System.Threading;
 using System.Threading.Tasks;
 using Brarerix.Net;
 using Xunit;
@@ -12,17 +13,20 @@ namespace Brarerix.Tests
     /// <summary>A module on 127.0.0.1 that answers one UDP request (unicast only, never broadcast).</summary>
     internal sealed class ModuloUdp : IDisposable
     {
-        private readonly UdpClient udp = new UdpClient(new IPEndPoint(IPAddress.Loopback, 0));
+        private readonly UdpClient udp;
         private readonly Task<string> pedido;
 
         public int Porta { get { return ((IPEndPoint)udp.Client.LocalEndPoint).Port; } }
 
-        public ModuloUdp(string resposta)
+        /// <param name="atraso">ms before answering, e.g. after the asker gave up waiting.</param>
+        public ModuloUdp(string resposta, int porta = 0, string ip = "127.0.0.1", int atraso = 0)
         {
+            udp = new UdpClient(new IPEndPoint(IPAddress.Parse(ip), porta));
             pedido = Task.Run(() =>
             {
                 IPEndPoint origem = null;
                 byte[] recebido = udp.Receive(ref origem);
+                Thread.Sleep(atraso);
                 if (resposta != null)
                 {
                     byte[] b = Encoding.ASCII.GetBytes(resposta);
@@ -85,6 +89,33 @@ namespace Brarerix.Tests
                 Assert.Equal(StatusConexaoTibbo.SemResposta, new Tibbo(mudo.Porta).ObterStatusConexaoModulo("127.0.0.1", 300));
                 Assert.Equal("X", mudo.Pedido);
             }
+        }
+
+        /// <summary>Leaves in the Tibbo's socket the late answer ("A…", connection open) of a module on 127.0.0.2.</summary>
+        private static Tibbo ComRespostaAtrasadaDeOutroModulo(out int porta)
+        {
+            using (var outro = new ModuloUdp("A0.0.0.0/1001/N*-IC/0/56/78", 0, "127.0.0.2", 300))
+            {
+                porta = outro.Porta;
+                var tibbo = new Tibbo(porta);
+                TibboInfo info;
+                Assert.Equal(1, tibbo.BuscaModulo("127.0.0.2", 100, out info));
+                Assert.Equal("X", outro.Pedido);
+                return tibbo;
+            }
+        }
+
+        [Fact]
+        public void RespostaAtrasadaDeOutroModulo_NaoEhTomadaPelaDoModuloPedido()
+        {
+            int porta;
+            Tibbo tibbo = ComRespostaAtrasadaDeOutroModulo(out porta);
+            using (var modulo = new ModuloUdp("A0.0.0.0/1001/N*-IF/0/12/34", porta))
+                Assert.Equal(StatusConexaoTibbo.Fechada, tibbo.ObterStatusConexaoModulo("127.0.0.1", 3000));
+
+            tibbo = ComRespostaAtrasadaDeOutroModulo(out porta);
+            using (var modulo = new ModuloUdp("D", porta))
+                Assert.Equal(RetornoLoginTibbo.SenhaInvalida, tibbo.Login("127.0.0.1", "senha1", 3000));
         }
 
         [Fact]

@@ -125,7 +125,7 @@ namespace Brarerix.Net
                                 if (OnModuloLocalizado != null)
                                 {
                                     //separar as threads, alguns módulos dão atraso na resposta atrapalhando o controle de falhas de busca
-                                    OnModuloLocalizado.BeginInvoke(tibbo,null, null);
+                                    foreach (ModuloLocalizadoDelegate chamada in OnModuloLocalizado.GetInvocationList()) chamada.BeginInvoke(tibbo,null, null);
                                 }
                             }
 						}
@@ -191,7 +191,7 @@ namespace Brarerix.Net
 
 									if (OnModuloLocalizado != null)
 									{
-										OnModuloLocalizado.BeginInvoke(tibbo, null, null);
+										foreach (ModuloLocalizadoDelegate chamada in OnModuloLocalizado.GetInvocationList()) chamada.BeginInvoke(tibbo, null, null);
 									}
 								}
 							}
@@ -376,7 +376,10 @@ namespace Brarerix.Net
 			{
 				if (client.Available > 0)
 			    {	 
-                    byte[] receiveBytes = client.Receive(ref ipEndPoint);
+                    IPEndPoint remetente = new IPEndPoint(IPAddress.Any, 0);
+                    byte[] receiveBytes = client.Receive(ref remetente);
+                    if (!remetente.Address.Equals(ipEndPoint.Address) && !IPAddress.Broadcast.Equals(ipEndPoint.Address))
+                        continue;
                     retorno = encoding.GetString(receiveBytes);
 					//'Obtém.Tipo.Conexão
 
@@ -420,7 +423,10 @@ namespace Brarerix.Net
 				{
 					if (client.Available > 0)
 					{	 
-						byte[] receiveBytes = client.Receive(ref ipEndPoint);
+						IPEndPoint remetente = new IPEndPoint(IPAddress.Any, 0);
+						byte[] receiveBytes = client.Receive(ref remetente);
+						if (!remetente.Address.Equals(ipEndPoint.Address) && !IPAddress.Broadcast.Equals(ipEndPoint.Address))
+							continue;
 						retorno = encoding.GetString(receiveBytes);
 						//'Obtém.IP.Modulo.Conectado
 
@@ -461,7 +467,10 @@ namespace Brarerix.Net
 			{
 				if (client.Available > 0)
 				{	 
-                    byte[] receiveBytes = client.Receive(ref ipEndPoint);					
+                    IPEndPoint remetente = new IPEndPoint(IPAddress.Any, 0);
+                    byte[] receiveBytes = client.Receive(ref remetente);
+                    if (!remetente.Address.Equals(ipEndPoint.Address) && !IPAddress.Broadcast.Equals(ipEndPoint.Address))
+                        continue;
 
 					//Se retornar LA o login ativou o modo de configuração com sucesso!				
                     switch (encoding.GetString(receiveBytes)[0])
@@ -499,7 +508,10 @@ namespace Brarerix.Net
 			{
 				if (client.Available > 0)
 				{	 
-                    byte[] receiveBytes = client.Receive(ref ipEndPoint);
+                    IPEndPoint remetente = new IPEndPoint(IPAddress.Any, 0);
+                    byte[] receiveBytes = client.Receive(ref remetente);
+                    if (!remetente.Address.Equals(ipEndPoint.Address) && !IPAddress.Broadcast.Equals(ipEndPoint.Address))
+                        continue;
 
                     switch (encoding.GetString(receiveBytes)[0])
                     {
@@ -540,7 +552,10 @@ namespace Brarerix.Net
 			{
 				if (client.Available > 0)
 				{	 
-                    byte[] receiveBytes = client.Receive(ref ipEndPoint);
+                    IPEndPoint remetente = new IPEndPoint(IPAddress.Any, 0);
+                    byte[] receiveBytes = client.Receive(ref remetente);
+                    if (!remetente.Address.Equals(ipEndPoint.Address) && !IPAddress.Broadcast.Equals(ipEndPoint.Address))
+                        continue;
 
                     switch (encoding.GetString(receiveBytes)[0])
                     {
