@@ -57,7 +57,7 @@ namespace Galnelia.Autenticacao.Client
         }
         public async Task<DadosVerificarBancoConta> ValidarBancoUsuarioComSenha(int bancoId, string email, string senha)
         {
-            var resposta = await this.requisicao.FazerRequisicaoAsync($"/ContasGalnelia/ValidarBancoUsuarioComSenha?bancoId={bancoId}&email={email}&senha={Uri.EscapeDataString(senha)}", "GET", null);
+            var resposta = await this.requisicao.FazerRequisicaoAsync($"/ContasGalnelia/ValidarBancoUsuarioComSenha?bancoId={bancoId}&email={Uri.EscapeDataString(email)}&senha={Uri.EscapeDataString(senha)}", "GET", null);
             var dados = JsonConvert.DeserializeObject<DadosVerificarBancoConta>(resposta, this.jsonSettings);
             return dados;
         }
