@@ -4,6 +4,7 @@ namespace Ponto4DLL
 {
     using System;
     using System.Collections;
+    using System.Reflection;
     using System.Runtime.CompilerServices;
     using System.Runtime.InteropServices;
     using System.Runtime.InteropServices.ComTypes;
@@ -246,7 +247,7 @@ namespace Ponto4DLL
         {
             // Runs the class's finalizer logic directly, then stops the collector from running it
             // a second time.
-            this.Finalize();
+            typeof(object).GetMethod("Finalize", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(this, null);
             System.GC.SuppressFinalize(this);
         }
     }
