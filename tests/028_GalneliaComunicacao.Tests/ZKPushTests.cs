@@ -81,6 +81,25 @@ namespace Galnelia.Comunicacao.Tests
         }
 
         [Fact]
+        public void Gerenciamento_UmPedidoSemNumeroSerialNaoParaOServidor()
+        {
+            m_gerenciamento.EstadoConexao += (id, conectado) => m_estados.Add(conectado);
+            m_gerenciamento.IniciarGerenciamento(m_dados);
+            for (int tentativa = 0; tentativa < 50; tentativa++)
+            {
+                var pedido = System.Net.WebRequest.Create("http://127.0.0.1:8083/iclock/ping");
+                pedido.Timeout = 2000;
+                try { pedido.GetResponse().Close(); break; }
+                catch (System.Net.WebException e) when (e.Status == System.Net.WebExceptionStatus.ConnectFailure) { System.Threading.Thread.Sleep(100); }
+                catch (System.Net.WebException) { break; }
+            }
+
+            m_aparelho = Aparelho.Ligar(SERIAL);
+
+            Assert.True(m_estados.TryTake(out bool conectado, 10000) && conectado);
+        }
+
+        [Fact]
         public void EnviarDataHora_AcertaORelogio()
         {
             Opcoes("Ajuste=7200");

@@ -75,7 +75,10 @@ namespace Galnelia.Comunicacao.Classes.Equipamentos.ZK
                     var contexto = await m_httpListener.GetContextAsync();
                     var numeroSerial = contexto.Request.QueryString["SN"];
                     if (string.IsNullOrWhiteSpace(numeroSerial))
-                        break;
+                    {
+                        contexto.Response.Close();
+                        continue;
+                    }
 
                     foreach (DadosEquipamento equipamento in m_gerenciamentoComunicacao.ListaEquipamentosGerenciados)
                     {
