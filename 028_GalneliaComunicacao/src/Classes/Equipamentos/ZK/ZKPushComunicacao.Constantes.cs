@@ -48,7 +48,11 @@ namespace Galnelia.Comunicacao.Classes.Equipamentos.ZK
             var request = contexto.Request;
 
             byte[] inputBuffer = new byte[262_144]; //256 KB
-            int inputCount = request.InputStream.Read(inputBuffer, 0, inputBuffer.Length);
+            int inputCount = 0, lidos;
+            while (inputCount < inputBuffer.Length && (lidos = request.InputStream.Read(inputBuffer, inputCount, inputBuffer.Length - inputCount)) > 0)
+            {
+                inputCount += lidos;
+            }
             var inputData = Encoding.ASCII.GetString(inputBuffer, 0, inputCount);
 
             var url = request.RawUrl;
@@ -129,7 +133,7 @@ namespace Galnelia.Comunicacao.Classes.Equipamentos.ZK
 
         private void ResponderPedido(HttpListenerContext contexto, string dados)
         {
-            byte[] buffer = Encoding.ASCII.GetBytes(dados);
+            byte[] buffer = Encoding.UTF8.GetBytes(dados);
             var response = contexto.Response;
             response.Headers.Add("Connection", "close");
             response.ContentType = "text/plain;charset=UTF-8";
@@ -314,8 +318,8 @@ namespace Galnelia.Comunicacao.Classes.Equipamentos.ZK
             var dicionario = new Dictionary<string, string>();
             foreach (var linha in listaChaveValor)
             {
-                var chaveValor = linha.Split('=');
-                dicionario.Add(chaveValor[0], chaveValor[1]);
+                var chaveValor = linha.Split(new[] { '=' }, 2);
+                dicionario.Add(chaveValor[0], chaveValor.Length > 1 ? chaveValor[1] : string.Empty);
             }
             return dicionario;
         }
