@@ -163,51 +163,59 @@ namespace Galnelia.Comunicacao.Classes.LeitoresBiometricos
                 throw new LeitorBiometricoException("Não foi possível inicializar comunicação com o leitor biométrico.");
             }
 
-            if (ClearCaptureImageBuffer() == ResultadoComunicacao.Erro)
+            try
             {
-                FinalizarHamster();
-                return m_dadosBiometria;
-            }
+                if (ClearCaptureImageBuffer() == ResultadoComunicacao.Erro)
+                {
+                    FinalizarHamster();
+                    return m_dadosBiometria;
+                }
 
-            if (LigarLed() == ResultadoComunicacao.Erro)
+                if (LigarLed() == ResultadoComunicacao.Erro)
+                {
+                    FinalizarHamster();
+                    return m_dadosBiometria;
+                }
+
+                if (CapturarBiometria() == ResultadoComunicacao.Erro)
+                {
+                    FinalizarHamster();
+                    return m_dadosBiometria;
+                }
+
+                if (ObterImagemBiometria() == ResultadoComunicacao.Erro)
+                {
+                    FinalizarHamster();
+                    return m_dadosBiometria;
+                }
+
+                if (ExtrairTemplate(templateCompararArray1, ref templateCompararArray1Length) == ResultadoComunicacao.Erro)
+                {
+                    FinalizarHamster();
+                    return m_dadosBiometria;
+                }
+
+                // A second capture is taken, and its template is the one stored and returned. The
+                // first template only confirms that extraction works.
+                if (CapturarBiometria() == ResultadoComunicacao.Erro)
+                {
+                    FinalizarHamster();
+                    return m_dadosBiometria;
+                }
+
+                if (ExtrairTemplate(templateCompararArray2, ref TemplateLength) == ResultadoComunicacao.Erro)
+                {
+                    FinalizarHamster();
+                    return m_dadosBiometria;
+                }
+
+                ArmazenarTemplate(templateCompararArray2, ref TemplateLength);
+            }
+            catch
             {
-                FinalizarHamster();
-                return m_dadosBiometria;
+                m_bioMini_uninit();
+                throw;
             }
-
-            if (CapturarBiometria() == ResultadoComunicacao.Erro)
-            {
-                FinalizarHamster();
-                return m_dadosBiometria;
-            }
-
-            if (ObterImagemBiometria() == ResultadoComunicacao.Erro)
-            {
-                FinalizarHamster();
-                return m_dadosBiometria;
-            }
-
-            if (ExtrairTemplate(templateCompararArray1, ref templateCompararArray1Length) == ResultadoComunicacao.Erro)
-            {
-                FinalizarHamster();
-                return m_dadosBiometria;
-            }
-
-            // A second capture is taken, and its template is the one stored and returned. The
-            // first template only confirms that extraction works.
-            if (CapturarBiometria() == ResultadoComunicacao.Erro)
-            {
-                FinalizarHamster();
-                return m_dadosBiometria;
-            }
-
-            if (ExtrairTemplate(templateCompararArray2, ref TemplateLength) == ResultadoComunicacao.Erro)
-            {
-                FinalizarHamster();
-                return m_dadosBiometria;
-            }
-
-            ArmazenarTemplate(templateCompararArray2, ref TemplateLength);
             
             FinalizarHamster();
             return m_dadosBiometria;
