@@ -71,7 +71,17 @@ namespace Galnelia.Comunicacao.Classes.LeitoresBiometricos
                     continue;
                 }
 
-                if (RetornarEstadoConexaoHamster())
+                bool conectadoHamster;
+                try
+                {
+                    conectadoHamster = RetornarEstadoConexaoHamster();
+                }
+                catch (Exception)
+                {
+                    conectadoHamster = false;
+                }
+
+                if (conectadoHamster)
                 {
                     m_nome = "NITGEN USB";
                     m_conectado = true;
