@@ -2301,7 +2301,7 @@ namespace Galnelia.Comunicacao
                 {
                     if (pessoaEquipamento != null)
                     {
-                        if (dadosEnvio.Excluido || matriculaAntiga != pessoa.Matricula)
+                        if (dadosEnvio.Excluido || matriculaAntiga != dadosEnvio.Pessoa.NumeroIdentificador)
                         {
                             pessoa.Codigo = Convert.ToInt64(matriculaAntiga);
                             pessoa.Operacao = TipoOperacao.Exclusao;
@@ -2451,39 +2451,31 @@ namespace Galnelia.Comunicacao
 
         private void AlterarHorariosPeriodos(long horarioId, List<HorarioPeriodoJson> horariosPeriodos, ControliDAcessoConfiguracao configuracao)
         {
-            var url = CriarUrlServidor(configuracao, ALTERAR_OBJETO);
+            var url = CriarUrlServidor(configuracao, REMOVER_OBJETO);
+            var condicao = new Dictionary<string, long> { { "=", horarioId } };
+            var objeto = new
+            {
+                object_name = OBJETO_HORARIO_PERIODOS,
+                where = new
+                {
+                    time_spans = new
+                    {
+                        time_zone_id = condicao
+                    }
+                }
+            };
+
+            var resposta = EnviarRequisicao(url, objeto);
+
+            ValidarResposta(resposta);
 
             foreach (var periodo in horariosPeriodos)
             {
-                var objeto = new
-                {
-                    object_name = OBJETO_HORARIO_PERIODOS,
-                    where = new
-                    {
-                        time_spans = new
-                        {
-                            time_zone_id = horarioId
-                        }
-                    },
-                    values = new
-                    {
-                        mon = periodo.Segunda,
-                        tue = periodo.Terca,
-                        wed = periodo.Quarta,
-                        thu = periodo.Quinta,
-                        fri = periodo.Sexta,
-                        sat = periodo.Sabado,
-                        sun = periodo.Domingo,
-                        time_zone_id = horarioId,
-                        start = periodo.HoraInicio,
-                        end = periodo.HoraFim
-                    }
-                };
-
-                var resposta = EnviarRequisicao(url, objeto);
-
-                ValidarResposta(resposta);
+                periodo.HorarioId = Convert.ToInt32(horarioId);
             }
+
+            if (horariosPeriodos.Count > 0)
+                EnviarHorariosPeriodos(horariosPeriodos, configuracao);
         }
 
         private List<HorarioJson> CarregarHorarios()

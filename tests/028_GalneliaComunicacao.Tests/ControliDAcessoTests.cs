@@ -245,6 +245,57 @@ namespace Galnelia.Comunicacao.Tests
         }
 
         [Fact]
+        public void EnvioAutomatico_PessoaComAMesmaChaveEAlteradaSemSerApagada()
+        {
+            var equipamento = Iniciar();
+            equipamento.EnviarPessoasHorarios(Envio(Pessoa("101", "Ana")));
+            m_mensagens.Clear();
+
+            equipamento.ProcessarListaEnvioAutomatico(new DadosEnvioAutomaticoGeral
+            {
+                dadosEquipamento = m_dados,
+                listaHorarios = new List<DadosHorario>(),
+                listaNiveis = new List<DadosNiveis>(),
+                listaEnvios = new List<DadosEnvioAutomatico>
+                {
+                    new DadosEnvioAutomatico { Tipo = DadosEnvioAutomatico.TipoTarefa.Pessoa, ChaveAnterior = "0|101", Pessoa = Pessoa("101", "Ana Maria") }
+                }
+            });
+
+            Assert.Equal(new[] { "101 Ana Maria" }, Linhas("users", "id", "name"));
+            Assert.Equal(new[] { "Regra acesso pessoa 101" }, Linhas("access_rules", "name").Where(n => n.StartsWith("Regra acesso pessoa")));
+            Assert.DoesNotContain("1 pessoa(s) apagada(s).", m_mensagens);
+        }
+
+        [Fact]
+        public void EnvioAutomatico_HorarioAlteradoFicaComTodosOsPeriodos()
+        {
+            var equipamento = Iniciar();
+            equipamento.EnviarPessoasHorarios(Envio(Pessoa("101", "Ana")));
+            var comercial = new DadosHorario
+            {
+                Id = 5,
+                Descricao = "Comercial",
+                Itens = new List<DadosHorarioItem>
+                {
+                    new DadosHorarioItem { Seg = true, HoraInicio = "08:00", HoraFim = "12:00" },
+                    new DadosHorarioItem { Seg = true, HoraInicio = "13:00", HoraFim = "18:00" }
+                }
+            };
+
+            equipamento.ProcessarListaEnvioAutomatico(new DadosEnvioAutomaticoGeral
+            {
+                dadosEquipamento = m_dados,
+                listaHorarios = new List<DadosHorario> { comercial },
+                listaNiveis = new List<DadosNiveis>(),
+                listaEnvios = new List<DadosEnvioAutomatico> { new DadosEnvioAutomatico { Tipo = DadosEnvioAutomatico.TipoTarefa.Horario, Horario = comercial } }
+            });
+
+            Assert.Equal(new[] { "6 Comercial" }, Linhas("time_zones", "id", "name"));
+            Assert.Equal(new[] { "6 28800 43200 1", "6 46800 64800 1" }, Linhas("time_spans", "time_zone_id", "start", "end", "mon"));
+        }
+
+        [Fact]
         public void SenhaErrada_ORecusoDoAparelhoChegaComoErro()
         {
             var equipamento = Iniciar();
