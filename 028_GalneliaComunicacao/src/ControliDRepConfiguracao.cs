@@ -189,8 +189,8 @@ namespace Galnelia.Comunicacao
             sb.AppendLine(configuracoes.UltimoNsr);
             sb.AppendLine(configuracoes.DigitosBarra.ToString());
             sb.AppendLine(configuracoes.HabilitarHorarioVerao.ToString());
-            sb.AppendLine(configuracoes.VeraoInicio.ToString("dd/MM/yyyy"));
-            sb.AppendLine(configuracoes.VeraoFim.ToString("dd/MM/yyyy"));
+            sb.AppendLine(configuracoes.VeraoInicio.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture));
+            sb.AppendLine(configuracoes.VeraoFim.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture));
             // Enums are written as their byte value, which is what the parser casts back.
             sb.AppendLine(Convert.ToByte(configuracoes.ModeloEquipamento).ToString());
             sb.AppendLine(configuracoes.NumeroSerial);
