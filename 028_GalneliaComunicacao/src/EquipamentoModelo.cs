@@ -632,6 +632,7 @@ namespace Galnelia.Comunicacao
                     Id = TipoEquipamento.BrarerixBrinorix373II,
                     Marca = "Brarerix",
                     Modelo = "Brinorix 373 II",
+                    ObrigaPis = true,
                     TipoDeComunicacao = new List<Comunicacao>() { ComunicacaoTcpIp },
                     NumeroIdentificadorSomenteNumeros = true,
                     EnvioAutomaticoComListaPessoas = true,
