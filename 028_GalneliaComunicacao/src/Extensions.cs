@@ -248,7 +248,12 @@ namespace Galnelia.Comunicacao
                         using (var cs = new CryptoStream(m, decryptor, CryptoStreamMode.Read))
                         {
                             var dadosDescriptografados = new byte[dados.Length];
-                            cs.Read(dadosDescriptografados, 0, dadosDescriptografados.Length);
+                            var lidos = 0;
+                            int n;
+                            while (lidos < dadosDescriptografados.Length && (n = cs.Read(dadosDescriptografados, lidos, dadosDescriptografados.Length - lidos)) > 0)
+                            {
+                                lidos += n;
+                            }
                             var qtdPadding = 0;
                             for (int i = dadosDescriptografados.Length - 1; i >= 0; i--)
                             {
