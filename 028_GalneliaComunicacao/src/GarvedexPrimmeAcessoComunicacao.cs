@@ -2525,7 +2525,7 @@ namespace Galnelia.Comunicacao
             DadosNivelItem nivelItem = null;
             Horario horario = null;
 
-            nivel = listaNiveis.FirstOrDefault(x => x.Id == pessoaNivelId.Value);
+            nivel = pessoaNivelId.HasValue ? listaNiveis.FirstOrDefault(x => x.Id == pessoaNivelId.Value) : null;
 
             if (nivel != null)
             {
@@ -2966,6 +2966,7 @@ namespace Galnelia.Comunicacao
             {
                 var horario = listaHorarios[i];
                 var descricaoHorario = ModuloGeral.TirarAcentos(RemoverCaracteresReservados(horario.Descricao)).ToUpper();
+                descricaoAnteriorHorario = string.Empty;
                 if (listaHorarios[i].ChaveAnterior != null)
                 {
                     descricaoAnteriorHorario = ModuloGeral.TirarAcentos(RemoverCaracteresReservados(listaHorarios[i].ChaveAnterior)).ToUpper();
@@ -4680,8 +4681,8 @@ namespace Galnelia.Comunicacao
 
                     foreach (var pessoaEquipamento in pessoasRecebidas)
                     {
-                        // A person with no matching card gets a null Cartao.
-                        pessoaEquipamento.Cartao = cartoesPessoas.Select(x => x.Cartao).FirstOrDefault(x => x.NumeroCartao == pessoaEquipamento.Cartao.NumeroCartao);
+                        // A person with no matching card keeps the card read with the person record.
+                        pessoaEquipamento.Cartao = cartoesPessoas.Select(x => x.Cartao).FirstOrDefault(x => x.NumeroCartao == pessoaEquipamento.Cartao.NumeroCartao) ?? pessoaEquipamento.Cartao;
                     }
 
                 }

@@ -167,6 +167,17 @@ namespace Galnelia.Comunicacao.Tests
         }
 
         [Fact]
+        public void EnviarPessoasHorarios_PessoaSemNivelVaiComOsNiveisDosOutros()
+        {
+            var envio = Envio(Pessoa("101", "Ana"));
+            envio.listaNiveis.Add(new DadosNiveis { Id = 1, Descricao = "Portaria", Itens = new List<DadosNivelItem> { new DadosNivelItem { EquipamentoId = m_dados.Id, Liberacao = TipoLiberacao.Livre } } });
+
+            Iniciar().EnviarPessoasHorarios(envio);
+
+            Assert.Equal(new[] { "101 Ana" }, Terminal.Lista("usuarios").Select(r => r[0] + " " + r[1]));
+        }
+
+        [Fact]
         public void ListarPessoas_JuntaPessoasCartoesEHorarios()
         {
             Cadastrar("101", "Ana");
@@ -181,6 +192,18 @@ namespace Galnelia.Comunicacao.Tests
                          pessoas.Select(p => $"{p.NumeroIdentificador} {p.Nome} {p.Estado} {p.Senha} {p.HorarioDescricao}"));
             Assert.Contains("Listando 2 pessoa(s)...", m_mensagens);
             Assert.Equal(1, equipamento.ReceberDadosHorarios().Count(h => h.Descricao == "Comercial" && h.Itens.Single().Seg && !h.Itens.Single().Sab));
+        }
+
+        [Fact]
+        public void ListarPessoas_PessoaSemCartaoNaoDerrubaALista()
+        {
+            Cadastrar("101", "Ana");
+            var terminal = Terminal;
+            terminal.Gravar("usuarios", terminal.Lista("usuarios").Concat(new[] { new[] { "102", "Bruno", "", "1", "102" } }));
+
+            var pessoas = Iniciar().ListarPessoas(m_dados, TipoTarefa.ListarPessoas);
+
+            Assert.Equal(new[] { "101 Ana Livre", "102 Bruno Bloqueado" }, pessoas.Select(p => $"{p.NumeroIdentificador} {p.Nome} {p.Estado}"));
         }
 
         [Fact]
@@ -284,6 +307,25 @@ namespace Galnelia.Comunicacao.Tests
 
             Assert.Equal(new[] { "101 Ana", "103 Caio" }, Terminal.Lista("usuarios").Select(r => r[0] + " " + r[1]).OrderBy(x => x));
             Assert.Equal(new[] { "101", "103" }, Terminal.Lista("cartoes").Select(r => r[1]).OrderBy(x => x));
+        }
+
+        [Fact]
+        public void EnvioAutomatico_HorarioNovoNaoTomaOLugarDoRenomeado()
+        {
+            Terminal.Gravar("horarios", new[] { new[] { "1", "COMERCIAL", "1", "1" } });
+            Terminal.Gravar("periodos", new[] { new[] { "1", "08:00:00", "18:00:00", "23456" } });
+            var diurno = new DadosHorario { Id = 5, Descricao = "DIURNO", Itens = Comercial.Itens };
+            var noturno = new DadosHorario { Id = 6, Descricao = "NOTURNO", Itens = new List<DadosHorarioItem> { new DadosHorarioItem { Seg = true, HoraInicio = "22:00", HoraFim = "23:00" } } };
+
+            Iniciar().ProcessarListaEnvioAutomatico(new DadosEnvioAutomaticoGeral
+            {
+                dadosEquipamento = m_dados,
+                listaHorarios = new List<DadosHorario> { diurno, noturno },
+                listaNiveis = new List<DadosNiveis>(),
+                listaEnvios = new List<DadosEnvioAutomatico> { new DadosEnvioAutomatico { Tipo = DadosEnvioAutomatico.TipoTarefa.Horario, Horario = diurno, ChaveAnterior = "COMERCIAL" } }
+            });
+
+            Assert.Equal(new[] { "1 DIURNO", "2 NOTURNO" }, Terminal.Lista("horarios").Select(r => r[0] + " " + r[1]).OrderBy(x => x));
         }
 
         [Fact]
