@@ -3445,14 +3445,14 @@ namespace Galnelia.Comunicacao
             m_dadosEquipamento = dadosEquipamento;
             m_configuracoes = conversor.ConverterConfiguracao(dadosEquipamento.Configuracao);
 
-            configuracao.Append(DateTime.Now.ToString("dd/MM/yy HH:mm:ss"));
+            configuracao.Append(DateTime.Now.ToString("dd/MM/yy HH:mm:ss", CultureInfo.InvariantCulture));
             configuracao.Append("]");
 
             if (m_configuracoes.HabilitarHorarioVerao)
             {
-                configuracao.Append(m_configuracoes.VeraoInicio.ToString("dd/MM/yy"));
+                configuracao.Append(m_configuracoes.VeraoInicio.ToString("dd/MM/yy", CultureInfo.InvariantCulture));
                 configuracao.Append("]");
-                configuracao.Append(m_configuracoes.VeraoFim.ToString("dd/MM/yy"));
+                configuracao.Append(m_configuracoes.VeraoFim.ToString("dd/MM/yy", CultureInfo.InvariantCulture));
             }
             else
             {

@@ -1160,11 +1160,10 @@ namespace Galnelia.Comunicacao
             configuracao.AppendLine(configuracaoGarvedex.Bio1N.ToString());
             configuracao.AppendLine(configuracaoGarvedex.BiometriaOnline.ToString());
             configuracao.AppendLine(configuracaoGarvedex.HabilitarHorarioVerao.ToString());
-            // The dates are formatted with the current culture, while the reader uses
-            // InvariantCulture. The "/" in the format is culture-dependent, so with some cultures
-            // the output will not parse back.
-            configuracao.AppendLine(configuracaoGarvedex.VeraoInicio.ToString("dd/MM/yyyy"));
-            configuracao.AppendLine(configuracaoGarvedex.VeraoFim.ToString("dd/MM/yyyy"));
+            // The dates are formatted with InvariantCulture, as the reader uses. The "/" in the
+            // format is culture-dependent, so the current culture would not always parse back.
+            configuracao.AppendLine(configuracaoGarvedex.VeraoInicio.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture));
+            configuracao.AppendLine(configuracaoGarvedex.VeraoFim.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture));
             configuracao.AppendLine(((byte)configuracaoGarvedex.MensagemEntradaLinha1).ToString());
             configuracao.AppendLine(configuracaoGarvedex.MensagemEntradaLinha1Personalizada);
             configuracao.AppendLine(((byte)configuracaoGarvedex.MensagemEntradaLinha2).ToString());
