@@ -254,8 +254,8 @@ namespace Galnelia.Comunicacao
             sb.AppendLine(configuracaoGarvedex.HabilitarHorarioVerao.ToString());
             // MinValue is written as "01/01/0001"; the parser reads it back only when daylight
             // saving is enabled.
-            sb.AppendLine(configuracaoGarvedex.VeraoInicio.ToString("dd/MM/yyyy"));
-            sb.AppendLine(configuracaoGarvedex.VeraoFim.ToString("dd/MM/yyyy"));
+            sb.AppendLine(configuracaoGarvedex.VeraoInicio.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture));
+            sb.AppendLine(configuracaoGarvedex.VeraoFim.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture));
             sb.AppendLine(Convert.ToByte(configuracaoGarvedex.ModoTcp).ToString());
             sb.AppendLine(configuracaoGarvedex.IpServidor);
             sb.AppendLine(configuracaoGarvedex.Sensibilidade.ToString());
