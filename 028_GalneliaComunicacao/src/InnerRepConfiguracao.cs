@@ -219,8 +219,8 @@ namespace Galnelia.Comunicacao
             ret.CpfResponsavel = dados[17];
             ret.UltimoNSRLido = Convert.ToInt32(dados[18]);
             ret.UsaHorarioVerao = Convert.ToBoolean(Convert.ToInt32(dados[19]));
-            // The dates must be exactly dd/MM/yyyy. The writer uses current-culture ToString, so
-            // its separator may differ from the one ParseExact expects under invariant culture.
+            // The dates must be exactly dd/MM/yyyy. The writer formats them under invariant culture,
+            // so its separator matches the one ParseExact expects under invariant culture.
             ret.VeraoDataInicio = DateTime.ParseExact(dados[20], "dd/MM/yyyy", CultureInfo.InvariantCulture);
             ret.VeraoDataFim = DateTime.ParseExact(dados[21], "dd/MM/yyyy", CultureInfo.InvariantCulture);
             ret.VeraoHoraInicio = dados[22];
@@ -308,8 +308,8 @@ namespace Galnelia.Comunicacao
             configString.AppendLine(innerConfiguracao.CpfResponsavel);
             configString.AppendLine(innerConfiguracao.UltimoNSRLido.ToString());
             configString.AppendLine(Convert.ToByte(innerConfiguracao.UsaHorarioVerao).ToString());
-            configString.AppendLine(innerConfiguracao.VeraoDataInicio.ToString("dd/MM/yyyy"));
-            configString.AppendLine(innerConfiguracao.VeraoDataFim.ToString("dd/MM/yyyy"));
+            configString.AppendLine(innerConfiguracao.VeraoDataInicio.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture));
+            configString.AppendLine(innerConfiguracao.VeraoDataFim.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture));
             configString.AppendLine(innerConfiguracao.VeraoHoraInicio);
             configString.AppendLine(innerConfiguracao.VeraoHoraFim);
             configString.AppendLine(Convert.ToByte(innerConfiguracao.UsarDigitosVariaveis).ToString());
