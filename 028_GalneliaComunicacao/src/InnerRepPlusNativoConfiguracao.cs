@@ -411,8 +411,8 @@ namespace Galnelia.Comunicacao
             valores.Add(configuracaoInnerRepPlus.HabilitarHorarioVerao.ToString());
             // Dates are written even when daylight saving is off, so the field count stays fixed
             // and the reader can skip them by position.
-            valores.Add(configuracaoInnerRepPlus.VeraoDataInicio == null ? "" : configuracaoInnerRepPlus.VeraoDataInicio.Value.ToString("dd/MM/yyyy"));
-            valores.Add(configuracaoInnerRepPlus.VeraoDataFim == null ? "" : configuracaoInnerRepPlus.VeraoDataFim.Value.ToString("dd/MM/yyyy"));
+            valores.Add(configuracaoInnerRepPlus.VeraoDataInicio == null ? "" : configuracaoInnerRepPlus.VeraoDataInicio.Value.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture));
+            valores.Add(configuracaoInnerRepPlus.VeraoDataFim == null ? "" : configuracaoInnerRepPlus.VeraoDataFim.Value.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture));
             valores.Add(((byte)configuracaoInnerRepPlus.CartaoBarras).ToString());
             valores.Add(((byte)configuracaoInnerRepPlus.CartaoProximidade).ToString());
             valores.Add(configuracaoInnerRepPlus.UsarDigitosVariaveis.ToString());
