@@ -143,11 +143,12 @@ namespace Galnelia.Comunicacao
                     }
                     VerificarCancelamento();
                 }
-                finally
+                catch
                 {
-                    // Runs on every pass of the loop, including the first, so the token is
-                    // cancelled once a single 50 ms wait has passed.
+                    // Runs only when the wait gives up, so the token is cancelled on timeout or
+                    // user cancellation.
                     m_cancellationTokenSourceConexao.Cancel();
+                    throw;
                 }
             }
         }
@@ -227,6 +228,10 @@ namespace Galnelia.Comunicacao
                                 Desconectar();
                                 hoje = DateTime.Now;
                             }
+                        }
+                        else
+                        {
+                            m_estaConectado = false;
                         }
                     }
                 }
@@ -610,8 +615,9 @@ namespace Galnelia.Comunicacao
                     if (pacoteRecebido.IsValid(RWiPackage.Comandos.RECEBER_FUNCIONARIO))
                     {
                         quantidade = pacoteRecebido.Parametro;
-                        // recebidos carries over between documents, so a document's record is read
-                        // only when the device reports more than the running total.
+                        // recebidos restarts for each document, so a document's record is read
+                        // whenever the device reports one.
+                        recebidos = 0;
                         if (quantidade > recebidos)
                         {
                             buffer = LerRespostaEquipamento(pacote, buffer, quantidade, listaFuncionarios, ref recebidos);

@@ -3,7 +3,11 @@ using System.Collections.Concurrent;
 using System.Collections.Generic;
 using System.IO;
 using System.Linq;
+using System.Net;
+using System.Net.Sockets;
 using System.Text;
+using System.Threading;
+using System.Threading.Tasks;
 using Xunit;
 using Relogio = RWi.Relogio;
 
@@ -143,6 +147,17 @@ namespace Galnelia.Comunicacao.Tests
         }
 
         [Fact]
+        public void EnviarPessoasHorarios_TiraOBloqueadoQueNaoEOPrimeiroDaLista()
+        {
+            var equipamento = Iniciar();
+            equipamento.EnviarPessoasHorarios(Envio(Pessoa(PIS_A, "Ana", "101"), Pessoa(PIS_B, "Bruno", "102")));
+
+            equipamento.EnviarPessoasHorarios(Envio(Pessoa(PIS_A, "Ana", "101"), Pessoa(PIS_B, "Bruno", "102", DadosPessoa.EstadoPessoa.Bloqueado)));
+
+            Assert.Equal(new[] { PIS_A + " Ana" }, Relogio.Pessoas(Endereco));
+        }
+
+        [Fact]
         public void ListarPessoas_TrazTodosUmPacotePorVez()
         {
             var equipamento = Iniciar();
@@ -217,6 +232,42 @@ namespace Galnelia.Comunicacao.Tests
 
             var pessoas = new List<DadosPessoa> { ana };
             Assert.Equal(template, biometrico.ReceberDigitais(m_dados, ref pessoas, TipoTarefa.ReceberDigitais).Single().Template);
+        }
+
+        /// <summary>A clock behind a slow link: its port's queue is full for the first 300 ms, so the connection is made on the retried SYN, a second later.</summary>
+        [Fact]
+        public void EnviarDataHora_ConexaoQueDemoraUmSegundoSeFaz()
+        {
+            var equipamento = Iniciar();
+            var lento = new TcpListener(IPAddress.Loopback, 0);
+            lento.Start(1);
+            var fila = new List<TcpClient>();
+            try
+            {
+                do fila.Add(new TcpClient()); while (fila.Last().ConnectAsync(IPAddress.Loopback, ((IPEndPoint)lento.LocalEndpoint).Port).Wait(300));
+                Task.Run(() =>
+                {
+                    Thread.Sleep(300);
+                    while (true)
+                    {
+                        var entrada = lento.AcceptTcpClient().GetStream();
+                        var saida = new TcpClient("127.0.0.1", s_porta).GetStream();
+                        entrada.CopyToAsync(saida);
+                        saida.CopyToAsync(entrada);
+                    }
+                });
+                m_configuracao.PortaTcp = ((IPEndPoint)lento.LocalEndpoint).Port;
+                m_dados.Configuracao = m_configuracao.ConverterConfiguracao(m_configuracao);
+
+                equipamento.EnviarDataHora(m_dados);
+
+                Assert.InRange(double.Parse(File.ReadAllText(Path.Combine(m_pasta, Endereco, "relogio.txt"))), -5, 5);
+            }
+            finally
+            {
+                lento.Stop();
+                fila.ForEach(x => x.Close());
+            }
         }
 
         [Fact]
