@@ -104,8 +104,8 @@ namespace Galnelia.Comunicacao
             configuracao.AppendLine(configuracaoRW.Cpf);
             configuracao.AppendLine(configuracaoRW.ChaveComunicacao);
             configuracao.AppendLine(configuracaoRW.HabilitarHorarioVerao.ToString());
-            configuracao.AppendLine(configuracaoRW.VeraoInicio.ToString("dd/MM/yyyy"));
-            configuracao.AppendLine(configuracaoRW.VeraoFim.ToString("dd/MM/yyyy"));
+            configuracao.AppendLine(configuracaoRW.VeraoInicio.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture));
+            configuracao.AppendLine(configuracaoRW.VeraoFim.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture));
             configuracao.AppendLine(configuracaoRW.UltimoNsr);
             configuracao.AppendLine(((byte)configuracaoRW.ModeloEquipamento).ToString());
             configuracao.AppendLine(((byte)configuracaoRW.CodigoFuncionario).ToString());
