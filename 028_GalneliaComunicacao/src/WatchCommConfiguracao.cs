@@ -179,8 +179,8 @@ namespace Galnelia.Comunicacao
             str.AppendLine(configuracoesWatchComm.HabilitarHorarioVerao.ToString());
             // Dates are always written, even when daylight saving is off; the reader ignores them
             // in that case.
-            str.AppendLine(configuracoesWatchComm.VeraoInicio.ToString("dd/MM/yyyy"));
-            str.AppendLine(configuracoesWatchComm.VeraoFim.ToString("dd/MM/yyyy"));
+            str.AppendLine(configuracoesWatchComm.VeraoInicio.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture));
+            str.AppendLine(configuracoesWatchComm.VeraoFim.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture));
             str.AppendLine(Convert.ToByte(configuracoesWatchComm.Avanco).ToString());
             str.AppendLine(Convert.ToByte(configuracoesWatchComm.Corte).ToString());
             str.AppendLine(configuracoesWatchComm.HabilitarTeclado.ToString());
