@@ -213,7 +213,7 @@ namespace Galnelia.Comunicacao
 
                 // Sends the local clock of this machine in the driver's dd/MM/yyyy HH:mm:ss
                 // format.
-                var retorno = DLLREP_AtualizaDataHora(m_handle, DateTime.Now.ToString("dd/MM/yyyy HH:mm:ss"));
+                var retorno = DLLREP_AtualizaDataHora(m_handle, DateTime.Now.ToString("dd/MM/yyyy HH:mm:ss", CultureInfo.InvariantCulture));
                 TratarRetornoComunicacao(retorno);
             }
             catch (Exception ex) when (!(ex is ComunicacaoException))
@@ -282,6 +282,7 @@ namespace Galnelia.Comunicacao
             var listaRetorno = new List<DadosPessoaBiometria>();
 
             var converter = new ZPMConfiguracao();
+            m_dadosEquipamento = dadosEquipamento;
             m_configuracoes = converter.ConverterConfiguracao(dadosEquipamento.Configuracao);
 
             // Only people both on the device and in the caller's list are considered, matched by
@@ -354,11 +355,11 @@ namespace Galnelia.Comunicacao
                 // A date equal to DateTime.MinValue counts as unset and is sent as "#".
                 if (m_configuracoes.VeraoInicio.Date > DateTime.MinValue)
                 {
-                    dataInicioVeraoStr = m_configuracoes.VeraoInicio.Date.ToString("dd/MM/yyyy");
+                    dataInicioVeraoStr = m_configuracoes.VeraoInicio.Date.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture);
                 }
                 if (m_configuracoes.VeraoFim.Date > DateTime.MinValue)
                 {
-                    dataFimVeraoStr = m_configuracoes.VeraoFim.Date.ToString("dd/MM/yyyy");
+                    dataFimVeraoStr = m_configuracoes.VeraoFim.Date.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture);
                 }
 
                 var retorno = DLLREP_AjustaHorarioVerao(m_handle, dataInicioVeraoStr, dataFimVeraoStr);
@@ -514,6 +515,7 @@ namespace Galnelia.Comunicacao
             var converter = new ZPMConfiguracao();
 
             m_dadosEquipamento = dadosEquipamento;
+            m_configuracoes = converter.ConverterConfiguracao(dadosEquipamento.Configuracao);
 
             try
             {
@@ -551,6 +553,11 @@ namespace Galnelia.Comunicacao
 
         public void ProcessarListaEnvioAutomatico(DadosEnvioAutomaticoGeral dadosEnvio)
         {
+            var converter = new ZPMConfiguracao();
+
+            m_dadosEquipamento = dadosEnvio.dadosEquipamento;
+            m_configuracoes = converter.ConverterConfiguracao(dadosEnvio.dadosEquipamento.Configuracao);
+
             var pessoasParaEnvio = dadosEnvio.listaEnvios.Where(x => x.Tipo == DadosEnvioAutomatico.TipoTarefa.Pessoa);
             var enviosBiometrias = dadosEnvio.listaEnvios.Where(itemEnvio =>
              (itemEnvio.Tipo == DadosEnvioAutomatico.TipoTarefa.Pessoa && !itemEnvio.Excluido && !dadosEnvio.listaEnvios.Any(x => x.Pessoa?.Pis == itemEnvio.Pessoa.Pis && x.Tipo == DadosEnvioAutomatico.TipoTarefa.Biometria))
@@ -586,7 +593,7 @@ namespace Galnelia.Comunicacao
             
 
                 var ehPessoaAlterada = pessoasNoEquipamento.Any(x => x.Pis == itemEnvio.Pessoa.Pis);
-                var bio = ConcatenarTemplateBiometrico(itemEnvio.Pessoa.Biometrias);
+                var bio = ConcatenarTemplateBiometrico(itemEnvio.Pessoa.Biometrias ?? new List<DadosPessoaBiometria>());
                 var dadosEnvioNovo = new Funcionario()
                 {
                     Pis = itemEnvio.Pessoa.Pis,
@@ -651,7 +658,7 @@ namespace Galnelia.Comunicacao
                 }
                 else
                 {
-                    if (!itensIncluir.Any(x => x.Pis == envioBiometrias.Pessoa.Pis) && ConcatenarTemplateBiometrico(envioBiometrias.Pessoa.Biometrias).Length > 0)
+                    if (!itensIncluir.Any(x => x.Pis == envioBiometrias.Pessoa.Pis) && !itensAlterar.Any(x => x.Pis == envioBiometrias.Pessoa.Pis) && ConcatenarTemplateBiometrico(envioBiometrias.Pessoa.Biometrias ?? new List<DadosPessoaBiometria>()).Length > 0)
                     {
                         var biometrias = envioBiometrias.Pessoa.Biometrias.Where(x => x.Tipo == tipoBiometriaEquipamento).ToList();
                         var bio = ConcatenarTemplateBiometrico(biometrias);
@@ -711,14 +718,14 @@ namespace Galnelia.Comunicacao
                     Conectar();
                 Mensagem?.Invoke(m_dadosEquipamento.Id, new MensagemComunicacao("Listando registro(s)...", tarefa, MensagemComunicacao.TipoMensagem.Aviso), null);
 
-                var dataInicial = m_configuracoes.DataUltimaColeta.ToString("dd/MM/yyyy");
-                var dataFinal = DateTime.Now.Date.ToString("dd/MM/yyyy");
+                var dataInicial = m_configuracoes.DataUltimaColeta.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture);
+                var dataFinal = DateTime.Now.Date.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture);
 
                 // With no previous collection, the start date would be DateTime.MinValue, so
                 // collection starts from 01/01/2000 instead.
-                if (dataInicial == default(DateTime).ToString("dd/MM/yyyy"))
+                if (dataInicial == default(DateTime).ToString("dd/MM/yyyy", CultureInfo.InvariantCulture))
                 {
-                    dataInicial = new DateTime(2000, 1, 1).ToString("dd/MM/yyyy");
+                    dataInicial = new DateTime(2000, 1, 1).ToString("dd/MM/yyyy", CultureInfo.InvariantCulture);
                 }
 
                 var retorno = DLLREP_BuscaPonto(m_handle, dataInicial, dataFinal);

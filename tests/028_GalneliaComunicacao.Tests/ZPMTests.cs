@@ -1,6 +1,7 @@
 using System;
 using System.Collections.Concurrent;
 using System.Collections.Generic;
+using System.Globalization;
 using System.IO;
 using System.Linq;
 using System.Threading;
@@ -95,6 +96,30 @@ namespace Galnelia.Comunicacao.Tests
         }
 
         [Fact]
+        public void NumaCulturaComOutroSeparadorDeData_ORepRecebeAsDatasComBarras()
+        {
+            m_configuracao.VeraoInicio = new DateTime(2023, 10, 15);
+            m_configuracao.VeraoFim = new DateTime(2024, 2, 18);
+            Configurar();
+            var equipamento = Equipamento();
+            var cultura = Thread.CurrentThread.CurrentCulture;
+            Thread.CurrentThread.CurrentCulture = new CultureInfo("de-DE");
+            try
+            {
+                equipamento.EnviarDataHora(m_dados);
+                equipamento.EnviarConfiguracoes(m_dados);
+                equipamento.ReceberRegistros(m_dados, TipoTarefa.ReceberRegistros);
+            }
+            finally
+            {
+                Thread.CurrentThread.CurrentCulture = cultura;
+            }
+
+            Assert.InRange(long.Parse(Linhas("relogio").Single()), -2, 2);
+            Assert.Equal(new[] { "15/10/2023 18/02/2024" }, Linhas("verao"));
+        }
+
+        [Fact]
         public void EnviarEmpregador_GravaNoRepEReceberEmpregadorDevolve()
         {
             var equipamento = Equipamento();
@@ -113,6 +138,26 @@ namespace Galnelia.Comunicacao.Tests
             equipamento.EnviarPessoasHorarios(Envio(Pessoa(1, "Ana Maria", PIS_A)));
 
             Assert.Equal(new[] { PIS_A + " 1 Ana Maria" }, equipamento.ListarPessoas(m_dados, TipoTarefa.ListarPessoas).Select(x => $"{x.Pis} {x.NumeroIdentificador} {x.Nome}"));
+        }
+
+        [Fact]
+        public void EnvioAutomatico_AlteraQuemJaEstaNoRep()
+        {
+            var equipamento = Equipamento();
+            equipamento.EnviarPessoasHorarios(Envio(Pessoa(1, "Ana", PIS_A), Pessoa(2, "Bruno", PIS_B)));
+            var ana = Pessoa(1, "Ana Maria", PIS_A);
+            ana.Biometrias = null;
+
+            equipamento.ProcessarListaEnvioAutomatico(new DadosEnvioAutomaticoGeral
+            {
+                dadosEquipamento = m_dados, listaNiveis = new List<DadosNiveis>(), listaEnvios = new List<DadosEnvioAutomatico>
+                {
+                    new DadosEnvioAutomatico { Id = 1, Tipo = DadosEnvioAutomatico.TipoTarefa.Pessoa, Pessoa = ana },
+                    new DadosEnvioAutomatico { Id = 2, Tipo = DadosEnvioAutomatico.TipoTarefa.Pessoa, Pessoa = Pessoa(2, "Bruno Lima", PIS_B, "polegar") },
+                }
+            });
+
+            Assert.Equal(new[] { PIS_A + " Ana Maria", PIS_B + " Bruno Lima" }, equipamento.ListarPessoas(m_dados, TipoTarefa.ListarPessoas).Select(x => $"{x.Pis} {x.Nome}"));
         }
 
         [Fact]
