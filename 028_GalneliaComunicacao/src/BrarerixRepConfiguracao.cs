@@ -144,8 +144,8 @@ namespace Galnelia.Comunicacao
             configBrarerixString.AppendLine(((int)configuracaoBrarerix.DigitoVerificador).ToString());
             configBrarerixString.AppendLine(Convert.ToByte(configuracaoBrarerix.ValidarQuantidadeDigitosCrachas).ToString());
             configBrarerixString.AppendLine(Convert.ToByte(configuracaoBrarerix.HabilitarHorarioVerao).ToString());
-            configBrarerixString.AppendLine(configuracaoBrarerix.VeraoPeriodoInicial.ToString("dd/MM/yyyy"));
-            configBrarerixString.AppendLine(configuracaoBrarerix.VeraoPeriodoFinal.ToString("dd/MM/yyyy"));
+            configBrarerixString.AppendLine(configuracaoBrarerix.VeraoPeriodoInicial.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture));
+            configBrarerixString.AppendLine(configuracaoBrarerix.VeraoPeriodoFinal.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture));
             configBrarerixString.AppendLine(configuracaoBrarerix.MargemSuperior.ToString());
             configBrarerixString.AppendLine(configuracaoBrarerix.MargemInferior.ToString());
             configBrarerixString.AppendLine(((byte)configuracaoBrarerix.ModeloEquipamento).ToString());
@@ -153,8 +153,8 @@ namespace Galnelia.Comunicacao
             configBrarerixString.AppendLine(Convert.ToByte(configuracaoBrarerix.HabilitarMarcacaoBiometria).ToString());
             configBrarerixString.AppendLine(Convert.ToInt32(configuracaoBrarerix.UltimoNsrColetado).ToString());
             configBrarerixString.AppendLine(((byte)configuracaoBrarerix.TipoDeColeta).ToString());
-            configBrarerixString.AppendLine(configuracaoBrarerix.ColetaPeriodoInicio.ToString("dd/MM/yyyy"));
-            configBrarerixString.AppendLine(configuracaoBrarerix.ColetaPeriodoFim.ToString("dd/MM/yyyy"));
+            configBrarerixString.AppendLine(configuracaoBrarerix.ColetaPeriodoInicio.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture));
+            configBrarerixString.AppendLine(configuracaoBrarerix.ColetaPeriodoFim.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture));
             configBrarerixString.Append(Convert.ToByte(configuracaoBrarerix.VerificarVinculoIdentificadorPis).ToString());
 
             return configBrarerixString.ToString().Replace(System.Environment.NewLine, "\\");

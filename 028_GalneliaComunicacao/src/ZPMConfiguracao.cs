@@ -108,11 +108,11 @@ namespace Galnelia.Comunicacao
             configuracao.AppendLine(configuracoesZPM.HabilitarTeclado.ToString());
             configuracao.AppendLine(configuracoesZPM.DigitosAutomatico.ToString());
             configuracao.AppendLine(Convert.ToInt32(configuracoesZPM.DigitosCracha).ToString());
-            configuracao.AppendLine(configuracoesZPM.DataUltimaColeta.ToString("dd/MM/yyyy"));
+            configuracao.AppendLine(configuracoesZPM.DataUltimaColeta.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture));
             // An unset DST date is written as 01/01/0001 rather than left empty, so after a round
             // trip it parses back as MinValue.
-            configuracao.AppendLine(configuracoesZPM.VeraoInicio.ToString("dd/MM/yyyy"));
-            configuracao.AppendLine(configuracoesZPM.VeraoFim.ToString("dd/MM/yyyy"));
+            configuracao.AppendLine(configuracoesZPM.VeraoInicio.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture));
+            configuracao.AppendLine(configuracoesZPM.VeraoFim.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture));
             // A backslash inside the serial or NSR would shift every later field when the string
             // is parsed.
             configuracao.AppendLine(configuracoesZPM.UltimoNsr);

@@ -1,5 +1,6 @@
 using System;
 using System.Collections.Generic;
+using System.Globalization;
 using System.Linq;
 using System.Threading;
 using System.Threading.Tasks;
@@ -127,6 +128,36 @@ namespace Galnelia.Comunicacao.Tests
                 var padrao = converter("");
                 Assert.Equal(nome + " " + padrao, nome + " " + converter(padrao));
                 Assert.Equal(nome + " " + erros, nome + " " + string.Join(" ", consistir(padrao).Select(x => x.Propriedade)));
+            }
+        }
+
+        /// <summary>Each configuration string with daylight saving on, written on a machine whose date separator is not '/' (de-DE: 18.10.2026), reads back with its dates.</summary>
+        [Fact]
+        public void Configuracoes_GravadasNumaCulturaComOutroSeparadorDeDataVoltam()
+        {
+            DateTime inicio = new DateTime(2026, 10, 18), fim = new DateTime(2027, 2, 21);
+            var casos = new List<(string, Func<DateTime?>)>
+            {
+                ("BrarerixRep", () => { var c = new BrarerixRepConfiguracao(); var d = c.ConverterConfiguracao("", T.BrarerixBrinorixRep3); d.HabilitarHorarioVerao = true; d.VeraoPeriodoInicial = inicio; return c.ConverterConfiguracao(c.ConverterConfiguracao(d), T.BrarerixBrinorixRep3).VeraoPeriodoInicial; }),
+                ("ControliDRep", () => { var c = new ControliDRepConfiguracao(); var d = c.ConverterConfiguracao("", T.ControlIdIdClass); d.HabilitarHorarioVerao = true; d.VeraoInicio = inicio; return c.ConverterConfiguracao(c.ConverterConfiguracao(d), T.ControlIdIdClass).VeraoInicio; }),
+                ("GarvedexPrimmeAcesso", () => { var c = new GarvedexPrimmeAcessoConfiguracao(); var d = c.ConverterConfiguracao(""); d.HabilitarHorarioVerao = true; d.VeraoInicio = inicio; return c.ConverterConfiguracao(c.ConverterConfiguracao(d)).VeraoInicio; }),
+                ("GarvedexRep", () => { var c = new GarvedexRepConfiguracao(); var d = c.ConverterConfiguracao("", T.GarvedexPrisma); d.HabilitarHorarioVerao = true; d.VeraoInicio = inicio; return c.ConverterConfiguracao(c.ConverterConfiguracao(d), T.GarvedexPrisma).VeraoInicio; }),
+                ("InnerRep", () => { var c = new InnerRepConfiguracao(); var d = c.ConverterConfiguracao("", T.TopdataInnerRep); d.UsaHorarioVerao = true; d.VeraoDataInicio = inicio; return c.ConverterConfiguracao(c.ConverterConfiguracao(d), T.TopdataInnerRep).VeraoDataInicio; }),
+                ("InnerRepPlusNativo", () => { var d = InnerRepPlusNativoConfiguracao.ConverterConfiguracao(""); d.HabilitarHorarioVerao = true; d.VeraoDataInicio = inicio; d.VeraoDataFim = fim; return InnerRepPlusNativoConfiguracao.ConverterConfiguracao(InnerRepPlusNativoConfiguracao.ConverterConfiguracao(d)).VeraoDataInicio; }),
+                ("RWi", () => { var c = new RWiConfiguracao(); var d = c.ConverterConfiguracao(""); d.HabilitarHorarioVerao = true; d.VeraoInicio = inicio; return c.ConverterConfiguracao(c.ConverterConfiguracao(d)).VeraoInicio; }),
+                ("WatchComm", () => { var c = new WatchCommConfiguracao(); var d = c.ConverterConfiguracao("", T.DimepPrintPointIII); d.HabilitarHorarioVerao = true; d.VeraoInicio = inicio; return c.ConverterConfiguracao(c.ConverterConfiguracao(d), T.DimepPrintPointIII).VeraoInicio; }),
+                ("ZPM", () => { var c = new ZPMConfiguracao(); var d = c.ConverterConfiguracao(""); d.VeraoInicio = inicio; return c.ConverterConfiguracao(c.ConverterConfiguracao(d)).VeraoInicio; }),
+            };
+            var cultura = Thread.CurrentThread.CurrentCulture;
+            Thread.CurrentThread.CurrentCulture = new CultureInfo("de-DE");
+            try
+            {
+                foreach (var (nome, lida) in casos)
+                    Assert.Equal(nome + " " + inicio.ToString("d", CultureInfo.InvariantCulture), nome + " " + lida()?.ToString("d", CultureInfo.InvariantCulture));
+            }
+            finally
+            {
+                Thread.CurrentThread.CurrentCulture = cultura;
             }
         }
     }
