@@ -1739,6 +1739,7 @@ namespace Galnelia.Comunicacao.WatchComm
                             //Pis alterado ou Identificador Alterado sendo necessario guardar o identificador
 
                             envioColaborador.Pis = pisAnterior;
+                            envioColaborador.Identificador = identificadorAnterior;
 
                             listaEnvioAutomatico.Add(envioColaborador);
 
@@ -1751,6 +1752,7 @@ namespace Galnelia.Comunicacao.WatchComm
                         }
 
                         envioColaborador.Pis = envioAutomatico.Pessoa.Pis;
+                        envioColaborador.Identificador = envioAutomatico.Pessoa.NumeroIdentificador;
 
                         listaEnvioAutomatico.Add(envioColaborador);
 

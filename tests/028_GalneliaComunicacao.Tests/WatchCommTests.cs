@@ -274,6 +274,26 @@ namespace Galnelia.Comunicacao.Tests
         }
 
         [Fact]
+        public void EnvioAutomatico_CartaoTrocadoApagaOCartaoAnterior()
+        {
+            var equipamento = Equipamento();
+            ((IEquipamentoRep)equipamento).EnviarEmpregador(m_dados, Empregador());
+            equipamento.EnviarPessoasHorarios(Envio(Pessoa("Ana", PIS_A, "101")));
+
+            equipamento.ProcessarListaEnvioAutomatico(new DadosEnvioAutomaticoGeral
+            {
+                dadosEquipamento = m_dados,
+                listaNiveis = new List<DadosNiveis>(),
+                listaEnvios = new List<DadosEnvioAutomatico>
+                {
+                    new DadosEnvioAutomatico { Id = 1, Tipo = DadosEnvioAutomatico.TipoTarefa.Pessoa, ChaveAnterior = PIS_A + "|101", Pessoa = Pessoa("Ana", PIS_A, "201") }
+                }
+            });
+
+            Assert.Equal(new[] { "201" }, Relogio.Credenciais.Select(x => x.Credential));
+        }
+
+        [Fact]
         public void Cancelar_NoMeioDaListagemInterrompeOAuxiliar()
         {
             var equipamento = Equipamento();
