@@ -39,6 +39,7 @@ namespace ZennoVel.View.Logging
 
                         if (err != null)
                         {
+                            sw.WriteLine(err.GetType().FullName + ": " + err.Message);
                             sw.WriteLine(err.InnerException?.ToString() ?? "");
                             sw.WriteLine(err.Source);
                             sw.WriteLine(err.StackTrace);
