@@ -176,7 +176,7 @@ Module ValidacaoDocumentos
         Dim c As Integer = CInt(a.Substring(2, 1))
         Dim dez As Integer = CInt((d + c).ToString("0#").Substring(1, 1))
 
-        Return b = 10 - dez
+        Return b = (10 - dez) Mod 10
 
     End Function
 

@@ -28,6 +28,11 @@ Public Class EmpregadoresTests
         Assert.Equal(EmpregadoresRepositorio.ResultadoGravacaoEmpregador.CeiCaracteresInvalidos, testar(Sub(x) x.Cei = "1111-111111"))
         Assert.Equal(EmpregadoresRepositorio.ResultadoGravacaoEmpregador.CeiInvalido, testar(Sub(x) x.Cei = "111111111119"))
         Assert.Empty(Banco.RetornaTabela("select * from empregadores").Rows)
+        ' Sum 173: 7 + 3 ends in 0, so the check digit is 0.
+        Assert.Equal(EmpregadoresRepositorio.ResultadoGravacaoEmpregador.OK, testar(Sub(x) x.Cei = "123456789010"))
+        Dim bd = Banco
+        bd.Inicia_Delete("empregadores")
+        bd.Atualiza()
 
         Dim empregador = repositorio.CarregarDados(equipamento.Id)
         Assert.Null(empregador.RazaoSocial)

@@ -296,6 +296,7 @@ namespace ZennoVel.View.Tests
             Assert.False("12345678900".ValidarCpf());
             Assert.False("11111111111".ValidarCpf());
             Assert.True("11.111.11111/18".ValidarCei());
+            Assert.True("12.345.67890/10".ValidarCei());   // sum 173: 7 + 3 ends in 0, so the check digit is 0
             Assert.False("111111111117".ValidarCei());
             Assert.False("1111".ValidarCei());
             Assert.True("".ValidarCei());

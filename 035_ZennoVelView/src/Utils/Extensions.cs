@@ -99,7 +99,7 @@ namespace ZennoVel.View.Utils
             string soma1 = valor.ToString("0##");
             int c = Convert.ToInt32((Convert.ToInt32(soma1.Substring(1, 1)) + Convert.ToInt32(soma1.Substring(2, 1))).ToString("0#").Substring(1, 1));
 
-            return (digito == (10 - c));
+            return (digito == (10 - c) % 10);
         }
 
         public static bool ValidarPis(this string pis)
