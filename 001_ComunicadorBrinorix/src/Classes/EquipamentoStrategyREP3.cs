@@ -341,7 +341,7 @@ namespace ComunicadorBrinorix.Classes
                     res = comunicador.GerarListaUsuarios();
                     break;
                 default:
-                    res = 16006;
+                    res = RetornoDefs.ERRO_PARAM_INVALIDO;
                     break;
             }
 
@@ -368,12 +368,12 @@ namespace ComunicadorBrinorix.Classes
             {
                 if (!PreencheParametros(listParametros))
                 {
-                    return 16006;
+                    return RetornoDefs.ERRO_PARAM_INVALIDO;
                 }
 
                 if (!ValidaParametros(paramList))
                 {
-                    return 16006;
+                    return RetornoDefs.ERRO_PARAM_INVALIDO;
                 }
                 
                 camposComunicador = new CKREP3.ComunicadorParams();
@@ -420,7 +420,7 @@ namespace ComunicadorBrinorix.Classes
                 if (retAux != 0)
                 {
                     msgErro = "Falha ao inicializar o comunicador.";
-                    return 16002;
+                    return RetornoDefs.ERRO;
                 }
 
                 // Finalizar runs whether the command succeeds, fails or throws, but only after
@@ -429,7 +429,7 @@ namespace ComunicadorBrinorix.Classes
                 {
                     if (!ExecutarComando())
                     {
-                        return 16002;
+                        return RetornoDefs.ERRO;
                     }
                 }
                 finally
@@ -451,7 +451,7 @@ namespace ComunicadorBrinorix.Classes
                     msgErro = msgErro.PadRight(53);
                     if (TratarParametros.exibirAlertas)
                         MessageBox.Show(msgErro, titulo, MessageBoxButtons.OK, MessageBoxIcon.Error);
-                    saida = 16002;
+                    saida = RetornoDefs.ERRO;
                 }
             }
 

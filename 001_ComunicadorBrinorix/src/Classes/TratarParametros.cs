@@ -137,7 +137,7 @@ namespace ComunicadorBrinorix.Classes
                 // Fewer than two arguments cannot hold both a command and /NR.
                 if (parametros == null || parametros.Length < 2)
                 {
-                    return 16006;
+                    return RetornoDefs.ERRO_PARAM_INVALIDO;
                 }
                              
                 GetParametros(parametros, arrayParametros);                              
@@ -164,7 +164,7 @@ namespace ComunicadorBrinorix.Classes
 
                 if (posNR == -1)
                 {
-                    return 16004;
+                    return RetornoDefs.ERRO_CMD_EQUIPAMENTO;
                 }
 
                 nrSerieComp = arrayParametros[posNR].ToString();
@@ -175,7 +175,7 @@ namespace ComunicadorBrinorix.Classes
                 aux = nrSerieComp.Substring(0, 3);
                 if (aux.ToUpper() != "/NR")
                 {
-                    return 16004;
+                    return RetornoDefs.ERRO_CMD_EQUIPAMENTO;
                 }
 
                 nrSerieComp = nrSerieComp.TrimEnd();
@@ -186,7 +186,7 @@ namespace ComunicadorBrinorix.Classes
                 // the model.
                 if (nrSerieComp.Length != 17)
                 {
-                    return 16005;
+                    return RetornoDefs.ERRO_NUM_EQUIPAMENTO_INVALIDO;
                 }
 
                 switch (VerificaTipoEquipamento(nrSerieComp)) {                    
@@ -203,7 +203,7 @@ namespace ComunicadorBrinorix.Classes
                         equipamento = new ContextEquipamento(new EquipamentoStrategyREP3());
                         break;
                     default:
-                        return 16005;
+                        return RetornoDefs.ERRO_NUM_EQUIPAMENTO_INVALIDO;
                 }
 
 
@@ -214,7 +214,7 @@ namespace ComunicadorBrinorix.Classes
                 // With alerts off, the failure shows only as exit code 16006.
                 if (exibirAlertas)
                     MessageBox.Show(E.Message, "Comunicador Brinorix", MessageBoxButtons.OK, MessageBoxIcon.Error);
-                return 16006;
+                return RetornoDefs.ERRO_PARAM_INVALIDO;
             }            
         }        
     }
