@@ -342,7 +342,7 @@ Public Class clsMS_ORACLE
         Dim Tentativa As Int32
         Dim FOI As Integer
 
-        For Tentativa = 1 To 3
+        For Tentativa = 1 To TENTATIVAS
 
             Try
                 Conex.Open()
@@ -402,7 +402,7 @@ Public Class clsMS_ORACLE
                 Comando.Dispose()
                 Comando = Nothing
 
-                If Tentativa = 3 Then
+                If Tentativa = TENTATIVAS Then
                     Throw
                 End If
 
