@@ -227,7 +227,7 @@ namespace Brarerix.Net
 
 			if (busy == true)
 			{
-				return 2;
+				return TibboRetorno.RETORNO_BUSY;
 			}
 			
 			busy = true;
@@ -262,7 +262,7 @@ namespace Brarerix.Net
 						    TibboInfo tibbo = new TibboInfo(broadcastUdp, retorno);
 						    tibboInfo		= tibbo;
 
-						    return 0;
+						    return TibboRetorno.RETORNO_OK;
 					    }
 					    else
 					    {
@@ -270,7 +270,7 @@ namespace Brarerix.Net
 					    }
 				    }
 				
-				    return 1;
+				    return TibboRetorno.RETORNO_ERRO;
                 }
                     
 				//Se ocorrer erro a exceção deve ser lançada para o procedimento que tentou buscar tomar providêncais
@@ -296,7 +296,7 @@ namespace Brarerix.Net
 
 			if (busy == true)
 			{
-				return 2;
+				return TibboRetorno.RETORNO_BUSY;
 			}
 			
 			busy = true;
@@ -329,7 +329,7 @@ namespace Brarerix.Net
 						    TibboInfo tibbo = new TibboInfo(broadcastUdp, retorno);
 						    tibboInfo		= tibbo;
 
-						    return 0;
+						    return TibboRetorno.RETORNO_OK;
 					    }
 					    else
 					    {
@@ -337,7 +337,7 @@ namespace Brarerix.Net
 					    }
 				    }
 				
-				    return 1;
+				    return TibboRetorno.RETORNO_ERRO;
                 }
                     
 				//Se ocorrer erro a exceção deve ser lançada para o procedimento que tentou buscar tomar providêncais
