@@ -253,7 +253,7 @@ Public Class TrixZKUsb
             Dim vtPacote(tamanhoTemplatePacote - 1) As Byte
             Dim vtTemplate(tamanhoTemplatePacote - 7) As Byte
             Array.Copy(vtDados, indexRegistro, vtPacote, 0, tamanhoTemplatePacote)
-            Array.Copy(vtPacote, 6, vtTemplate, 0, tamanhoTemplatePacote - 6)
+            Array.Copy(vtPacote, TAMANHO_BYTES_CABECALHO_TEMPLATE, vtTemplate, 0, tamanhoTemplatePacote - TAMANHO_BYTES_CABECALHO_TEMPLATE)
 
             Dim pin As String = CStr(vtPacote(2) + vtPacote(3) * 256)
             ' Templates whose pin has no user in user.dat are skipped, not reported.
