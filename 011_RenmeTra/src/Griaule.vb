@@ -574,11 +574,11 @@ Public Class Griaule
             ' Results 0, 1 and 2 map straight to the same quality numbers. Any other non-negative
             ' result leaves Qualidade as the previous capture set it.
             If (ret = GR_BAD_QUALITY) Then  'Qualidade ruim, não chama Tela de Processo OK
-                mDIGITAL.Qualidade = 0
+                mDIGITAL.Qualidade = GR_BAD_QUALITY
             ElseIf (ret = GR_MEDIUM_QUALITY) Then  'Qualidade média
-                mDIGITAL.Qualidade = 1
+                mDIGITAL.Qualidade = GR_MEDIUM_QUALITY
             ElseIf (ret = GR_HIGH_QUALITY) Then  'Qualidade boa
-                mDIGITAL.Qualidade = 2
+                mDIGITAL.Qualidade = GR_HIGH_QUALITY
             End If
 
             RaiseEvent DigitalPronta(params.idSensor)
