@@ -389,7 +389,7 @@ namespace ExportadorPontoWeb {
                 // Rows that share the same "numero" make up one combined column. Rows keep their
                 // table order within the group, and that order sets the order of terms in the
                 // formula.
-                var linhasAgrupadas = tabelaOriginal.Rows.Cast<DataRow>().GroupBy(x => (object)x.Field<object>("numero")).Select(x => x.Select(y => y).ToList()).ToList();
+                var linhasAgrupadas = tabelaOriginal.Rows.Cast<DataRow>().GroupBy(x => x.Field<object>("numero")).Select(x => x.Select(y => y).ToList()).ToList();
 
                 // Here the resume point is an index into the grouped list, not into the table
                 // rows.
