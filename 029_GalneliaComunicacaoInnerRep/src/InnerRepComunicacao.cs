@@ -497,14 +497,14 @@ namespace Galnelia.Comunicacao.InnerRep
         {
             // Only templates matching the configured biometric type are sent. People with none are
             // left out, and if nobody has one the device is not even contacted.
-            var ppp = listaPessoas
+            var pessoasComDigitais = listaPessoas
                                  .Select(p => new
                                  {
                                      p.NumeroIdentificador,
                                      Biometrias = p.Biometrias.Where(b => (int)b.Tipo == (int)m_configuracoes.TipoBiometria).ToList(),
                                  })
                                  .Where(x => x.Biometrias.Any()).ToList();
-            if (ppp.Count == 0)
+            if (pessoasComDigitais.Count == 0)
             {
                 return;
             }
@@ -512,17 +512,17 @@ namespace Galnelia.Comunicacao.InnerRep
             Conectar();
 
             //Remove digitais existentes na memória do equipamento
-            var listaIdentificadores = ppp.Select(x => x.NumeroIdentificador).ToList();
+            var listaIdentificadores = pessoasComDigitais.Select(x => x.NumeroIdentificador).ToList();
             // Existing templates for these identifiers are erased first, so the inclusion below
             // does not hit entries already on the device.
             ApagarDigitais(listaIdentificadores, tarefa);
 
             //Insere todos os PIS com suas respectivas digitais na memória do equipamento
-            var qtdDigitais = ppp.Sum(x => x.Biometrias.Count);
+            var qtdDigitais = pessoasComDigitais.Sum(x => x.Biometrias.Count);
             Mensagem?.Invoke(m_dadosEquipamento.Id, new MensagemComunicacao("Enviando {0} digitais...", tarefa, MensagemComunicacao.TipoMensagem.Mensagem), qtdDigitais);
             m_innerRep.LimpaListaBio();
             int resultado;
-            foreach (var item in ppp)
+            foreach (var item in pessoasComDigitais)
             {
                 // At most two templates per person are sent. Any extra ones are ignored.
                 var digital1 = item.Biometrias.ElementAtOrDefault(0);
