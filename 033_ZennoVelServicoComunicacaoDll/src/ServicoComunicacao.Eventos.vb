@@ -236,7 +236,7 @@ Partial Public Class ServicoComunicacao
 
             m_gerenciamentoComunicacao.IniciarGerenciamento(listaEquipamentos)
 
-            If (m_usuario.HamsterSelecionado <> 255) Then
+            If (m_usuario.HamsterSelecionado <> BIOMETRIA_DESATIVADA) Then
                 m_gerenciamentoLeitores.IniciarGerenciamento(m_usuario.HamsterSelecionado)
             End If
 
