@@ -42,7 +42,7 @@ namespace ZennoVel.View
             _comunicacaoCliente.OnAndamentoComunicacao += OnAndamentoComunicacaoHandler;
             _comunicacaoCliente.OnTerminoComunicacao += OnTerminoComunicacaoHandlerAsync;
 
-            _lang = Extensions.LerCgflan();
+            _lang = Extensions.LerCfglan();
             _config = ConfiguracaoService.BuscarConfiguracao();
 
             if (!ConsistirDados())

@@ -196,7 +196,7 @@ namespace ZennoVel.View.Utils
         /// <summary>
         /// Obtém o idioma do cfglan.ini. Se não encontrar retorna pt-BR
         /// </summary>
-        public static string LerCgflan()
+        public static string LerCfglan()
         {
             var languages = new[] { "pt-BR", "en-US", "es" };
             var cfgLan = Path.Combine(SessaoService.CaminhoAplicacao, @"..\cfglan.ini");
