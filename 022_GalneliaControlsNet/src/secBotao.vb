@@ -36,23 +36,23 @@ Public Class secBOTAO
         End If
         Select Case Me.TextAlign
             Case System.Drawing.ContentAlignment.BottomCenter
-                e.DrawString(Me.Text, Me.Font, New System.Drawing.SolidBrush(WriteColor), CType(((Me.Width - bsize1.Width) / 2), Single), CType((Me.Size.Height - bsize1.Height), Single))
+                e.DrawString(Me.Text, Me.Font, New System.Drawing.SolidBrush(WriteColor), (Me.Width - bsize1.Width) / 2, Me.Size.Height - bsize1.Height)
             Case System.Drawing.ContentAlignment.BottomLeft
-                e.DrawString(Me.Text, Me.Font, New System.Drawing.SolidBrush(WriteColor), CType(0, Single), CType((Me.Size.Height - bsize1.Height), Single))
+                e.DrawString(Me.Text, Me.Font, New System.Drawing.SolidBrush(WriteColor), 0, Me.Size.Height - bsize1.Height)
             Case System.Drawing.ContentAlignment.BottomRight
-                e.DrawString(Me.Text, Me.Font, New System.Drawing.SolidBrush(WriteColor), CType((Me.Width - bsize1.Width), Single), CType((Me.Size.Height - bsize1.Height), Single))
+                e.DrawString(Me.Text, Me.Font, New System.Drawing.SolidBrush(WriteColor), Me.Width - bsize1.Width, Me.Size.Height - bsize1.Height)
             Case System.Drawing.ContentAlignment.MiddleCenter
-                e.DrawString(Me.Text, Me.Font, New System.Drawing.SolidBrush(WriteColor), CType(((Me.Width - bsize1.Width) / 2), Single), CType(((Me.Size.Height - bsize1.Height) / 2), Single))
+                e.DrawString(Me.Text, Me.Font, New System.Drawing.SolidBrush(WriteColor), (Me.Width - bsize1.Width) / 2, (Me.Size.Height - bsize1.Height) / 2)
             Case System.Drawing.ContentAlignment.MiddleLeft
-                e.DrawString(Me.Text, Me.Font, New System.Drawing.SolidBrush(WriteColor), CType(0, Single), CType(((Me.Size.Height - bsize1.Height) / 2), Single))
+                e.DrawString(Me.Text, Me.Font, New System.Drawing.SolidBrush(WriteColor), 0, (Me.Size.Height - bsize1.Height) / 2)
             Case System.Drawing.ContentAlignment.MiddleRight
-                e.DrawString(Me.Text, Me.Font, New System.Drawing.SolidBrush(WriteColor), CType((Me.Width - bsize1.Width), Single), CType(((Me.Size.Height - bsize1.Height) / 2), Single))
+                e.DrawString(Me.Text, Me.Font, New System.Drawing.SolidBrush(WriteColor), Me.Width - bsize1.Width, (Me.Size.Height - bsize1.Height) / 2)
             Case System.Drawing.ContentAlignment.TopCenter
-                e.DrawString(Me.Text, Me.Font, New System.Drawing.SolidBrush(WriteColor), CType(((Me.Width - bsize1.Width) / 2), Single), CType(0, Single))
+                e.DrawString(Me.Text, Me.Font, New System.Drawing.SolidBrush(WriteColor), (Me.Width - bsize1.Width) / 2, 0)
             Case System.Drawing.ContentAlignment.TopLeft
-                e.DrawString(Me.Text, Me.Font, New System.Drawing.SolidBrush(WriteColor), CType(0, Single), CType(0, Single))
+                e.DrawString(Me.Text, Me.Font, New System.Drawing.SolidBrush(WriteColor), 0, 0)
             Case System.Drawing.ContentAlignment.TopRight
-                e.DrawString(Me.Text, Me.Font, New System.Drawing.SolidBrush(WriteColor), CType((Me.Width - bsize1.Width), Single), CType(0, Single))
+                e.DrawString(Me.Text, Me.Font, New System.Drawing.SolidBrush(WriteColor), Me.Width - bsize1.Width, 0)
             Case 3
         End Select
     End Sub
