@@ -118,14 +118,12 @@ Public Class Geral
     Public Function ObterCaminhoArquivoConfigs() As String
         ' Example: "C:\App\" with device 12 gives "C:\App\000012.cfg". No separator is added, so
         ' the path must end with one.
-        Dim parametros = String.Concat(m_caminhoAplicacao & m_numeroEquipamento.ToString("000000"), ".cfg")
-        Return parametros
+        Return String.Concat(m_caminhoAplicacao & m_numeroEquipamento.ToString("000000"), ".cfg")
     End Function
 
     Public Function ObterVersaoDllWatchComm() As String
         Dim info = FileVersionInfo.GetVersionInfo(m_caminhoAplicacao & "\WatchComm.dll")
-        Dim versaoOriginal = info.FileVersion
-        Return versaoOriginal
+        Return info.FileVersion
     End Function
 
     Public Function ObterVersaoFirmware(Optional numeroEquipamento As Integer = 0) As String
