@@ -11,8 +11,7 @@ Module MessageBox
      Function Show(mensagem As String, icone As MessageBoxImage, botoes As MessageBoxButton) As MessageBoxResult
 
         Dim nome = Application.ResourceAssembly.GetName.Name
-        Dim msg = System.Windows.MessageBox.Show(mensagem, nome, botoes, icone)
-        Return msg
+        Return System.Windows.MessageBox.Show(mensagem, nome, botoes, icone)
 
 
     End Function
