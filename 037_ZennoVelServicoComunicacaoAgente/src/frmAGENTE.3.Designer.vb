@@ -1,4 +1,0 @@
-Partial Class frmAGENTE
-    Inherits System.Windows.Forms.Form
-
-End Class
