@@ -405,7 +405,7 @@ namespace Galnelia.Comunicacao.Classes.Equipamentos.ZK
                             PessoaId = dicionarioPessoa[pessoa.NumeroIdentificador],
                             TemplateCodigo = $"{pessoa.NumeroIdentificador}-{10}",
                             Template = Encoding.ASCII.GetBytes(template),
-                            Dedo = (TipoDedo)10,
+                            Dedo = TipoDedo.Face,
                             Tipo = TipoBiometria.ZK,
                         });
                     });
