@@ -333,10 +333,10 @@ namespace Galnelia.Comunicacao
                     Cartao = colaborador.NumeroIdentificador,
                     Senha = (int?)colaborador.Senha?.ToString().ToBcd(false) ?? 0,
                     Mestre = colaborador.Master,
-                    VerificarDigital = (byte)m_configuracoes.ModeloEquipamento == 0 && colaborador.VerificarBiometria
+                    VerificarDigital = m_configuracoes.ModeloEquipamento == RWiConfiguracao.ModeloDeEquipamento.V1 && colaborador.VerificarBiometria
                 };
                 RWiFrameFuncionario pessoaFinal = colaboradorEquipamento;
-                if ((byte)colaborador.Estado == 0)
+                if (colaborador.Estado == DadosPessoa.EstadoPessoa.Bloqueado)
                 {
                     pessoaFinal.Operacao = RWiFrameFuncionario.TipoOperacao.Exclusao;
                 }
@@ -437,7 +437,7 @@ namespace Galnelia.Comunicacao
 
             if (EhBlue671())
             {
-                var listaCpfInvalido = listaColaboradores.Where(x => ModuloGeral.ValidarCpf(x.Cpf.ToString()) == false && (byte)x.Estado != 0);
+                var listaCpfInvalido = listaColaboradores.Where(x => ModuloGeral.ValidarCpf(x.Cpf.ToString()) == false && x.Estado != DadosPessoa.EstadoPessoa.Bloqueado);
                 if (listaCpfInvalido.Any())
                 {
                     mensagem.AppendLine("Pessoas com CPF inválido ou inexistente:");
@@ -446,7 +446,7 @@ namespace Galnelia.Comunicacao
             }
             else
             {
-                var listaPisInvalido = listaColaboradores.Where(x => ModuloGeral.ValidarPis(x.Pis.ToString()) == false && (byte)x.Estado != 0);
+                var listaPisInvalido = listaColaboradores.Where(x => ModuloGeral.ValidarPis(x.Pis.ToString()) == false && x.Estado != DadosPessoa.EstadoPessoa.Bloqueado);
                 if (listaPisInvalido.Any())
                 {
                     mensagem.AppendLine("Pessoas com PIS inválido ou inexistente:");
@@ -454,7 +454,7 @@ namespace Galnelia.Comunicacao
                 }
             }
 
-            var listaNumeroIdentificadorInvalido = listaColaboradores.Where(fonte => string.IsNullOrEmpty(fonte.NumeroIdentificador) && (byte)fonte.Estado != 0);
+            var listaNumeroIdentificadorInvalido = listaColaboradores.Where(fonte => string.IsNullOrEmpty(fonte.NumeroIdentificador) && fonte.Estado != DadosPessoa.EstadoPessoa.Bloqueado);
             if (listaNumeroIdentificadorInvalido.Any())
             {
                 mensagem.AppendLine("Pessoas com Nº Identificador inexistente:");
