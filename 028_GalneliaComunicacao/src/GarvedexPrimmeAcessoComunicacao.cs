@@ -551,7 +551,7 @@ namespace Galnelia.Comunicacao
                     });
                 }
 
-                AguardarConexao(20);
+                AguardarConexao(TIMEOUT);
 
                 // In client mode m_tcpClient stays null until a terminal connects, so the stream
                 // is set up only when a client exists.
