@@ -5081,7 +5081,7 @@ namespace Galnelia.Comunicacao
                                 Tipo = m_configuracoes.ModuloBiometrico.TipoBiometria,
                                 Template = templateEncontrado,
                                 PessoaId = pessoa.Id,
-                                Dedo = (TipoDedo)(ushort)dedo,
+                                Dedo = (TipoDedo)dedo,
                                 TemplateCodigo = $"{pessoa.NumeroIdentificador}-{dedo.ToString()}"
                             };
 
@@ -5129,7 +5129,7 @@ namespace Galnelia.Comunicacao
                                 Tipo = m_configuracoes.ModuloBiometrico.TipoBiometria,
                                 Template = templateEncontrado,
                                 PessoaId = pessoa.Id,
-                                Dedo = (TipoDedo)(ushort)numeroDedo,
+                                Dedo = (TipoDedo)numeroDedo,
                                 TemplateCodigo = $"{pessoa.NumeroIdentificador}-{numeroDedo.ToString()}"
                             };
 
