@@ -1252,7 +1252,7 @@ namespace Galnelia.Comunicacao
             var controliDConfig = new ControliDAcessoConfiguracao();
             int fusoId = controliDConfig.ConverterConfiguracao(configuracao).FusoHorarioId;
 
-            return fusoId != 0 ? fusoId : 35;
+            return fusoId != 0 ? fusoId : ModuloGeral.ID_FUSO_HORARIO_BRASILIA;
         }
 
         public string BuscarNumeroSerial(DadosEquipamento dadosEquipamento)

@@ -14,7 +14,7 @@ namespace Galnelia.Comunicacao
         public string Usuario { get; set; }
         public string Senha { get; set; }
         public long UltimoRegistroLido { get; set; }
-        public int FusoHorarioId { get; set; } = 35;
+        public int FusoHorarioId { get; set; } = ModuloGeral.ID_FUSO_HORARIO_BRASILIA;
         public PushServerConfiguracoes Push { get; set; }
         public GeneralConfiguracoes Geral { get; set; }
 

@@ -11,7 +11,7 @@ namespace Galnelia.Comunicacao
     public class Evo50Configuracao
     {
         public string NumeroSerial { get; set; }
-        public int FusoHorarioId { get; set; } = 35;
+        public int FusoHorarioId { get; set; } = ModuloGeral.ID_FUSO_HORARIO_BRASILIA;
 
         private const char SEPARADOR = '|';
 

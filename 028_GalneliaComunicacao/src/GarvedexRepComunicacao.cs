@@ -41,7 +41,7 @@ namespace Galnelia.Comunicacao
         /// The configuration keeps no time zone; this is the default id of the other REP-P
         /// configurations (ControliD, RW, Inner).
         /// </summary>
-        private const int FUSO_HORARIO_PADRAO = 35;
+        private const int FUSO_HORARIO_PADRAO = ModuloGeral.ID_FUSO_HORARIO_BRASILIA;
 
         private static readonly Encoding BYTES = Encoding.GetEncoding(28591);
 

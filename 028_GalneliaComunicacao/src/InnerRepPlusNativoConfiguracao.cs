@@ -100,7 +100,7 @@ namespace Galnelia.Comunicacao
 
         public bool ExportarArquivoRB1Completo { get; set; }
 
-        public int FusoHorarioId { get; set; } = 35;
+        public int FusoHorarioId { get; set; } = ModuloGeral.ID_FUSO_HORARIO_BRASILIA;
 
         public EquipamentoModelo.TipoEquipamento ModeloEquipamento { get; set; }
 

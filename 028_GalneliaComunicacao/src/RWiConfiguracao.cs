@@ -15,7 +15,7 @@ namespace Galnelia.Comunicacao
         public int PortaTcp { get; set; }
         public string Cpf { get; set; }
         public string ChaveComunicacao { get; set; }
-        public int FusoHorarioId { get; set; } = 35;
+        public int FusoHorarioId { get; set; } = ModuloGeral.ID_FUSO_HORARIO_BRASILIA;
         public bool HabilitarHorarioVerao { get; set; }
         public DateTime VeraoInicio { get; set; }
         public DateTime VeraoFim { get; set; }

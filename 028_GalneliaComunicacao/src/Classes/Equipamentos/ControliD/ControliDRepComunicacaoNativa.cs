@@ -16,7 +16,7 @@ namespace Galnelia.Comunicacao.Classes.Equipamentos.ControliD
     /// </summary>
     public class ControliDRepComunicacaoNativa : ControliDRepComunicacaoBase<Func<string, object, JToken>>, IEquipamentoRep, IEquipamentoBiometrico, IEquipamentoRepP
     {
-        const int FUSO_HORARIO_PADRAO = 35;
+        const int FUSO_HORARIO_PADRAO = ModuloGeral.ID_FUSO_HORARIO_BRASILIA;
 
         public ControliDRepComunicacaoNativa() : base("Control iD iDClass")
         {
