@@ -168,6 +168,8 @@ Public Class ComandosHubTests
     <Fact>
     Public Sub CancelarComunicacao_InterrompeATarefaEDesbloquearLiberaOEquipamento()
         IncluirNoRelogio("Gil Prado", "067890123455", "780")
+        ' The job before this one resumes the clock (and clears its cancel) after it reports its end.
+        Threading.Thread.Sleep(1000)
 
         ' The cancel reaches the listing under way: the clock stops it at its next step.
         Assert.Contains("cancelada", s.ComandarSeguidoDe("CancelarComunicacao", "ListarPessoas", 1))
