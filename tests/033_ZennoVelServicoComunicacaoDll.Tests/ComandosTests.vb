@@ -96,6 +96,9 @@ Public Class ComandosHubTests
 
     Public Sub New(servidores As Servidores)
         s = servidores
+        ' When the service or a test (re)starts device 1, its monitor sets the clock and writes back the clock as
+        ' it read it. A job pauses the monitor only once that pass is over, so what a test writes next stays.
+        Assert.Equal("", s.Comandar("EnviarDataHora", 1))
     End Sub
 
     Private Shared Sub IncluirNoRelogio(nome As String, pis As String, cartao As String)
