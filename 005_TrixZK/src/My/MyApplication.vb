@@ -62,6 +62,12 @@ Partial Class MyApplication
             Aplicacao.GravarErro(ex)
 
             End
+        Catch ex As InvalidCastException
+
+            Aplicacao.RetornarSessao.ExibirMensagem("Falha na inicialização do aplicativo. Verifique se os parâmetros informados estão corretos.", MsgBoxStyle.Critical)
+            Aplicacao.GravarErro(ex)
+
+            End
         End Try
 
         Me.MainForm = formToShow
