@@ -66,7 +66,7 @@ Public Class Serializacao
 
         tamanho = Marshal.SizeOf(objeto)
         ptr = Marshal.AllocHGlobal(tamanho)
-        serialized = New Byte(tamanho) {}
+        serialized = New Byte(tamanho - 1) {}
         ' False because the freshly allocated block holds no earlier structure to release.
         Marshal.StructureToPtr(objeto, ptr, False)
         Marshal.Copy(ptr, serialized, 0, tamanho)
