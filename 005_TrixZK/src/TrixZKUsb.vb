@@ -11,6 +11,7 @@ Public Class TrixZKUsb
     ''' </summary>
     Private m_funcionariosArquivoUsb As List(Of Funcionario) = New List(Of Funcionario)
     Private m_quantidadeFuncionariosNovosArquivoUsb As Integer
+    Private m_pinsFuncionariosNovos As Dictionary(Of String, UInt16) = New Dictionary(Of String, UInt16)
     Private m_cancelar As Boolean
 
     Private Const TAMANHO_BYTES_DADOS_USUARIO As Integer = 72
@@ -288,6 +289,7 @@ Public Class TrixZKUsb
         ' The new-pin counter restarts here, so pins for unknown identifiers are numbered from the
         ' user count + 1 in each run.
         Me.m_quantidadeFuncionariosNovosArquivoUsb = 0
+        Me.m_pinsFuncionariosNovos.Clear()
 
         Dim resposta As RespostaOffline = Me.LerFuncionarios(caminhoArquivo)
         If resposta.ErroComunicacao OrElse resposta.ComunicacaoCancelada Then
@@ -459,11 +461,19 @@ Public Class TrixZKUsb
 
         Dim funcionario As Funcionario = Me.m_funcionariosArquivoUsb.Find(Function(x) x.NumeroIdentificador = numeroIdentificador)
         If funcionario Is Nothing Then
-            Me.m_quantidadeFuncionariosNovosArquivoUsb += 1
+            If Me.m_pinsFuncionariosNovos.TryGetValue(numeroIdentificador, pin) Then
+                Return pin
+            End If
             ' An identifier not in user.dat takes the next pin after the users read from it. With
-            ' 10 users, the first such call gives 11 and the next gives 12, because every call for
-            ' an unknown identifier takes a new number.
-            pin = Convert.ToUInt16(Me.m_funcionariosArquivoUsb.Count + Me.m_quantidadeFuncionariosNovosArquivoUsb)
+            ' 10 users, the first such identifier gives 11 and the next gives 12; a pin already in
+            ' user.dat is skipped, and an identifier keeps its pin for later calls.
+            Dim pinTexto As String
+            Do
+                Me.m_quantidadeFuncionariosNovosArquivoUsb += 1
+                pin = Convert.ToUInt16(Me.m_funcionariosArquivoUsb.Count + Me.m_quantidadeFuncionariosNovosArquivoUsb)
+                pinTexto = pin.ToString
+            Loop While Me.m_funcionariosArquivoUsb.Exists(Function(x) x.Pin = pinTexto)
+            Me.m_pinsFuncionariosNovos.Add(numeroIdentificador, pin)
         Else
             pin = Convert.ToUInt16(funcionario.Pin)
         End If
@@ -486,7 +496,7 @@ Public Class TrixZKUsb
             End If
         Next
 
-        Return System.Text.Encoding.Default.GetBytes(System.Text.Encoding.Default.GetString(dadosConvertidosBinario))
+        Return dadosConvertidosBinario
     End Function
 
     Private Function ObterQuantidadeDigitais(ByVal funcionarios As List(Of Funcionario)) As Integer
