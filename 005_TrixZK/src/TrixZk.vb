@@ -269,15 +269,21 @@ falha:
       Return retorno
     End Try
 
-    EhBioFace = ehFl > 0
-    ' These conversions run outside the Try, after all reads succeeded. A GoTo falha above
-    ' leaves every property unchanged.
-    ModoSensor = CByte(textoModoSensor)
-    AtrasoSensor = CInt(textoAtrasoSensor)
-    AlarmeSensor = CInt(textoAlarmeSensor)
-    NumeroErrosAlarme = CInt(numeroErros)
-    Rele = CInt(textoRele)
-    TamanhoNumeroId = larguraNumeroId
+    Try
+      EhBioFace = ehFl > 0
+      ' These conversions run after all reads succeeded. A GoTo falha above
+      ' leaves every property unchanged.
+      ModoSensor = CByte(textoModoSensor)
+      AtrasoSensor = CInt(textoAtrasoSensor)
+      AlarmeSensor = CInt(textoAlarmeSensor)
+      NumeroErrosAlarme = CInt(numeroErros)
+      Rele = CInt(textoRele)
+      TamanhoNumeroId = larguraNumeroId
+    Catch ex As Exception
+      Aplicacao.GravarErro(ex)
+      retorno.ErroComunicacao = True
+      retorno.MensagemErro = Traducao._traducao.TraduzPalavra("Houve um erro inesperado na comunicação") & ": " & ex.Message
+    End Try
 
     Desconectar()
     Return retorno
@@ -474,16 +480,17 @@ falha:
 
       RaiseEvent AtualizarStatusComunicacao(CStr(listaMarcacoes.Count) & " " & Traducao._traducao.TraduzPalavra("registros recebidos"))
 
+      ' registros.txt is opened for append, so each download adds to what is already there. A
+      ' failed write throws, so the device log is not cleared.
+      SalvarMarcacoesNoArquivo(listaMarcacoes)
+
       ' Only the device log is cleared; USB files stay untouched. The log is cleared only after
-      ' it was read in full. If clearing fails, the punches are still saved below, so the next
-      ' download can return them again.
+      ' it was read in full and saved. If clearing fails, the punches are already saved, so the
+      ' next download can return them again.
       If TipoDeComunicacao <> TipoComunicacao.ArquivosUsb AndAlso Not _dllTrixZk.ClearGLog(CodigoEquipamento) Then
         retorno.ErroComunicacao = True
         retorno.MensagemErro = Traducao._traducao.TraduzPalavra("Falha ao apagar registros")
       End If
-
-      ' registros.txt is opened for append, so each download adds to what is already there.
-      SalvarMarcacoesNoArquivo(listaMarcacoes)
     Catch ex As Exception
       Aplicacao.GravarErro(ex)
       retorno.ErroComunicacao = True
@@ -968,8 +975,8 @@ falha:
   ''' <summary>
   ''' Line layout: "dd/MM/yyyy HH:mm:ss E|S", then the badge right-aligned in 20 characters, the
   ''' two-digit device code, and L or N. Example: badge "123" on device 5 gives "... E
-  ''' 00000000000000000123 05 L ". A badge longer than 20 makes StrDup throw, which is logged and
-  ''' stops the write.
+  ''' 00000000000000000123 05 L ". A badge longer than 20 makes StrDup throw, which is logged,
+  ''' stops the write and is rethrown to the caller.
   ''' </summary>
   Private Sub SalvarMarcacoesNoArquivo(ByVal listaMarcacoes As List(Of Marcacao))
     Try
@@ -1008,6 +1015,7 @@ falha:
       End Using
     Catch ex As Exception
       Aplicacao.GravarErro(ex)
+      Throw
     End Try
   End Sub
 
