@@ -140,6 +140,7 @@ Public Class frmDIGITAIS
             Exit Sub
         End If
 
+        _cancelarOperacao = False
         ExecutarThreadComunicacao(New Threading.Thread(AddressOf ReceberDigitaisEquipamento))
     End Sub
 
@@ -174,6 +175,7 @@ Public Class frmDIGITAIS
             pnlSELECIONAR_DRIVE_LISTAR.Visible = True
             pnlSELECIONAR_DRIVE_LISTAR.BringToFront()
         Else
+            _cancelarOperacao = False
             ExecutarThreadComunicacao(New Threading.Thread(AddressOf ListarDigitaisEquipamento))
         End If
     End Sub
@@ -190,6 +192,7 @@ Public Class frmDIGITAIS
         Aplicacao.RetornarSessao.CaminhoArquivoUsb = cboDRIVE_LISTAR.SelectedValue.ToString
         pnlSELECIONAR_DRIVE_LISTAR.Visible = False
 
+        _cancelarOperacao = False
         ExecutarThreadComunicacao(New Threading.Thread(AddressOf ListarDigitaisEquipamento))
     End Sub
 
@@ -382,7 +385,9 @@ Public Class frmDIGITAIS
             'que contém um sleep que contém um Application.DoEvents() é executado, acontece um StackOverFlow.
             _equipamentoTrixZk = Aplicacao.RetornarSessao.CriarObjetoComunicacao()
             ' Assigning to a WithEvents field moves the AtualizarStatusComunicacao handler to the
-            ' new object, so status still reaches the form.
+            ' new object, so status still reaches the form. A Cancel clicked before that reached the
+            ' previous object, so it is passed on.
+            If _cancelarOperacao Then _equipamentoTrixZk.CancelarComunicacao()
             Dim retorno As RespostaOffline = _equipamentoTrixZk.EnviarDigitais(funcionarios)
 
             If retorno.ComunicacaoCancelada Then
@@ -422,7 +427,7 @@ Public Class frmDIGITAIS
                         ' A finger already present keeps its row and template_codigo; only the
                         ' template bytes are replaced.
                         If d.Dedo = dedo Then
-                            linha("template") = d.Template
+                            Me.Invoke(Sub() linha("template") = d.Template)
                             encontrou = True
                             Exit For
                         End If
@@ -579,6 +584,12 @@ Public Class frmDIGITAIS
         AtualizarStatusComunicacao(_traducao.TraduzPalavra("Recebendo biometrias", False, False))
 
         For Each dgvRow As DataGridViewRow In dgvEQUIP.SelectedRows
+            If _cancelarOperacao Then
+                MsgBox(_traducao.TraduzPalavra("Processo cancelado", False, False), MsgBoxStyle.Information)
+                Me.Invoke(Sub() btnCANCELAR_COMUNICACAO.Enabled = True)
+                Exit For
+            End If
+
             ' contador is zero-based, so the first row shows 1.
             Me.AtualizarStatusComunicacao(_traducao.TraduzPalavra("Recebendo", False, False) & " " & contador + 1 & " " & _traducao.TraduzPalavra("de", False, False) & " " & qtdeSelecionadas)
 
@@ -602,9 +613,11 @@ Public Class frmDIGITAIS
 
             ' The grid row is filled from the database; the funcionario_id cell is read back by
             ' the insert below.
-            dgvRow.Cells("funcionario_id").Value = CInt(dt.Rows(0).Item("id"))
-            dgvRow.Cells("nome").Value = dt.Rows(0).Item("nome")
-            dgvRow.Cells("estado").Value = dt.Rows(0).Item("estado")
+            Me.Invoke(Sub()
+                          dgvRow.Cells("funcionario_id").Value = CInt(dt.Rows(0).Item("id"))
+                          dgvRow.Cells("nome").Value = dt.Rows(0).Item("nome")
+                          dgvRow.Cells("estado").Value = dt.Rows(0).Item("estado")
+                      End Sub)
 
             dt = banco.RetornaTabela("select id from funcionarios_digitais where template_codigo = '" & dgvRow.Cells("template_codigo").Value.ToString.Replace("'", "''") & "'", 0)
 
@@ -662,6 +675,8 @@ Public Class frmDIGITAIS
         ' equipment grid untouched.
         Dim dataTableDigitais As New DataTableListaDigitais
         _equipamentoTrixZk = Aplicacao.RetornarSessao.CriarObjetoComunicacao()
+        ' A Cancel clicked before the line above reached the previous object, so it is passed on.
+        If _cancelarOperacao Then _equipamentoTrixZk.CancelarComunicacao()
         Dim retorno As RespostaOffline = _equipamentoTrixZk.ReceberDigitais(dataTableDigitais)
 
         If retorno.ComunicacaoCancelada Then
@@ -691,6 +706,7 @@ Public Class frmDIGITAIS
     Private Sub ApagarDigitaisEquipamento()
         Dim listaDigitais As New List(Of String)
         _equipamentoTrixZk = Aplicacao.RetornarSessao.CriarObjetoComunicacao()
+        If _cancelarOperacao Then _equipamentoTrixZk.CancelarComunicacao()
 
         Dim retorno As RespostaOffline
         ' When every listed row is selected, the whole device is cleared with one call instead of
