@@ -6,6 +6,7 @@ Public Class frmENVIAR
     Private WithEvents _equipamentoTrixZk As TrixZK
 
     Private _threadComunicacao As Thread
+    Private _cancelarOperacao As Boolean
 
     Private Sub frmENVIAR_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         _equipamentoTrixZk = Aplicacao.RetornarSessao.CriarObjetoComunicacao()
@@ -96,6 +97,7 @@ Public Class frmENVIAR
         ' Disabled to avoid repeated cancel requests. It is re-enabled when the panel is shown for
         ' the next send.
         btnCANCELAR_COMUNICACAO.Enabled = False
+        _cancelarOperacao = True
         _equipamentoTrixZk.CancelarComunicacao()
     End Sub
 
@@ -162,6 +164,8 @@ Public Class frmENVIAR
 
     Private Sub EnviarFuncionarios()
         _equipamentoTrixZk = Aplicacao.RetornarSessao.CriarObjetoComunicacao()
+        ' A Cancel clicked before the line above reached the previous object, so it is passed on.
+        If _cancelarOperacao Then _equipamentoTrixZk.CancelarComunicacao()
 
         '//Envia os funcionários
         Dim respostaOffline = _equipamentoTrixZk.EnviarFuncionarios()
@@ -231,6 +235,7 @@ Public Class frmENVIAR
     Private Sub ExibirPainelComunicacao(ByVal exibir As Boolean)
         If exibir Then
             btnCANCELAR_COMUNICACAO.Enabled = True
+            _cancelarOperacao = False
             pnlCOMUNICACAO.Visible = True
             pnlCOMUNICACAO.BringToFront()
         Else
