@@ -2,6 +2,7 @@ Public Class frmRECEBER
 
     WithEvents _equipamentoTrixZk As TrixZK
     Dim _threadComunicacao As Threading.Thread
+    Dim _cancelarOperacao As Boolean
 
     Private Sub frmRECEBER_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         _equipamentoTrixZk = Aplicacao.RetornarSessao.CriarObjetoComunicacao
@@ -92,6 +93,7 @@ Public Class frmRECEBER
     Private Sub btnCANCELAR_COMUNICACAO_Click(sender As Object, e As EventArgs) Handles btnCANCELAR_COMUNICACAO.Click
         ' Disabled so only one cancel request is sent.
         Me.btnCANCELAR_COMUNICACAO.Enabled = False
+        _cancelarOperacao = True
         _equipamentoTrixZk.CancelarComunicacao()
     End Sub
 
@@ -132,8 +134,9 @@ Public Class frmRECEBER
 
     Private Sub Receber()
         ' Reassigning this WithEvents field moves the status handler and later Cancel calls to the
-        ' new object.
+        ' new object. A Cancel clicked before that reached the previous object, so it is passed on.
         _equipamentoTrixZk = Aplicacao.RetornarSessao.CriarObjetoComunicacao()
+        If _cancelarOperacao Then _equipamentoTrixZk.CancelarComunicacao()
 
         Dim resp As RespostaOffline = _equipamentoTrixZk.ReceberMarcacoes()
 
