@@ -98,7 +98,7 @@ Public Class frmSTATUS_COMUNICACAO
     ''' </summary>
     Private Function ConsultaStatus(ByRef dt As DataTable) As Boolean
         Dim binding As NetTcpBinding
-        Dim channelFactory As DuplexChannelFactory(Of IServidorComunicacao)
+        Dim channelFactory As DuplexChannelFactory(Of IServidorComunicacao) = Nothing
         Dim proxy As IServidorComunicacao
 
         Try
@@ -135,6 +135,10 @@ Public Class frmSTATUS_COMUNICACAO
             Return True
         Catch ex As Exception
             MsgBox(Traducao.TraduzPalavra("Houve um erro ao tentar conectar ao servidor para verificar o status da comunicação"), MsgBoxStyle.Exclamation)
+        Finally
+            If channelFactory IsNot Nothing AndAlso channelFactory.State <> CommunicationState.Closed Then
+                channelFactory.Abort()
+            End If
         End Try
 
         ' Blank every status so no stale state stays on screen after the server becomes
