@@ -97,6 +97,8 @@ Public Class ESSender
             myCLIENT.Close()
         Catch ex As Exception
             My.Application.Grava_Log_Erro(ex)
+        Finally
+            myCLIENT.Close()
         End Try
         cNET = Nothing
         myCLIENT = Nothing
