@@ -398,7 +398,9 @@ RaiseEventAndExit:
             Return ResultadoCadastro.ErroDigitalJaExistente
         End If
 
-        Adiciona_Digital(mMELHOR_DIGITAL)
+        If Adiciona_Digital(mMELHOR_DIGITAL) = 0 Then
+            Return ResultadoCadastro.ErroCadastrarMaisDigitais
+        End If
 
         ' Enrollment mode is left before the table is reloaded. The next capture therefore goes to
         ' identification against a table that already holds the new template.
@@ -520,6 +522,8 @@ RaiseEventAndExit:
     Public Function AlterarNIdentificador(ByVal Antigo As String, ByVal Novo As String) As Boolean
         Antigo = My.Application.TiraZerosEsquerda(Antigo)
         Novo = My.Application.TiraZerosEsquerda(Novo)
+
+        If Antigo = Novo Then Return True
 
         Try
             ' Rows are moved to the new identifier first. The delete then removes any rows still
@@ -714,7 +718,7 @@ RaiseEventAndExit:
             CarregaArquivo.NomeBanco = "ac_escola"
         End If
 
-        Dim ler As System.IO.StreamReader
+        Dim ler As System.IO.StreamReader = Nothing
         ' Without the file the type stays at ADONet (value 0), so an Access database is used.
         If System.IO.File.Exists(DIRETORIO & "..\bc_config.ini") Then
             Try
@@ -724,7 +728,7 @@ RaiseEventAndExit:
 
                     ' Lines starting with '#' are ignored. Every other line is read as
                     ' "key:value", and keys are compared case-insensitively.
-                    If ((strTextoGeral.Length > 0) And (strTextoGeral.Substring(0, 1) <> "#")) Then
+                    If ((strTextoGeral.Length > 0) AndAlso (strTextoGeral.Substring(0, 1) <> "#")) Then
                         If LCase(Trim(My.Application.Obter_parametro(strTextoGeral, 1, ":"))) = "tipo_banco" Then
                             ' An unrecognized tipo_banco value leaves the earlier type in place.
                             If LCase(Trim(My.Application.Obter_parametro(strTextoGeral, 2, ":"))) = "access" Then
@@ -751,6 +755,10 @@ RaiseEventAndExit:
                 ler = Nothing
                 GC.Collect()
             Catch ex As Exception
+                RaiseEvent Gera_Log(ex.Message, True)
+                My.Application.Grava_Log_Erro(ex)
+            Finally
+                If ler IsNot Nothing Then ler.Dispose()
             End Try
         End If
     End Function

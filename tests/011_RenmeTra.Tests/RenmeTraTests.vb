@@ -40,6 +40,16 @@ Public Class RenmeTraTests
     End Sub
 
     <Fact>
+    Public Sub Alterar_para_o_mesmo_numero_com_zeros_mantem_a_digital()
+        Using p As New Programa(servidor)
+            p.Cadastrar(servidor, "8", "gil")
+            p.Comando("ALTERAR 008 8")
+            p.Dedo("gil")
+            Assert.Equal("PELVARIX 001 00000000000000000008 1", p.Linha())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Acionar_libera_a_catraca_serial_ate_o_giro_e_a_paralela_por_um_pulso()
         Using p As New Programa(servidor)
             Directory.CreateDirectory(p.Porta("COM3"))
@@ -77,6 +87,17 @@ Public Class RenmeTraTests
             Assert.Equal("PELVARIX 001 00000000000000000005 1", p.Linha())
             p.Dedo("caio", 40)
             Assert.Equal(DESCONHECIDO, p.Linha())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Bc_config_com_linha_em_branco_usa_o_servidor_das_linhas_seguintes()
+        Using p As New Programa(servidor)
+            p.Comando("FECHAR")
+            Assert.True(p.Terminou())
+            File.WriteAllLines(Path.Combine(p.Pasta, "bc_config.ini"), {"TIPO_BANCO: SQL SERVER", "", "SERVIDOR: 127.0.0.1," & servidor.Porta, "USUARIO: sa", "SENHA: x"})
+            p.Iniciar()
+            p.Cadastrar(servidor, "3", "duda")
         End Using
     End Sub
 
