@@ -174,6 +174,8 @@ Partial Public Class frmPrincipal
           txt2.Text = JARQUIVO.ReadLine()
           txt3.Text = JARQUIVO.ReadLine()
           txt4.Text = JARQUIVO.ReadLine()
+          mDado = JARQUIVO.ReadLine()
+          If mDado IsNot Nothing Then txtNumeroDigitais.Text = mDado
           JARQUIVO.Close()
 
         End If
@@ -364,7 +366,7 @@ Partial Public Class frmPrincipal
     Catch ex As Exception
       'CASO HAJA ALGUM ERRO
       My.Application.Grava_Log_Erro(ex)
-      Me.Escreve_log("Erro ao receber comando", True)
+      Me.Escreve_log("Erro ao receber comando", False)
 
     End Try
 

@@ -50,6 +50,15 @@ Public Class RenmeTraTests
     End Sub
 
     <Fact>
+    Public Sub Comando_sem_argumento_vai_para_o_log_e_o_programa_segue()
+        Using p As New Programa(servidor)
+            Assert.True(Task.Run(Sub() p.Comando("EXCLUIR")).Wait(10000), "the program stopped at the command")
+            p.Dedo("ninguem")
+            Assert.Equal(DESCONHECIDO, p.Linha())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Acionar_libera_a_catraca_serial_ate_o_giro_e_a_paralela_por_um_pulso()
         Using p As New Programa(servidor)
             Directory.CreateDirectory(p.Porta("COM3"))
@@ -87,6 +96,15 @@ Public Class RenmeTraTests
             Assert.Equal("PELVARIX 001 00000000000000000005 1", p.Linha())
             p.Dedo("caio", 40)
             Assert.Equal(DESCONHECIDO, p.Linha())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Minimo_de_leituras_vem_da_quinta_linha_do_cfg_pelvarix()
+        Using p As New Programa(servidor, cfg:={"35", "180", "20", "180", "1"})
+            p.Comando("CADASTRAR 4")
+            p.Dedo("eva")
+            Programa.Esperar(Function() CInt(servidor.Consulta("SELECT COUNT(*) FROM templates_usuario").Rows(0)(0)) = 1)
         End Using
     End Sub
 
