@@ -282,6 +282,11 @@ Public Class clsSQLSERVER
     Try
       xCAMPOS_WHERE.Add(xNOME_CAMPO & " " & Operador & " ")
       If IsDBNull(xVALOR) Then
+        If Operador.Trim = "=" Then
+          xCAMPOS_WHERE(xCAMPOS_WHERE.Count - 1) = xNOME_CAMPO & " IS "
+        ElseIf Operador.Trim = "<>" Then
+          xCAMPOS_WHERE(xCAMPOS_WHERE.Count - 1) = xNOME_CAMPO & " IS NOT "
+        End If
         xVALORES_WHERE.Add("null")
       ElseIf xTipoCampo = TiposCampos.Texto Then
         xVALORES_WHERE.Add("'" & xVALOR.ToString.Replace("'", "''") & "'")
@@ -626,7 +631,7 @@ Public Class clsSQLSERVER
       Exit Sub
     End Try
 
-    Conexao = New Text.RegularExpressions.Regex("^GO", Text.RegularExpressions.RegexOptions.Multiline Or Text.RegularExpressions.RegexOptions.IgnoreCase)
+    Conexao = New Text.RegularExpressions.Regex("^GO\b", Text.RegularExpressions.RegexOptions.Multiline Or Text.RegularExpressions.RegexOptions.IgnoreCase)
     ComandosV = Conexao.Split(Comandos)
 
     cmd = ConnectCmd.CreateCommand
@@ -647,6 +652,7 @@ Public Class clsSQLSERVER
                   OuTabela = RetornaTabela("SELECT name FROM master..sysdatabases where name = '" & NomeBancoCriacao.Replace("'", "''") & "'")
                   If OuTabela.Rows.Count > 0 Then
                     RaiseEvent Mensagem(ComandoAtual, TEXTODBA_Banco_de_dados_ja_existente, True)
+                    If ConnectCmd.State = ConnectionState.Open Then ConnectCmd.Close()
                     Exit Sub
                   End If
 

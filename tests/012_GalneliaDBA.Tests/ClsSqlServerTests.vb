@@ -83,6 +83,21 @@ Public Class ClsSqlServerTests
     End Sub
 
     <Fact>
+    Public Sub Atualiza_WhereComValorNuloApagaAsLinhasSemValor()
+        Dim db = Banco()
+        Dim id = NovoFuncionario(db, "Nulo", "NUL")
+        db.Inicia_Insert("funcionarios_digitais")
+        db.Insere_Campo("funcionario_id", id, TiposCampos.Inteiro)
+        db.Atualiza()
+
+        ' As 005 deletes the fingerprints of a grid row whose template_codigo is empty.
+        db.Inicia_Delete("funcionarios_digitais")
+        db.Insere_Where("funcionario_id", id, TiposCampos.Inteiro)
+        db.Insere_Where("template_codigo", DBNull.Value, TiposCampos.Texto, "=")
+        Assert.Equal(1, db.Atualiza())
+    End Sub
+
+    <Fact>
     Public Sub RetornaTabela_ComTopEPaginado()
         Dim db = Banco()
         For Each nome In {"Eva", "Bia", "Dan", "Ari", "Cid"}
@@ -168,6 +183,15 @@ Public Class ClsSqlServerTests
         Assert.Contains("nao_existe", msgs(4).Item2)
         Assert.Equal("Script012", tabelas.Single().Rows(0)("name"))
         Assert.Equal({"a", "b"}, Coluna(Banco("Script012").RetornaTabela("select nome from usuarios order by id"), "nome"))
+    End Sub
+
+    <Fact>
+    Public Sub ExecutaScript_LinhaQueComecaComGoNaoDivideOComando()
+        Dim db As Galnelia.DBA.IDBConnection = Banco()
+        Dim msgs = Mensagens(db)
+        db.ExecutaScript(String.Join(vbCrLf, "CREATE TABLE placar012 (id INT,", "gols INT)", "GO",
+                                     "INSERT INTO placar012 (id, gols) VALUES (1, 3)"), "PontoGalnelia4")
+        Assert.Equal({False, False}, msgs.Select(Function(m) m.Item3))
     End Sub
 
     <Fact>
