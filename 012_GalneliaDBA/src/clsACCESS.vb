@@ -123,7 +123,7 @@ Public Class clsACCESS
                         xParametro.Value = DBNull.Value
                     Else
                         xParametro.DbType = System.Data.DbType.Binary
-                        xParametro.Value = xVALOR.ToString()
+                        xParametro.Value = xVALOR
                     End If
 
                 End If
@@ -317,10 +317,12 @@ Public Class clsACCESS
             xCAMPOS_WHERE.Add(xNOME_CAMPO & " " & Operador & " ")
 
             If IsDBNull(xVALOR) Then
+                If Operador = "=" Then xCAMPOS_WHERE(xCAMPOS_WHERE.Count - 1) = xNOME_CAMPO & " IS "
                 xVALORES_WHERE.Add("null")
             Else
                 If xTipoCampo = TiposCampos.Texto Then
                     If xVALOR.ToString() = "" Then
+                        If Operador = "=" Then xCAMPOS_WHERE(xCAMPOS_WHERE.Count - 1) = xNOME_CAMPO & " IS "
                         xVALORES_WHERE.Add("null")
                     Else
                         xVALORES_WHERE.Add("'" & xVALOR.ToString().Replace("'", "''") & "'")
@@ -423,20 +425,22 @@ Public Class clsACCESS
 
                 If xMODE = TipoComando.TipoStoredProcedure Then
                     xCmd.CommandType = CommandType.StoredProcedure
+                    xCmd.CommandText = xTABELA
                     xCmd.Parameters.AddRange(xPARAMETROS.ToArray)
                 Else
                     xCmd.CommandText = xSQL.ToString()
                 End If
 
-                ' Each value marked "?" takes the next byte array from the front of the queue, so
+                ' Each value marked "?" takes the next byte array from the list, in order, so
                 ' binaries bind in the same order their fields were added. OLE DB matches these
                 ' parameters by position, not by name.
+                Dim xIdxBin As Integer = 0
                 For i2 = 0 To xVALORES.Count - 1
                     If xVALORES(i2).StartsWith("?") Then
                         xCmd.Parameters.Add(xVALORES(i2), System.Data.OleDb.OleDbType.VarBinary)
-                        xCmd.Parameters(xCmd.Parameters.Count - 1).Value = xBINARIOS(0)
+                        xCmd.Parameters(xCmd.Parameters.Count - 1).Value = xBINARIOS(xIdxBin)
 
-                        xBINARIOS.RemoveAt(0)
+                        xIdxBin += 1
                     End If
                 Next
 
@@ -447,8 +451,8 @@ Public Class clsACCESS
                 xConx.Close()
             Catch ex As Exception
                 If xConx.State <> ConnectionState.Closed Then xConx.Close()
-                xCmd.Parameters.Clear()
-                xCmd.Dispose()
+                If xCmd IsNot Nothing Then xCmd.Parameters.Clear()
+                If xCmd IsNot Nothing Then xCmd.Dispose()
                 xCmd = Nothing
 
                 If i = TENTATIVAS Then
@@ -636,7 +640,9 @@ Public Class clsACCESS
                 Dim xCmd As New OleDbCommand(xSELECT_COMANDO, xCon)
                 xCmd.CommandTimeout = xTIMEOUT_RESPOSTA
 
-                xCmd.Parameters.AddRange(xPARAMETROS.ToArray)
+                For Each xPar As OleDbParameter In xPARAMETROS
+                    xCmd.Parameters.Add(CType(CType(xPar, ICloneable).Clone(), OleDbParameter))
+                Next
 
                 xDR = xCmd.ExecuteReader
 
