@@ -259,7 +259,7 @@ Public Class clsMS_ORACLE
                     Parametro.Value = DBNull.Value
                 Else
                     Parametro.OracleType = OracleType.Blob
-                    Parametro.Value = xVALOR.ToString
+                    Parametro.Value = xVALOR
                 End If
             End If
 
@@ -271,7 +271,7 @@ Public Class clsMS_ORACLE
 
     Public Sub Insere_Where(ByVal xNOME_CAMPO As String, ByVal xVALOR As Object, Optional ByVal xTipoCampo As TiposCampos = TiposCampos.Texto, Optional ByVal Operador As String = "=") Implements IDBConnection.Insere_Where
         Try
-            xCAMPOS_WHERE.Add(xNOME_CAMPO & " " & Operador & " ")
+            xCAMPOS_WHERE.Add(xNOME_CAMPO & " " & If(IsDBNull(xVALOR) AndAlso Operador = "=", "IS", Operador) & " ")
             If IsDBNull(xVALOR) Then
                 xVALORES_WHERE.Add("null")
             ElseIf xTipoCampo = TiposCampos.Texto Then
@@ -360,6 +360,8 @@ Public Class clsMS_ORACLE
                     Comando.CommandText = xQUERY.ToString
                 End If
 
+                Dim nBin As Integer = 0
+                Dim nTxt As Integer = 0
                 For n As Integer = 0 To xVALORES.Count - 1
                     If xVALORES(n).StartsWith(":") Then
 
@@ -368,23 +370,23 @@ Public Class clsMS_ORACLE
                         BINARIO.Direction = Data.ParameterDirection.Input
                         BINARIO.OracleType = OracleType.Blob
                         BINARIO.ParameterName = xVALORES(n)
-                        BINARIO.Size = xBINARIOS(0).Length
-                        BINARIO.Value = xBINARIOS(0)
+                        BINARIO.Size = xBINARIOS(nBin).Length
+                        BINARIO.Value = xBINARIOS(nBin)
 
                         Comando.Parameters.Add(BINARIO)
-                        xBINARIOS.RemoveAt(0)
+                        nBin += 1
                     ElseIf xVALORES(n).StartsWith("#") Then
                         Dim Cliob As New OracleParameter
 
                         Cliob.Direction = Data.ParameterDirection.Input
                         Cliob.OracleType = OracleType.Clob
                         Cliob.ParameterName = ":" & xVALORES(n).Substring(1)
-                        Cliob.Size = xTEXTOS_GRANDES(0).Length
-                        Cliob.Value = xTEXTOS_GRANDES(0)
+                        Cliob.Size = xTEXTOS_GRANDES(nTxt).Length
+                        Cliob.Value = xTEXTOS_GRANDES(nTxt)
 
                         Comando.Parameters.Add(Cliob)
 
-                        xTEXTOS_GRANDES.RemoveAt(0)
+                        nTxt += 1
                     End If
                 Next
 
@@ -398,9 +400,11 @@ Public Class clsMS_ORACLE
                     Conex.Close()
                 End If
 
-                Comando.Parameters.Clear()
-                Comando.Dispose()
-                Comando = Nothing
+                If Comando IsNot Nothing Then
+                    Comando.Parameters.Clear()
+                    Comando.Dispose()
+                    Comando = Nothing
+                End If
 
                 If Tentativa = TENTATIVAS Then
                     Throw
@@ -420,6 +424,7 @@ Public Class clsMS_ORACLE
         xCAMPOS.Clear()
         xVALORES.Clear()
         xBINARIOS.Clear()
+        xTEXTOS_GRANDES.Clear()
         xCAMPOS_WHERE.Clear()
         xVALORES_WHERE.Clear()
         xPARAMETROS.Clear()
@@ -654,6 +659,10 @@ Public Class clsMS_ORACLE
                     Conex.Close()
                 End If
 
+                If Comando IsNot Nothing Then
+                    Comando.Parameters.Clear()
+                End If
+
                 If i = TENTATIVAS Then
                     Throw
                 End If
@@ -697,6 +706,8 @@ Public Class clsMS_ORACLE
             Dim tbl As DataTable = RetornaTabela("select * from configs", 1)
             If tbl.Rows.Count > 0 And Comandos.ToLower.StartsWith("create table ""estado_civil") Then
                 RaiseEvent Mensagem("", TEXTODBA_Banco_de_dados_ja_existente, True)
+                Conex.Close()
+                Conex.Dispose()
                 Exit Sub
             End If
         Catch ex As Exception
