@@ -97,8 +97,8 @@ Public Class clsSQLCE
         Replaces.Add(New String() {"DBO.", ""})
         Replaces.Add(New String() {"[DBO].", ""})
         Replaces.Add(New String() {" ASC", ""})
-        ' The digits are replaced anywhere in the command text, not only in type sizes.
-        Replaces.Add(New String() {"5120", "4000"})
+        ' Only the size in parentheses is replaced, not the same digits elsewhere in the command text.
+        Replaces.Add(New String() {"(5120)", "(4000)"})
         Replaces.Add(New String() {"(4096)", "(4000)"})
         Replaces.Add(New String() {"(max)", ""})
         Replaces.Add(New String() {"varbinary", "image"})
@@ -210,6 +210,7 @@ Public Class clsSQLCE
                 ' xCON is Shared, so every instance uses one connection. Forcing reconnection
                 ' replaces that connection for all instances on every call.
                 If xCON Is Nothing OrElse xFORCAR_RECONEXAO Then
+                    If xCON IsNot Nothing Then xCON.Dispose()
                     xCON = New SqlCeConnection(xSTR_CON)
                     xCON.Open()
                 Else
@@ -281,6 +282,8 @@ Public Class clsSQLCE
                 Exit For
 
             Catch ex As Exception
+                If RD IsNot Nothing Then RD.Close()
+                If SQLDBO IsNot Nothing Then SQLDBO.Dispose()
 
                 If x = TENTATIVAS Then
                     Throw
@@ -380,9 +383,9 @@ Public Class clsSQLCE
                             xVALORES.Add(LiteralNumerico(xVALOR.ToString, True))
                         End If
                     Else
-                        ' Any integer value other than Integer or Long is converted to Short here,
-                        ' so it must fit in the Short range.
-                        If CType(xVALOR, Short) = Int16.MinValue Then
+                        ' Any integer value other than Integer or Long is compared as Decimal here,
+                        ' so values outside the Short range are kept.
+                        If CDec(xVALOR) = Int16.MinValue Then
                             xVALORES.Add("null")
                         Else
                             xVALORES.Add(LiteralNumerico(xVALOR.ToString, True))
@@ -424,7 +427,7 @@ Public Class clsSQLCE
             If IsDBNull(xVALOR) OrElse IsNothing(xVALOR) Then
 
                 ' A SqlDbType is set only for null values and binaries. Otherwise the type comes
-                ' from the value, and null Valor fields are sent as SmallMoney.
+                ' from the value, and null Valor fields are sent as Money.
                 param.Value = DBNull.Value
 
                 'Somente usa no SQL CE o SQLDbType para valores nulos
@@ -433,7 +436,7 @@ Public Class clsSQLCE
                 ElseIf xTipoCampo = TiposCampos.Inteiro Then
                     param.SqlDbType = SqlDbType.Int
                 ElseIf xTipoCampo = TiposCampos.Valor Then
-                    param.SqlDbType = SqlDbType.SmallMoney
+                    param.SqlDbType = SqlDbType.Money
                 End If
             ElseIf xTipoCampo = TiposCampos.Texto Then
                 If xVALOR.ToString = "" Then
@@ -457,7 +460,7 @@ Public Class clsSQLCE
                         param.Value = DBNull.Value
                     End If
                 Else
-                    If CType(xVALOR, Short) = Int16.MinValue Then
+                    If CDec(xVALOR) = Int16.MinValue Then
                         param.Value = DBNull.Value
                     End If
                 End If
@@ -499,7 +502,7 @@ Public Class clsSQLCE
         Try
 
             'Pega o campo para a lista
-            xCAMPOS_WHERE.Add(xNOME_CAMPO & " " & Operador & " ")
+            xCAMPOS_WHERE.Add(xNOME_CAMPO & " " & If(IsDBNull(xVALOR) AndAlso Operador = "=", "IS", Operador) & " ")
 
             ' Only DBNull maps to null here. Nothing is not handled as null, and empty text stays
             ' as '' instead of becoming null.
@@ -622,15 +625,16 @@ Public Class clsSQLCE
                     CMD.CommandText = xCMD.ToString
                 End If
 
+                Dim b As Integer = 0
                 For p As Integer = 0 To xVALORES.Count - 1
                     ' Only binary placeholders start with "@". Text values always start with a
                     ' quote, and numbers, dates and booleans never start with "@".
                     If xVALORES(p).StartsWith("@") Then
                         CMD.Parameters.Add(xVALORES(p), SqlDbType.Image)
-                        ' Byte arrays are taken in the order Insere_Campo queued them, and each is
-                        ' removed as it is used, so the n-th "@" value gets the n-th binary.
-                        CMD.Parameters(CMD.Parameters.Count - 1).Value = xBINARIOS(0)
-                        xBINARIOS.RemoveAt(0)
+                        ' Byte arrays are taken in the order Insere_Campo queued them, so the
+                        ' n-th "@" value gets the n-th binary.
+                        CMD.Parameters(CMD.Parameters.Count - 1).Value = xBINARIOS(b)
+                        b += 1
                     End If
                 Next
 
@@ -825,6 +829,8 @@ Public Class clsSQLCE
                 Exit For
 
             Catch ex As Exception
+                If RD IsNot Nothing Then RD.Close()
+                If SQLDBO IsNot Nothing Then SQLDBO.Dispose()
 
                 If x = TENTATIVAS Then
                     Throw
@@ -920,12 +926,16 @@ Public Class clsSQLCE
                 Exit For
 
             Catch ex As Exception
+                If RD IsNot Nothing Then RD.Close()
+
                 If X = TENTATIVAS Then
                     Throw
                 Else
                     Threading.Thread.Sleep(SLEEP_TENTATIVAS)
                 End If
 
+            Finally
+                If cmd IsNot Nothing Then cmd.Parameters.Clear()
             End Try
 
         Next
@@ -1039,6 +1049,7 @@ Public Class clsSQLCE
                             If Comando.Trim.ToLower.StartsWith("select") Then
                                 RaiseEvent RecebeTabela(RetornaTabela(Comando.Trim))
                             Else
+                                cmd.Connection = xCON
                                 cmd.CommandText = Comando.Trim
                                 cmd.CommandType = CommandType.Text
                                 Dim i As Integer = cmd.ExecuteNonQuery
@@ -1078,7 +1089,7 @@ Public Class clsSQLCE
         Try
             Using dbe As New SqlCeEngine()
                 dbe.LocalConnectionString = ConnectionString
-                dbe.Compact(ConnectionString)
+                dbe.Compact(Nothing)
             End Using
         Catch ex As Exception
 
