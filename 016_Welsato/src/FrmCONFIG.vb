@@ -98,7 +98,8 @@ Public Class FrmCONFIG
 
     Private Sub ReceberDadosEquipamento()
         Try
-            m_dadosEquipamento = m_comunicacao.ReceberDados(txtIP.Text)
+            Dim ip As String = CStr(Invoke(Function() txtIP.Text))
+            m_dadosEquipamento = m_comunicacao.ReceberDados(ip)
             ' CarregarDados touches controls, so it must run on the UI thread.
             Invoke(Sub()
                        CarregarDados()
