@@ -194,7 +194,7 @@ Public Class FrmMANUTENCAO_DIGITAL
             ' the form's thread.
             Invoke(Sub()
                        For Each d As Comunicacao.Digitais In m_listaDigitaisCadastradas
-                           dgvDIGITAIS_EQUIPAMENTO.Rows.Add(d.Pessoa.PessoaID, d.Pessoa.Nome)
+                           dgvDIGITAIS_EQUIPAMENTO.Rows(dgvDIGITAIS_EQUIPAMENTO.Rows.Add(d.Pessoa.PessoaID, d.Pessoa.Nome)).Tag = d
                        Next
                        lblT_EQUIP.Text = m_listaDigitaisCadastradas.Count
                    End Sub)
@@ -211,7 +211,7 @@ Public Class FrmMANUTENCAO_DIGITAL
             m_listaDigitaisSistema = m_comunicacao.ListarDigitais()
             Invoke(Sub()
                        For Each d As Comunicacao.Digitais In m_listaDigitaisSistema
-                           dgvDIGITAIS_SISTEMA.Rows.Add(d.Pessoa.PessoaID, d.Pessoa.Nome)
+                           dgvDIGITAIS_SISTEMA.Rows(dgvDIGITAIS_SISTEMA.Rows.Add(d.Pessoa.PessoaID, d.Pessoa.Nome)).Tag = d
                        Next
                        lblT_LOCAL.Text = m_listaDigitaisSistema.Count
                    End Sub)
@@ -247,10 +247,10 @@ Public Class FrmMANUTENCAO_DIGITAL
             Dim digitais As New List(Of Comunicacao.Digitais)
 
             For Each dr As DataGridViewRow In dgvDIGITAIS_SISTEMA.SelectedRows
-                ' Grid row index is used as the list index, so this holds only while
-                ' dgvDIGITAIS_SISTEMA rows stay in the same order as m_listaDigitaisSistema, as
-                ' ListarDigitaisEquipamento adds them.
-                digitais.Add(m_listaDigitaisSistema(dr.Index))
+                ' Each row carries its own entry of m_listaDigitaisSistema in Tag, set by
+                ' ListarDigitaisEquipamento, so the order of dgvDIGITAIS_SISTEMA rows does not
+                ' matter.
+                digitais.Add(DirectCast(dr.Tag, Comunicacao.Digitais))
             Next
 
             m_comunicacao.EnviaDigitais(digitais)
@@ -267,7 +267,7 @@ Public Class FrmMANUTENCAO_DIGITAL
             Dim digitais As New List(Of Comunicacao.Digitais)
 
             For Each dr As DataGridViewRow In dgvDIGITAIS_SISTEMA.SelectedRows
-                digitais.Add(m_listaDigitaisSistema(dr.Index))
+                digitais.Add(DirectCast(dr.Tag, Comunicacao.Digitais))
             Next
 
             m_comunicacao.ExcluirDigital(digitais)
@@ -284,9 +284,9 @@ Public Class FrmMANUTENCAO_DIGITAL
 
         Try
             For Each dr As DataGridViewRow In dgvDIGITAIS_EQUIPAMENTO.SelectedRows
-                ' Same index mapping as above, against m_listaDigitaisCadastradas and the order
-                ' ReceberDigitais adds rows to dgvDIGITAIS_EQUIPAMENTO.
-                digitais.Add(m_listaDigitaisCadastradas(dr.Index))
+                ' Same mapping as above, through the Tag that ReceberDigitais sets on each row
+                ' of dgvDIGITAIS_EQUIPAMENTO.
+                digitais.Add(DirectCast(dr.Tag, Comunicacao.Digitais))
             Next
 
             m_comunicacao.SalvarDigital(digitais)
@@ -303,7 +303,7 @@ Public Class FrmMANUTENCAO_DIGITAL
 
         Try
             For Each dr As DataGridViewRow In dgvDIGITAIS_EQUIPAMENTO.SelectedRows
-                digitais.Add(m_listaDigitaisCadastradas(dr.Index))
+                digitais.Add(DirectCast(dr.Tag, Comunicacao.Digitais))
             Next
 
             m_comunicacao.ApagarDigital(digitais)

@@ -100,6 +100,31 @@ Public Class WelsatoTests
     End Sub
 
     <Fact>
+    Public Sub ManDig_GradeOrdenada_ApagaNoEquipamentoADigitalMarcada()
+        Preparar()
+        Using banco As New BancoSql
+            GravarFuncionarios("101|Ana|1", "102|Bruno|2")
+            Call New Comunicacao().EnviaPessoasParaEquipamento()
+            For Each n In {"101", "102"}
+                File.WriteAllText(Path.Combine(Pasta, "t" & n), "modelo " & n)
+                NoRelogio("enroll", n, "1", Path.Combine(Pasta, "t" & n))
+            Next
+
+            Dim f As New FrmMANUTENCAO_DIGITAL
+            Rodar(f, Sub() f.btnLISTAR.PerformClick(),
+                  Sub()
+                      ' As a click on the header of the number column does: 102 comes first.
+                      f.dgvDIGITAIS_EQUIPAMENTO.Sort(f.dgvDIGITAIS_EQUIPAMENTO.Columns(0), ComponentModel.ListSortDirection.Descending)
+                      f.dgvDIGITAIS_EQUIPAMENTO.ClearSelection()
+                      f.dgvDIGITAIS_EQUIPAMENTO.Rows(0).Selected = True
+                      f.btnAPAGAR_EQUIP.PerformClick()
+                  End Sub)
+
+            Assert.Equal("101", New Comunicacao().ReceberDigital().Single().Pessoa.PessoaID)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SemConfiguracaoOuSemEquipamento_AvisaSemComunicar()
         Preparar(configurado:=False)
         Dim ex = Assert.Throws(Of Comunicacao.WelsatoException)(Sub() Call New Comunicacao().EnviarDataHora())
