@@ -153,7 +153,7 @@ Module modPRINCIPAL
         Caracter_Comacento(6) = ChrW(196)
         Caracter_Comacento(7) = ChrW(199)
         Caracter_Comacento(8) = ChrW(201)
-        Caracter_Comacento(9) = Chr(73)
+        Caracter_Comacento(9) = ChrW(205)
         Caracter_Comacento(10) = ChrW(209)
         Caracter_Comacento(11) = ChrW(204)
         Caracter_Comacento(12) = ChrW(211)
