@@ -1657,8 +1657,8 @@ Public Class Comunicacao
 
     ''' <summary>
     ''' This only sets a flag, which the record, fingerprint download, fingerprint delete and
-    ''' fingerprint upload loops check. The flag is never cleared in this class, so later loops on
-    ''' the same instance stop at their first check, and ReceberRegistros skips saving the NSR.
+    ''' fingerprint upload loops check. The flag is cleared by ConsistirDados when the next
+    ''' operation starts on the same instance.
     ''' </summary>
     Public Sub CancelarComunicacao()
         m_cancelarComunicacao = True
@@ -1670,9 +1670,13 @@ Public Class Comunicacao
     ''' </summary>
     Public Function VerificarEquipamentoEmModoManutencao() As Boolean
         m_watchComm = InstanciarWatchComm()
-        m_watchComm.OpenConnection()
+        Try
+            m_watchComm.OpenConnection()
 
-        Return m_watchComm.GetPrintPointStatus().InMaintenance
+            Return m_watchComm.GetPrintPointStatus().InMaintenance
+        Finally
+            m_watchComm.CloseConnection()
+        End Try
     End Function
 
     Private Function RetornarTabelaDigitaisVazia() As DataTable
@@ -2023,6 +2027,8 @@ Public Class Comunicacao
     ''' retorno. A non-empty IP is never checked here.
     ''' </summary>
     Private Function ConsistirDados(ByVal retorno As RetornoComunicacao) As Boolean
+
+        m_cancelarComunicacao = False
 
         If String.IsNullOrEmpty(m_ip) AndAlso m_geral.ObterIp(m_ip) = False Then
             retorno.MensagemErro = "Preencha o IP corretamente"

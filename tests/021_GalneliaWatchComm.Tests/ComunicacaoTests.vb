@@ -216,6 +216,22 @@ Public Class ComunicacaoTests
     End Sub
 
     <Fact>
+    Public Sub CancelarComunicacao_ParaSoAOperacaoEmCurso()
+        EnviarEmpresaEFuncionarios()
+        Relogio.Marcar(m_ip, 3000, "101")
+        Dim com = Comunicacao()
+        AddHandler com.AtualizarStatusComunicacao, Sub(s) com.CancelarComunicacao()
+        Dim codigo = $"MD-{PIS_A}-{CInt(EFingerPrintType.RightThumb)}-{CInt(EFingerPrintType.LeftLittle)}-{CInt(EfingerPrintSensor.EfingerPrintSensorDigitalPersona)}"
+        Assert.Equal("Processo cancelado", com.EnviarDigitais(New List(Of Comunicacao.Biometria) From {New Comunicacao.Biometria With {.TemplateCodigo = codigo, .Template = "TEMPLATE-ANA"}}).MensagemErro)
+
+        Dim batidas As New List(Of Comunicacao.Batida)
+        Dim retorno = com.ReceberRegistros(batidas)
+
+        Assert.False(retorno.Erro, retorno.MensagemErro)
+        Assert.Equal(batidas.Single().Nsr.TrimStart("0"c), File.ReadAllLines(m_pasta & "UltimoNSR000001.cfg").Single())
+    End Sub
+
+    <Fact>
     Public Sub SemIp_UsaOCfgDoEquipamentoEPortaEAusenciaDeRelogioChegaComoErro()
         Relogio.Instalar(m_ip, 3001)
         Dim linhas = Enumerable.Repeat("", 25).ToArray()
