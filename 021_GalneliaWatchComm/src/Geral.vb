@@ -107,7 +107,7 @@ Public Class Geral
 
     Public Function VerificarSalvarUsb() As Boolean
         Dim usbSave = RetornarLinhaArquivoConfiguracoes(Utils.LinhaArquivoConfiguracao.SalvarUsb, m_numeroEquipamento)
-        If usbSave Is Nothing Then
+        If String.IsNullOrEmpty(usbSave) Then
             Return False
         Else
             ' CBool accepts "True"/"False" or a number, and any non-zero number is True.
