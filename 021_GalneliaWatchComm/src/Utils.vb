@@ -300,10 +300,11 @@ Public Module Utils
             Try
                 ' A backslash is added here, so caminhoAplicacao is expected without a trailing
                 ' separator.
-                Dim arquivo As New StreamWriter(caminhoAplicacao & "\Log-Erros.txt", True)
-                arquivo.WriteLine(msgErro)
-                arquivo.Close()
-                arquivo.Dispose()
+                Using arquivo As New StreamWriter(caminhoAplicacao & "\Log-Erros.txt", True)
+                    arquivo.WriteLine(msgErro)
+                    arquivo.Close()
+                    arquivo.Dispose()
+                End Using
                 Exit For
             Catch
                 System.Threading.Thread.Sleep(500)
