@@ -48,7 +48,9 @@ Public Class secFLATBOTAO
     Private Sub secBOTAO_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles Me.Paint
         If Me.inMouseOver = True Then
             Dim rect1 As Rectangle = New Rectangle(0, 0, (Me.Width - 1), (Me.Height - 1))
-            e.Graphics.DrawRectangle(New Drawing.Pen(Color.FromArgb(140, 165, 195), 1), rect1)
+            Using pen1 As New Drawing.Pen(Color.FromArgb(140, 165, 195), 1)
+                e.Graphics.DrawRectangle(pen1, rect1)
+            End Using
         End If
     End Sub
     Private Sub secFLATBOTAO_Click(sender As Object, e As System.EventArgs) Handles Me.Click
