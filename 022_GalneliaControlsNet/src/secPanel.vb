@@ -9,7 +9,9 @@ Public Class secPANEL
     ''' </summary>
     Private Sub secPANEL_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles Me.Paint
         Dim rect1 As Rectangle = New Rectangle(0, 0, (Me.Width - 1), (Me.Height - 1))
-        e.Graphics.DrawRectangle(New Drawing.Pen(Color.FromArgb(140, 165, 195), 1), rect1)
+        Using borderPen As New Drawing.Pen(Color.FromArgb(140, 165, 195), 1)
+            e.Graphics.DrawRectangle(borderPen, rect1)
+        End Using
     End Sub
     Private Sub secPANEL_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Resize
         ' A full repaint keeps the old border line from remaining after a resize.
