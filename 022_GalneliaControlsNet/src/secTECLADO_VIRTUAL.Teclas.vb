@@ -127,7 +127,7 @@ Partial Public Class secTECLADO_VIRTUAL
   End Sub
 
   Private Sub cmdTEC_EMAIL_NUMERICO_Click(sender As Object, e As EventArgs) Handles cmdTEC_EMAIL_NUMERICO.Click
-    TipoTeclado = TiposTeclado.Texto
+    TipoTeclado = TiposTeclado.Numerico
   End Sub
 
   Private Sub secTECLADO_VIRTUAL_Load(sender As Object, e As EventArgs) Handles Me.Load
@@ -236,6 +236,7 @@ Partial Public Class secTECLADO_VIRTUAL
       mAcento = texto
     Else
       mComponente.Text += mAcento.Texto + texto.Texto
+      mIndiceSelecao = mComponente.Text.Length - 1
       mAcento.Pressionado = False
       mAcento = Nothing
 

@@ -61,4 +61,28 @@ Public Class TouchTecladoTests
         Assert.Equal("É~B", txt.Text)
         f.Close()
     End Sub
+
+    <Fact>
+    Public Sub Teclado_DoisAcentosSeguidosDeixamOCursorDepoisDeles()
+        Dim txt As New secTEXT
+        Dim teclado As New secTECLADO_VIRTUAL With {.Componente = txt, .TipoTeclado = secTECLADO_VIRTUAL.TiposTeclado.Texto}
+        Dim f = Mostrar(teclado)
+        Tecla(teclado, "cmdTEC_ABC_B")
+        Tecla(teclado, "cmdTEC_ABC_A")
+        Tecla(teclado, "cmdTEC_ABC_AGUDO")
+        Tecla(teclado, "cmdTEC_ABC_TIL")
+        Tecla(teclado, "cmdTEC_ABC_C")
+        Assert.Equal("BA´~C", txt.Text)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Teclado_Email123MostraONumerico()
+        Dim teclado As New secTECLADO_VIRTUAL With {.Componente = New secTEXT, .TipoTeclado = secTECLADO_VIRTUAL.TiposTeclado.Email}
+        Dim f = Mostrar(teclado)
+        ' The tap lands on the key's label, which fills the key.
+        Tocar(teclado.Controls.Find("cmdTEC_EMAIL_NUMERICO", True).Single().Controls("Label1"), "MouseUp")
+        Assert.True(teclado.Controls.Find("pnlNUMERICO", True).Single().Visible)
+        f.Close()
+    End Sub
 End Class
