@@ -116,7 +116,7 @@ Class secTECLADO_VIRTUAL_BOTAO
         End If
     End Sub
 
-    Private Sub secTECLADO_VIRTUAL_BOTAO_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
+    Private Sub secTECLADO_VIRTUAL_BOTAO_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown, Label1.MouseDown
         mClicando = True
 
         Me.SuspendLayout()
