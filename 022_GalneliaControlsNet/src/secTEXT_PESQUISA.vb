@@ -62,8 +62,9 @@ Public Class secTEXT_PESQUISA
         End Get
         Set(ByVal texto As String)
             TEXTO_PESQUISA = texto
-            ' An empty value is stored, but the box text is left as it is.
-            If TEXTO_PESQUISA <> "" Then
+            ' The box text changes only while it shows the hint; an empty value is stored, but the
+            ' box text is left as it is.
+            If TEXTO_PESQUISA <> "" AndAlso txt.Font.Italic = True Then
                 txt.Text = TEXTO_PESQUISA
             End If
         End Set
@@ -100,7 +101,9 @@ Public Class secTEXT_PESQUISA
         MyBase.OnPaint(e)
         ' Width and Height minus one keep the right and bottom edges inside the control.
         Dim border As New Rectangle(0, 0, Me.Width - 1, Me.Height - 1)
-        e.Graphics.DrawRectangle(New Pen(Color.FromArgb(140, 165, 195), 1), border)
+        Using borderPen As New Pen(Color.FromArgb(140, 165, 195), 1)
+            e.Graphics.DrawRectangle(borderPen, border)
+        End Using
     End Sub
 #End Region
 
@@ -185,6 +188,10 @@ Public Class secTEXT_PESQUISA
             End If
         End Get
         Set(ByVal value As String)
+            If txt.Font.Italic = True AndAlso value <> "" Then
+                txt.ForeColor = _fore_color
+                txt.Font = _font
+            End If
             txt.Text = value
             If Not txt.Focused Then
                 ' Outside focus, an empty value brings back the hint.

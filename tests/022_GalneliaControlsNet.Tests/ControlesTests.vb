@@ -34,4 +34,29 @@ Public Class ControlesTests
               Sub() texto = msk.Text)
         Assert.Equal(esperado, texto)
     End Sub
+
+    <Fact>
+    Public Sub Pesquisa_TextoDadoPeloProgramaComADicaVisivel()
+        Dim f As New Form
+        Dim outro As New TextBox
+        Dim pesquisa As New secTEXT_PESQUISA With {.Top = 30, .Width = 200}
+        f.Controls.AddRange({outro, pesquisa})
+        Dim avisos = 0
+        AddHandler pesquisa.TextChanged, Sub() avisos += 1
+        Dim texto As String = Nothing
+        Rodar(f, Sub() outro.Focus(), Sub() pesquisa.Text = "ANA", Sub() texto = pesquisa.Text)
+        Assert.Equal("ANA", texto)
+        Assert.Equal(1, avisos)
+    End Sub
+
+    <Fact>
+    Public Sub Pesquisa_NovaDicaNaoApagaOTextoDigitado()
+        Dim f As New Form
+        Dim pesquisa As New secTEXT_PESQUISA With {.Width = 200}
+        f.Controls.Add(pesquisa)
+        Dim texto As String = Nothing
+        Rodar(f, Sub() pesquisa.Focus(), Sub() SendKeys.Send("ANA"),
+              Sub() pesquisa.TextoPadrao = "Buscar", Sub() texto = pesquisa.Text)
+        Assert.Equal("ANA", texto)
+    End Sub
 End Class
