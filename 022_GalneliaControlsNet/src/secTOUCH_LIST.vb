@@ -45,6 +45,9 @@ Public Class secTOUCH_LIST
     Public Sub LimparLista()
         For Each item As secLISTAITEM In listaItens
             pnlLista.Controls.Remove(item)
+            Dim fonteItem As Font = item.Font
+            item.Dispose()
+            fonteItem.Dispose()
         Next
         listaItens.Clear()
     End Sub
@@ -78,17 +81,23 @@ Public Class secTOUCH_LIST
 
     Private Sub lblTOP_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles lblTOP.Paint
 
-        e.Graphics.DrawLine(New Pen(Color.FromArgb(140, 165, 195), 1), 0, 0, 0, 51)
-        e.Graphics.DrawLine(New Pen(Color.FromArgb(140, 165, 195), 1), 0, 51, 51, 51)
+        Using drawPen As New Pen(Color.FromArgb(140, 165, 195), 1)
+            e.Graphics.DrawLine(drawPen, 0, 0, 0, 51)
+            e.Graphics.DrawLine(drawPen, 0, 51, 51, 51)
+        End Using
     End Sub
 
     Private Sub lblBOT_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles lblBOT.Paint
-        e.Graphics.DrawLine(New Pen(Color.FromArgb(140, 165, 195), 1), 0, 0, 51, 0)
-        e.Graphics.DrawLine(New Pen(Color.FromArgb(140, 165, 195), 1), 0, 0, 0, 51)
+        Using drawPen As New Pen(Color.FromArgb(140, 165, 195), 1)
+            e.Graphics.DrawLine(drawPen, 0, 0, 51, 0)
+            e.Graphics.DrawLine(drawPen, 0, 0, 0, 51)
+        End Using
     End Sub
 
     Private Sub lblSCROLL_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles lblSCROLL.Paint
-        e.Graphics.DrawLine(New Pen(Color.FromArgb(140, 165, 195), 1), 0, 100, 0, 0)
+        Using drawPen As New Pen(Color.FromArgb(140, 165, 195), 1)
+            e.Graphics.DrawLine(drawPen, 0, 100, 0, 0)
+        End Using
     End Sub
 
     Private Sub secTOUCH_LIST_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
