@@ -189,27 +189,27 @@ Public Class AccessViewerWindow
             ' match the XAML size, and 0 places the window at the screen's top-left.
             Dim tamanhos As String() = My.Settings.TamanhoJanela.Split(";"c)
 
-            Dim tamanho As Integer = 0
+            Dim tamanho As Double = 0
 
-            If Integer.TryParse(tamanhos(0), tamanho) Then
+            If Double.TryParse(tamanhos(0), tamanho) Then
                 Me.Height = tamanho
             Else
                 Me.Height = 752
             End If
 
-            If Integer.TryParse(tamanhos(1), tamanho) Then
+            If Double.TryParse(tamanhos(1), tamanho) Then
                 Me.Width = tamanho
             Else
                 Me.Width = 854
             End If
 
-            If Integer.TryParse(tamanhos(2), tamanho) Then
+            If Double.TryParse(tamanhos(2), tamanho) Then
                 Me.Left = tamanho
             Else
                 Me.Left = 0
             End If
 
-            If Integer.TryParse(tamanhos(3), tamanho) Then
+            If Double.TryParse(tamanhos(3), tamanho) Then
                 Me.Top = tamanho
             Else
                 Me.Top = 0
