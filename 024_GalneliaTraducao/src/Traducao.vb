@@ -79,14 +79,14 @@ Public Class Traducao
                 ' The first line is either a bare number or a "[LANGUAGE]" header. After the
                 ' header comes a key=value line of which only one digit after "=" is read. For
                 ' example, "Idioma=2" gives 2 and "Idioma=12" gives 1.
-                Dim Linha As String = Sr.ReadLine.Trim.ToUpper
+                Dim Linha As String = If(Sr.ReadLine, "").Trim.ToUpper
                 If IsNumeric(Linha) Then
                     ' If parsing fails, the code stays 0, which means Portuguese.
                     Integer.TryParse(Linha, codigoLinguagem)
                 ElseIf Linha = "[LANGUAGE]" Then
                     If Not Sr.EndOfStream Then
                         Linha = Sr.ReadLine
-                        Integer.TryParse(Linha.Substring(Linha.IndexOf("=") + 1, 1), codigoLinguagem)
+                        Integer.TryParse(Mid(Linha, Linha.IndexOf("=") + 2, 1), codigoLinguagem)
                     End If
                 End If
 
@@ -140,8 +140,8 @@ Public Class Traducao
                 waiting = False
             ElseIf rm.GetString("P" & SE.ToString) IsNot Nothing Then
                 ' A text without a translation stays out, so it is kept as it is (and logged).
-                ' Add throws on Portuguese texts that repeat, even if they differ only in case.
-                _dicionarioTraducao.Add(palavraPortugues, rm.GetString("P" & SE.ToString))
+                ' Portuguese texts that repeat, even if they differ only in case, keep the first entry.
+                If Not _dicionarioTraducao.ContainsKey(palavraPortugues) Then _dicionarioTraducao.Add(palavraPortugues, rm.GetString("P" & SE.ToString))
             End If
         End While
     End Sub
@@ -266,8 +266,10 @@ Public Class Traducao
         c.Text = TraduzPalavra(c.Text, PrimeiraLetraMaiuscula)
 
         If TypeOf (c) Is MenuStrip Then
-            For Each m As ToolStripMenuItem In DirectCast(c, MenuStrip).Items
-                TraduzMenu(m)
+            For Each m As Object In DirectCast(c, MenuStrip).Items
+                If TypeOf (m) Is ToolStripMenuItem Then
+                    TraduzMenu(DirectCast(m, ToolStripMenuItem))
+                End If
             Next
         End If
 

@@ -30,6 +30,8 @@ Public Class TraducaoTests
     <InlineData("[language]" & vbLf & "x=12", Idiomas.Ingles)>
     <InlineData("3", Idiomas.Portugues)>
     <InlineData("abc", Idiomas.Portugues)>
+    <InlineData("", Idiomas.Portugues)>
+    <InlineData("[LANGUAGE]" & vbLf & "Idioma=", Idiomas.Portugues)>
     Public Sub LerArquivoIdioma_LeAsFormasDoCfglan(cfglan As String, esperado As Idiomas)
         Assert.Equal(esperado, Criar(cfglan).Idioma)
     End Sub
@@ -121,6 +123,21 @@ Public Class TraducaoTests
             ' Words without a pair stay and are logged; after the file's first line with the form name.
             Assert.Equal("Gravar", botao.Text)
             Assert.Equal("Gravar" & vbLf & "frmTESTE;Sobrenome" & vbLf, Log(t))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TraduzTela_MenuComCaixaDeTextoNoTopo()
+        Dim t = Criar("1")
+        Using f As New Form()
+            Dim menu As New MenuStrip()
+            Dim item As New ToolStripMenuItem(PT)
+            menu.Items.Add(New ToolStripTextBox())
+            menu.Items.Add(item)
+            Dim rotulo As New Label With {.Text = PT}
+            f.Controls.AddRange({menu, rotulo})
+            t.TraduzTela(f)
+            Assert.Equal({EN, EN}, {item.Text, rotulo.Text})
         End Using
     End Sub
 
