@@ -68,7 +68,7 @@ Public Class BioMiniAdv
   End Function
 
   <DllImport("kernel32.dll")>
-  Private Shared Function FreeLibrary(nomeDllParaLiberar As String) As Boolean
+  Private Shared Function FreeLibrary(hModule As IntPtr) As Boolean
   End Function
 
   Private Sub CarregarDll()
@@ -170,13 +170,13 @@ Public Class BioMiniAdv
       ObterUltimoErro()
 
       ' The library is released on both paths, so a later capture must load and bind it again.
-      FreeLibrary("BioMiniAdv.dll")
+      FreeLibrary(m_ponteiroDll)
 
       Return ResultadoComunicacao.Erro
 
     Else
 
-      FreeLibrary("BioMiniAdv.dll")
+      FreeLibrary(m_ponteiroDll)
 
       Return ResultadoComunicacao.Ok
 
@@ -319,7 +319,7 @@ Public Class BioMiniAdv
     ' Rows are written bottom-up because a BMP with positive height stores the bottom row first.
     ' For 288 rows of 256 bytes, outputLen ends at 1077 + 73728 = 74805.
     For i As Long = 0 To imageY - 1
-      Dim offset As Long = (1077 + (imageY - 1 - i) * imageX)
+      Dim offset As Long = (1078 + (imageY - 1 - i) * imageX)
       Array.Copy(input, i * imageX, output, offset, imageX)
       outputLen += imageX
     Next
@@ -436,10 +436,17 @@ Public Class BioMiniAdv
 
     CarregarDll()
 
-    ' If loading failed, the delegates stay Nothing and the init call below throws.
+    ' If loading failed, the delegates stay Nothing, so the result is returned with Falha set.
     If DllCarregada Then
 
       CarregarFuncoes()
+
+    Else
+
+      m_dadosBiometria.MensagemFalha = "Não foi possível inicializar comunicação com o scanner"
+      m_dadosBiometria.Falha = True
+
+      Return m_dadosBiometria
 
     End If
 
@@ -473,7 +480,7 @@ Public Class BioMiniAdv
 
       Return m_dadosBiometria
 
-    ElseIf ExtrairTemplate(m_bufferImagem, m_bufferImagemTamanho) = ResultadoComunicacao.Erro Then
+    ElseIf ExtrairTemplate(m_bufferTemplate, m_bufferTemplateTamanho) = ResultadoComunicacao.Erro Then
 
       FinalizarHamster()
 

@@ -1,3 +1,5 @@
+Imports System.Linq
+
 ''' <summary>
 ''' 027's BioMiniAdv capture on the BioMiniAdv.dll stand-in (stubs/native/BioMiniAdv, loaded through the kernel32
 ''' stand-in): a reader is a folder per serial in this test's folder, a file "dedo" in it the finger on the sensor.
@@ -31,6 +33,20 @@ Public Class BioMiniAdvTests
         Assert.False(segunda.Falha)
         Assert.Equal(File.ReadAllBytes(Path.Combine(m_leitor, "template1")), segunda.Template)
         Assert.Equal(384, segunda.Template.Length)
+    End Sub
+
+    <Fact>
+    Public Sub CapturarPrimeiraBiometria_ImagemEhADeOndeSaiATemplate()
+        Directory.CreateDirectory(m_leitor)
+        File.WriteAllText(Path.Combine(m_leitor, "dedo"), "indicador")
+        Dim leitor As New BioMiniAdv()
+
+        Dim imagem = DirectCast(leitor.CapturarPrimeiraBiometria().Imagem, Drawing.Bitmap)
+        Dim template = leitor.CapturarSegundaBiometria().Template
+
+        ' The stand-in's template holds the means of the image's 16 x 12 pixel blocks, row by row.
+        Dim medias = Enumerable.Range(0, 384).Select(Function(b) CByte(Enumerable.Range(0, 192).Sum(Function(p) CInt(imagem.GetPixel((b Mod 16) * 16 + p Mod 16, (b \ 16) * 12 + p \ 16).R)) \ 192))
+        Assert.Equal(template, medias.ToArray())
     End Sub
 
     <Fact>
