@@ -231,8 +231,11 @@ Public Module modPRINCIPAL
         ' Whitespace-only input counts as invalid.
         If String.IsNullOrEmpty(ip) OrElse ip.Trim().Length = 0 Then Return False
 
-        ' Only the success flag matters; the parsed address is discarded. IPv6 text also passes.
-        Return IPAddress.TryParse(ip, New IPAddress(0L))
+        ' The parsed address must not be zeroed (IPv4 in 0.0.0.0/8, or IPv6 "::"). IPv6 text also passes.
+        Dim endereco As IPAddress = Nothing
+        If Not IPAddress.TryParse(ip, endereco) Then Return False
+        If endereco.AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork Then Return endereco.GetAddressBytes()(0) <> 0
+        Return Not endereco.Equals(IPAddress.IPv6Any)
     End Function
 
     ''' <summary>
