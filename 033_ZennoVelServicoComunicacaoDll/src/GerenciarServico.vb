@@ -89,8 +89,13 @@ Public Class GerenciarServico
                         parameters(0) = "Manual"
                 End Select
 
-                ' Only an exception reaches the error result below.
-                wmi.InvokeMethod("ChangeStartMode", parameters)
+                ' A non-zero return code or an exception reaches the error result.
+                Dim resultado = wmi.InvokeMethod("ChangeStartMode", parameters)
+                If Convert.ToInt32(resultado) <> 0 Then
+                    retorno.OcorreuErro = True
+                    retorno.MensagemErro = "Houve um erro ao configurar o serviço. Verifique se o serviço está instalado corretamente."
+                    Return retorno
+                End If
                 wmi.Put()
             End Using
         Catch ex As Exception
@@ -136,18 +141,18 @@ Public Class GerenciarServico
 
                 If p.ExitCode <> 0 Then
                     retorno.OcorreuErro = True
-                    retorno.MensagemErro = "Houve um erro ao instalar o serviço. Verifique o log de instalação."
+                    retorno.MensagemErro = If(parametro.StartsWith("/u "), "Houve um erro ao desinstalar o serviço. Verifique o log de instalação.", "Houve um erro ao instalar o serviço. Verifique o log de instalação.")
                 End If
             End Using
 
-            ' Se o parametro estiver em branco é instalação, então configura o serviço para reiniciar.
-            If String.IsNullOrWhiteSpace(parametro) Then
+            ' Se o parametro não começar com /u é instalação, então configura o serviço para reiniciar.
+            If Not parametro.StartsWith("/u ") Then
                 ConfigurarRecuperacaoServico()
             End If
         Catch ex As Exception
             retorno.OcorreuErro = True
 
-            If parametro = String.Empty Then
+            If Not parametro.StartsWith("/u ") Then
                 retorno.MensagemErro = "Houve um erro ao instalar o serviço. Verifique o log de instalação."
             Else
                 retorno.MensagemErro = "Houve um erro ao desinstalar o serviço. Verifique o log de instalação."
@@ -197,24 +202,26 @@ Public Class GerenciarServico
             ' These are the Win32_Service State strings, and any unlisted text maps to
             ' Processando. Any exception, not only a missing service, is reported as
             ' Desinstalado.
-            Select Case (New ManagementObject(String.Format("Win32_Service.Name='{0}'", nomeServico))).Properties("State").Value.ToString()
-                Case "Running"
-                    Return TipoStatusServico.Executando
-                Case "Stopped"
-                    Return TipoStatusServico.Parado
-                Case "Stop Pending"
-                    Return TipoStatusServico.Parando
-                Case "Start Pending"
-                    Return TipoStatusServico.Iniciando
-                Case "Continue Pending"
-                    Return TipoStatusServico.Continuando
-                Case "Paused"
-                    Return TipoStatusServico.Pausado
-                Case "Pause Pending"
-                    Return TipoStatusServico.Pausando
-                Case Else
-                    Return TipoStatusServico.Processando
-            End Select
+            Using wmi As New ManagementObject(String.Format("Win32_Service.Name='{0}'", nomeServico))
+                Select Case wmi.Properties("State").Value.ToString()
+                    Case "Running"
+                        Return TipoStatusServico.Executando
+                    Case "Stopped"
+                        Return TipoStatusServico.Parado
+                    Case "Stop Pending"
+                        Return TipoStatusServico.Parando
+                    Case "Start Pending"
+                        Return TipoStatusServico.Iniciando
+                    Case "Continue Pending"
+                        Return TipoStatusServico.Continuando
+                    Case "Paused"
+                        Return TipoStatusServico.Pausado
+                    Case "Pause Pending"
+                        Return TipoStatusServico.Pausando
+                    Case Else
+                        Return TipoStatusServico.Processando
+                End Select
+            End Using
         Catch ex As Exception
             Return TipoStatusServico.Desinstalado
         End Try
