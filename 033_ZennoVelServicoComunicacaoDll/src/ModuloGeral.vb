@@ -122,13 +122,17 @@ Public Module ModuloGeral
                     arquivo.WriteLine(mensagemErro)
                 End Using
 
-                Dim infoNoArquivo As FileInfo = New FileInfo(caminhoCompletoArquivoLog)
+                Try
+                    Dim infoNoArquivo As FileInfo = New FileInfo(caminhoCompletoArquivoLog)
 
-                ' The size is checked after writing, so the file can pass the limit by one
-                ' record before it is trimmed.
-                If infoNoArquivo.Length > TAMANHO_MAXIMO_LOG_ERROS Then
-                    LimitarTamanhoMaximoLog(CaminhoAplicacao)
-                End If
+                    ' The size is checked after writing, so the file can pass the limit by one
+                    ' record before it is trimmed.
+                    If infoNoArquivo.Length > TAMANHO_MAXIMO_LOG_ERROS Then
+                        LimitarTamanhoMaximoLog(CaminhoAplicacao)
+                    End If
+                Catch
+                    ' The record is already written; trimming is tried again on the next call.
+                End Try
 
                 Exit For
             Catch ex As Exception
