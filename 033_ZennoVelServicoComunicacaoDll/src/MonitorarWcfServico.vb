@@ -14,6 +14,7 @@ Public Class MonitorarWcfServico
     Private m_servicoComunicacao As IWcfServicoComunicacao
     Private m_tarefaMonitoraProcessos As Task
     Private m_pararMonitoramentoWcfServico As Boolean
+    Private ReadOnly m_bloqueioCanal As New Object
 
     Private m_estadoServico As GerenciarServico.TipoStatusServico
 
@@ -35,7 +36,7 @@ Public Class MonitorarWcfServico
         m_pararMonitoramentoWcfServico = False
         ' A new loop is started only when there is no task yet or the previous one has stopped
         ' running.
-        If m_tarefaMonitoraProcessos Is Nothing OrElse m_tarefaMonitoraProcessos.Status <> TaskStatus.Running Then
+        If m_tarefaMonitoraProcessos Is Nothing OrElse m_tarefaMonitoraProcessos.IsCompleted Then
             m_tarefaMonitoraProcessos = Task.Run(AddressOf MonitorarWcfEProcessos)
         End If
     End Sub
@@ -43,8 +44,9 @@ Public Class MonitorarWcfServico
     Public Sub AtualizarListaEquipamentos()
         Try
             ' Commands are dropped without error while no channel is open.
-            If m_servicoComunicacao IsNot Nothing Then
-                m_servicoComunicacao.EstabelecerConexaoAgente()
+            Dim servico = m_servicoComunicacao
+            If servico IsNot Nothing Then
+                servico.EstabelecerConexaoAgente()
             End If
         Catch ex As CommunicationException
             ' The broken channel is discarded, and the monitor loop reopens it on its next
@@ -57,8 +59,9 @@ Public Class MonitorarWcfServico
 
     Public Sub TrocarUsuario()
         Try
-            If m_servicoComunicacao IsNot Nothing Then
-                m_servicoComunicacao.TrocarUsuario()
+            Dim servico = m_servicoComunicacao
+            If servico IsNot Nothing Then
+                servico.TrocarUsuario()
             End If
         Catch ex As CommunicationException
             FecharCanalComunicacaoServico()
@@ -69,8 +72,9 @@ Public Class MonitorarWcfServico
 
     Public Sub InformarAlteracaoBanco()
         Try
-            If m_servicoComunicacao IsNot Nothing Then
-                m_servicoComunicacao.InformarAlteracaoBanco()
+            Dim servico = m_servicoComunicacao
+            If servico IsNot Nothing Then
+                servico.InformarAlteracaoBanco()
             End If
         Catch ex As CommunicationException
             FecharCanalComunicacaoServico()
@@ -81,8 +85,9 @@ Public Class MonitorarWcfServico
 
     Public Sub IncluirEquipamentoMonitoramento(equipamentoId As Integer)
         Try
-            If m_servicoComunicacao IsNot Nothing Then
-                m_servicoComunicacao.IncluirEquipamentoMonitoramento(equipamentoId)
+            Dim servico = m_servicoComunicacao
+            If servico IsNot Nothing Then
+                servico.IncluirEquipamentoMonitoramento(equipamentoId)
             End If
         Catch ex As CommunicationException
             FecharCanalComunicacaoServico()
@@ -93,8 +98,9 @@ Public Class MonitorarWcfServico
 
     Public Sub RemoverEquipamentoMonitoramento(equipamentoId As Integer)
         Try
-            If m_servicoComunicacao IsNot Nothing Then
-                m_servicoComunicacao.RemoverEquipamentoMonitoramento(equipamentoId)
+            Dim servico = m_servicoComunicacao
+            If servico IsNot Nothing Then
+                servico.RemoverEquipamentoMonitoramento(equipamentoId)
             End If
         Catch ex As CommunicationException
             FecharCanalComunicacaoServico()
@@ -109,9 +115,10 @@ Public Class MonitorarWcfServico
     ''' <param name="tipoBiometria">Tipo da biometria a ser lida</param>
     Public Sub MonitorarLeitorBiometrico(ByVal tipoBiometria As TipoBiometria)
         Try
-            If m_servicoComunicacao IsNot Nothing Then
+            Dim servico = m_servicoComunicacao
+            If servico IsNot Nothing Then
                 ' TipoBiometria values must fit in a Byte, 0 to 255, for this call.
-                m_servicoComunicacao.MonitorarLeitorBiometrico(CByte(tipoBiometria))
+                servico.MonitorarLeitorBiometrico(CByte(tipoBiometria))
             End If
         Catch ex As CommunicationException
             FecharCanalComunicacaoServico()
@@ -151,13 +158,17 @@ Public Class MonitorarWcfServico
 
     Private Sub IniciarWcfServico()
         Try
-            m_servicoComunicacao = AbrirCanalComunicacaoServico()
-            m_servicoComunicacao.IncluirClienteContexto()
+            SyncLock m_bloqueioCanal
+                m_servicoComunicacao = AbrirCanalComunicacaoServico()
+                m_servicoComunicacao.IncluirClienteContexto()
+            End SyncLock
         Catch ex1 As EndpointNotFoundException
+            FecharCanalComunicacaoServico()
             ' MsgBox is modal and runs on the monitoring task, so polling pauses until the
             ' user dismisses it.
             MsgBox(m_traducao.TraduzPalavra("Não foi possível conectar com o servidor online", False, False), MsgBoxStyle.Exclamation)
         Catch ex As Exception
+            FecharCanalComunicacaoServico()
             MsgBox(m_traducao.TraduzPalavra("Houve um erro ao comunicar com o servidor", False, False) + vbNewLine + vbNewLine + ex.Message, MsgBoxStyle.Critical)
             GravarErro(ex)
         End Try
@@ -181,22 +192,24 @@ Public Class MonitorarWcfServico
     End Function
 
     Private Sub FecharCanalComunicacaoServico()
-        Try
-            If Not m_duplexFactory Is Nothing Then
-                m_duplexFactory.Close()
-            End If
-        Catch ex As Exception
-            If Not m_duplexFactory Is Nothing Then
-                ' Close can throw on a faulted factory, and Abort tears it down without the
-                ' graceful shutdown.
-                m_duplexFactory.Abort()
-            End If
-        End Try
+        SyncLock m_bloqueioCanal
+            Try
+                If Not m_duplexFactory Is Nothing Then
+                    m_duplexFactory.Close()
+                End If
+            Catch ex As Exception
+                If Not m_duplexFactory Is Nothing Then
+                    ' Close can throw on a faulted factory, and Abort tears it down without the
+                    ' graceful shutdown.
+                    m_duplexFactory.Abort()
+                End If
+            End Try
 
-        ' Both fields are cleared even when closing failed, so the monitor loop sees Nothing
-        ' and reconnects.
-        m_duplexFactory = Nothing
-        m_servicoComunicacao = Nothing
+            ' Both fields are cleared even when closing failed, so the monitor loop sees Nothing
+            ' and reconnects.
+            m_duplexFactory = Nothing
+            m_servicoComunicacao = Nothing
+        End SyncLock
     End Sub
 
 End Class
