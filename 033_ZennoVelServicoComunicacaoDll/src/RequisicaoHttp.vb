@@ -235,11 +235,14 @@ Public Class RequisicaoHttp
 
             ' A 401 always returns the fixed re-login message without reading the body.
             If response.StatusCode = HttpStatusCode.Unauthorized Then
+                response.GetResponseStream().Close()
                 Return RequisicaoHttpResultado(Of TResposta).ComErro("Sua conta foi alterada. Faça seu login para continuar.", response.StatusCode)
             ElseIf response.StatusCode = HttpStatusCode.BadRequest Then
                 ' The 400 body is kept so that callers, such as RequisitarToken, can read
                 ' error details like error_description.
                 conteudo = RetornarConteudoResposta(Of TResposta)(response)
+            Else
+                response.GetResponseStream().Close()
             End If
         End Try
 
