@@ -62,10 +62,10 @@ Public Class ServicoAFD
         End If
 
         If usarLayoutPortaria671 Then
-            ' Floor and Mod split the offset into hours and minutes. For example, -180 gives "-03"
-            ' and "00", and 330 gives "+05" and "30".
-            Dim fusoHorarioHoras As Decimal = Math.Floor(Decimal.Divide(registro.FusoHorarioMinutos, 60))
-            Dim fusoHorarioMinutos As Integer = registro.FusoHorarioMinutos Mod 60
+            ' Truncate and Mod split the offset into hours and minutes, with the sign taken from the
+            ' whole offset. For example, -180 gives "-03" and "00", and 330 gives "+05" and "30".
+            Dim fusoHorarioHoras As Decimal = Math.Truncate(Decimal.Divide(registro.FusoHorarioMinutos, 60))
+            Dim fusoHorarioMinutos As Integer = Math.Abs(registro.FusoHorarioMinutos Mod 60)
 
             'Tipo do Registro
             Registro_AFD.Append("3")
@@ -75,7 +75,7 @@ Public Class ServicoAFD
             Registro_AFD.Append(":")
             ' Seconds are not kept, so the timestamp always ends in ":00" before the offset.
             Registro_AFD.Append("00")
-            Registro_AFD.Append(fusoHorarioHoras.ToString("+00;-00"))
+            Registro_AFD.Append(If(registro.FusoHorarioMinutos < 0, "-", "+") & Math.Abs(fusoHorarioHoras).ToString("00"))
             Registro_AFD.Append(fusoHorarioMinutos.ToString.PadLeft(2, "0"c))
 
             ' Both branches give a 12-character identifier when it fits: 11 digits plus a space,
@@ -163,10 +163,10 @@ Public Class ServicoAFD
 
             Cabecalho_AFD.Append(dataMaisAntiga & dataMaisRecente)
         Else
-            ' With no records, each date is eight zeros in either layout. A non-empty list in the
-            ' newer layout writes two ten-character dates here instead.
-            Cabecalho_AFD.Append(String.Empty.PadLeft(8, "0"c)) ' FORMATO_DATA_PORTARIA_1510
-            Cabecalho_AFD.Append(String.Empty.PadLeft(8, "0"c)) ' FORMATO_DATA_PORTARIA_1510
+            ' With no records, each date is all zeros, eight in the older layout and ten in the
+            ' newer layout, matching the width of the dates written for a non-empty list.
+            Cabecalho_AFD.Append(String.Empty.PadLeft(If(UsaLayoutPortaria671, 10, 8), "0"c)) ' FORMATO_DATA_PORTARIA_1510
+            Cabecalho_AFD.Append(String.Empty.PadLeft(If(UsaLayoutPortaria671, 10, 8), "0"c)) ' FORMATO_DATA_PORTARIA_1510
         End If
 
         If UsaLayoutPortaria671 Then
