@@ -249,8 +249,8 @@ Partial Public Class ServicoComunicacao
                         Dim digitais = equipamentoBio.ReceberDigitais(dadosEquipamento, pessoasComDigitais, tarefa)
 
                         If digitais.Count > 0 Then
-                            ' For flagged models, fingerprints are erased from the device before
-                            ' they are sent to the gateway.
+                            ' For flagged models, the templates the gateway holds for these people
+                            ' are erased before the ones just read are sent, so these replace them.
                             If (New EquipamentoModelo()).DeveApagarDigitaisReceber(dadosEquipamento.Tipo) Then
                                 ApagarDigitais(dadosEquipamento, digitais)
                             End If
@@ -429,7 +429,7 @@ Partial Public Class ServicoComunicacao
 
                 linhaString = Reader.ReadLine()
 
-                While linhaString <> Nothing
+                While linhaString IsNot Nothing
                     list.Add(linhaString)
                     linhaString = Reader.ReadLine()
                 End While
