@@ -229,6 +229,7 @@ Partial Class ServicoComunicacao
         Dim listaRegistros As List(Of DadosRegistroOffline) = Nothing
         Dim listaOfflinePontoMais As List(Of DadosRegistroOffline) = Nothing
         Dim exportacao As DadosConfiguracoesExportacaoArquivo = Nothing
+        Dim exportado As Boolean = False
 
         Try
             ' Returning here still runs Finally. With no records loaded, the end of the task
@@ -248,6 +249,7 @@ Partial Class ServicoComunicacao
                 ' File export needs a path, but forwarding to the gateway happens either way.
                 If Not String.IsNullOrWhiteSpace(exportacao?.Caminho) Then
                     Await ExportarBatidasAsync(listaOfflinePontoMais, dados, exportacao, tarefa)
+                    exportado = True
                 End If
 
                 EnviarListaRegistrosOfflineGateway(listaOfflinePontoMais)
@@ -261,9 +263,9 @@ Partial Class ServicoComunicacao
                 equipamento.LimparListaRegistrosOffline()
             End If
 
-            ' The end of the task is reported here only when there were no records or no other
+            ' The end of the task is reported here only when nothing was exported or no other
             ' computer name is configured.
-            If listaRegistros Is Nothing OrElse listaRegistros.Count = 0 OrElse String.IsNullOrWhiteSpace(exportacao?.NomeOutroComputador) Then
+            If Not exportado OrElse String.IsNullOrWhiteSpace(exportacao?.NomeOutroComputador) Then
                 InformarTerminoComunicacaoGatewayAsync(equipamentoId, tarefa, exceptionMessage)
             End If
         End Try
