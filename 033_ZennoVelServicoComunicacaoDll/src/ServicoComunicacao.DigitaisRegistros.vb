@@ -248,8 +248,7 @@ Partial Class ServicoComunicacao
             If listaOfflinePontoMais.Any() Then
                 ' File export needs a path, but forwarding to the gateway happens either way.
                 If Not String.IsNullOrWhiteSpace(exportacao?.Caminho) Then
-                    Await ExportarBatidasAsync(listaOfflinePontoMais, dados, exportacao, tarefa)
-                    exportado = True
+                    exportado = Await ExportarBatidasAsync(listaOfflinePontoMais, dados, exportacao, tarefa)
                 End If
 
                 EnviarListaRegistrosOfflineGateway(listaOfflinePontoMais)
@@ -263,9 +262,9 @@ Partial Class ServicoComunicacao
                 equipamento.LimparListaRegistrosOffline()
             End If
 
-            ' The end of the task is reported here only when nothing was exported or no other
-            ' computer name is configured.
-            If Not exportado OrElse String.IsNullOrWhiteSpace(exportacao?.NomeOutroComputador) Then
+            ' The end of the task is reported here unless the file was handed to another
+            ' computer's agent, which reports it once the file is written.
+            If Not exportado Then
                 InformarTerminoComunicacaoGatewayAsync(equipamentoId, tarefa, exceptionMessage)
             End If
         End Try

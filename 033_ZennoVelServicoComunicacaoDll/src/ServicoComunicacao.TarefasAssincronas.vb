@@ -7,9 +7,10 @@ Partial Public Class ServicoComunicacao
 
     ''' <summary>
     ''' Every failure is caught here: the user gets a translated error message for this task and
-    ''' the exception is logged, so callers never see it.
+    ''' the exception is logged, so callers never see it. True only when the file was handed to
+    ''' another agent, which then reports the end of the task.
     ''' </summary>
-    Private Async Function ExportarBatidasAsync(ByVal listaRegistros As List(Of DadosRegistroOffline), ByVal dadosEquipamento As DadosEquipamento, ByVal dadosConfiguracoesArquivo As DadosConfiguracoesExportacaoArquivo, ByVal tarefa As TipoTarefa) As Task
+    Private Async Function ExportarBatidasAsync(ByVal listaRegistros As List(Of DadosRegistroOffline), ByVal dadosEquipamento As DadosEquipamento, ByVal dadosConfiguracoesArquivo As DadosConfiguracoesExportacaoArquivo, ByVal tarefa As TipoTarefa) As Task(Of Boolean)
         Dim pegarRegistros = New ServicoExportacaoRegistros()
         Dim servicoAfd = New ServicoAFD()
 
@@ -66,7 +67,7 @@ Partial Public Class ServicoComunicacao
                 ' A non-blank computer name sends the file through the hub to that computer.
                 ' Otherwise it is saved on this machine.
                 If (Not String.IsNullOrWhiteSpace(dadosConfiguracoesArquivo.NomeOutroComputador)) Then
-                    Await EnviarArquivoDeBatidasParaOutroAgente(listaArquivo, dadosConfiguracoesArquivo.NomeOutroComputador, nomeArquivo, dadosEquipamento.Id, tarefa)
+                    Return Await EnviarArquivoDeBatidasParaOutroAgente(listaArquivo, dadosConfiguracoesArquivo.NomeOutroComputador, nomeArquivo, dadosEquipamento.Id, tarefa)
                 Else
                     SalvarArquivoDeBatidas(dadosEquipamento.Id, tarefa, listaArquivo, nomeArquivo)
                 End If
@@ -75,20 +76,28 @@ Partial Public Class ServicoComunicacao
             DispararEventoMensagem(dadosEquipamento.Id, New MensagemComunicacao(m_traducao.TraduzPalavra("Não foi possível gerar arquivo de batidas."), tarefa, MensagemComunicacao.TipoMensagem.Erro))
             GravarErro(ex)
         End Try
+
+        Return False
     End Function
 
 #End Region
 
-    Private Async Function EnviarArquivoDeBatidasParaOutroAgente(ByVal arquivo As List(Of String), ByVal nomeComputador As String, ByVal caminho As String, ByVal equipamentoId As Integer, ByVal tarefa As TipoTarefa) As Task
+    Private Async Function EnviarArquivoDeBatidasParaOutroAgente(ByVal arquivo As List(Of String), ByVal nomeComputador As String, ByVal caminho As String, ByVal equipamentoId As Integer, ByVal tarefa As TipoTarefa) As Task(Of Boolean)
         Try
-            ' When the hub connection is not valid, the file is silently not sent. Only a
-            ' logged error ever records a failed send.
+            ' When the hub connection is not valid, or the call fails, the file is not sent
+            ' and the user gets an error message for this task.
             If ValidarConexaoHub() Then
                 Await m_proxy.Invoke("ExportarArquivoDeBatidas", arquivo, nomeComputador, caminho, equipamentoId, tarefa)
+                Return True
+            Else
+                DispararEventoMensagem(equipamentoId, New MensagemComunicacao(m_traducao.TraduzPalavra("Não foi possível gerar arquivo de batidas."), tarefa, MensagemComunicacao.TipoMensagem.Erro))
             End If
         Catch ex As Exception
             GravarErro(ex.GetBaseException)
+            DispararEventoMensagem(equipamentoId, New MensagemComunicacao(m_traducao.TraduzPalavra("Não foi possível gerar arquivo de batidas."), tarefa, MensagemComunicacao.TipoMensagem.Erro))
         End Try
+
+        Return False
     End Function
 
 #Region "Verificação de Conexões"

@@ -112,6 +112,15 @@ Public Class RegistrosControlIdTests
         Assert.Equal("0000012013", linhas(1201).Substring(0, 10))
         Assert.StartsWith("999999999000000000000001201", linhas(1202))
     End Sub
+
+    <Fact>
+    Public Sub ReceberRegistros_ArquivoParaComputadorSemAgenteAindaConcluiATarefa()
+        RelogioComAna(6).Salvar()
+        RepCid.Relogio.Marcar(Servidores.Ip(6), 101)
+
+        ' Device 6's file is for a computer with no agent on the hub, which refuses it: the end of the task comes from here.
+        Assert.Equal("", s.Comandar("ReceberRegistros", 6))
+    End Sub
 End Class
 
 ''' <summary>

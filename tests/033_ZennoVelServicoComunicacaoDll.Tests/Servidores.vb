@@ -10,7 +10,7 @@ Imports Newtonsoft.Json.Linq
 ''' stand-ins (Inner REP, RepCid, WatchComm) and the LC finger reader stand-in, their state in a folder of this run.
 ''' Ports are those of app.config and GatewayServicoComunicacao.exe.config beside the tests. Device 2 sends its punch file
 ''' to an agent (this one), device 3 keeps an AFD of its punches, device 4 has an automatic send queued, device 5 a daily
-''' schedule and devices 6 and 7 nothing else.
+''' schedule, device 6 sends its punch file to a computer with no agent on the hub and device 7 nothing else.
 ''' </summary>
 Public NotInheritable Class Servidores
     Implements IDisposable
@@ -107,7 +107,9 @@ Public NotInheritable Class Servidores
                     New With {.EquipamentoId = 2, .Caminho = Path.Combine(Pasta, "{nomeEquipamento}.txt"), .Formato = 0, .IncluirRodape = False,
                               .NomeOutroComputador = Environment.MachineName, .AdicionarAoArquivoExistente = True},
                     New With {.EquipamentoId = 3, .Caminho = Path.Combine(Pasta, "afd-{nomeEquipamento}.txt"), .Formato = 1, .IncluirRodape = True,
-                              .NomeOutroComputador = "", .AdicionarAoArquivoExistente = True}},
+                              .NomeOutroComputador = "", .AdicionarAoArquivoExistente = True},
+                    New With {.EquipamentoId = 6, .Caminho = Path.Combine(Pasta, "{nomeEquipamento}.txt"), .Formato = 0, .IncluirRodape = False,
+                              .NomeOutroComputador = "OUTRO-COMPUTADOR", .AdicionarAoArquivoExistente = False}},
                 .Registros = New Object() {}}}})
     End Function
 
