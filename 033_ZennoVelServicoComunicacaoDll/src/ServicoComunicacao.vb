@@ -51,7 +51,9 @@ Partial Public Class ServicoComunicacao
 #Region "Métodos públicos"
 
     Public Sub IncluirClienteContexto() Implements IWcfServicoComunicacao.IncluirClienteContexto
-        m_listaContextosClientesWcf.Add(OperationContext.Current)
+        SyncLock m_listaContextosClientesWcf
+            m_listaContextosClientesWcf.Add(OperationContext.Current)
+        End SyncLock
         'Invoca os métodos para enviar os eventos do servidor para o cliente atual.
         ConsultarInformacoesServico()
     End Sub
