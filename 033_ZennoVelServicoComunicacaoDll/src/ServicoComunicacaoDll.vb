@@ -407,20 +407,25 @@ Partial Public Class ServicoComunicacao
     ''' False, so the task goes ahead.
     ''' </summary>
     Private Function VerificarComunicacaoEmAndamento(equipamentoId As Integer, tarefa As TipoTarefa) As Boolean
-        If Not m_gerenciamentoComunicacao.DicionarioConfiguracoesEquipamentosOnline.ContainsKey(equipamentoId) Then
-            Return False
-        End If
+        Dim mensagem As String
+        SyncLock m_gerenciamentoComunicacao.DicionarioConfiguracoesEquipamentosOnline
+            If Not m_gerenciamentoComunicacao.DicionarioConfiguracoesEquipamentosOnline.ContainsKey(equipamentoId) Then
+                Return False
+            End If
 
-        Dim configuracao = m_gerenciamentoComunicacao.DicionarioConfiguracoesEquipamentosOnline(equipamentoId)
-        ' The message names the task already running on the device, not the one being requested.
-        Dim mensagem As String = m_traducao.TraduzPalavra("Este equipamento está efetuando uma comunicação", False, False) & ": " & m_traducao.TraduzPalavra(Estruturas.ModuloGeral.RetornarDescricaoValorEnum(configuracao.Tarefa), False, False).ToLower & ". " & m_traducao.TraduzPalavra("Tente novamente dentro de alguns instantes.", False, False)
+            Dim configuracao = m_gerenciamentoComunicacao.DicionarioConfiguracoesEquipamentosOnline(equipamentoId)
+            If Not configuracao.EstaComunicando Then
+                configuracao.EstaComunicando = True
+                configuracao.Tarefa = tarefa
+                Return False
+            End If
 
-        If configuracao.EstaComunicando Then
-            InformarTerminoComunicacaoGatewayAsync(equipamentoId, tarefa, mensagem)
-            Return True
-        Else
-            Return False
-        End If
+            ' The message names the task already running on the device, not the one being requested.
+            mensagem = m_traducao.TraduzPalavra("Este equipamento está efetuando uma comunicação", False, False) & ": " & m_traducao.TraduzPalavra(Estruturas.ModuloGeral.RetornarDescricaoValorEnum(configuracao.Tarefa), False, False).ToLower & ". " & m_traducao.TraduzPalavra("Tente novamente dentro de alguns instantes.", False, False)
+        End SyncLock
+
+        InformarTerminoComunicacaoGatewayAsync(equipamentoId, tarefa, mensagem)
+        Return True
     End Function
 
     ''' <summary>
