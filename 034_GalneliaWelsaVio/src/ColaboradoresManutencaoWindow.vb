@@ -46,6 +46,7 @@ Public Class ColaboradoresManutencaoWindow
         ' flag that blocks closing.
         If pnlCOMUNICANDO.IsVisible Then
             e.Cancel = True
+            Exit Sub
         End If
 
         ' In this mode Owner must be a ColaboradoresWindow, or the cast and the calls below fail.
@@ -406,7 +407,9 @@ Public Class ColaboradoresManutencaoWindow
         My.Settings.TipoEquipamentoExportacao = cboModelo.SelectedIndex.ToString()
         My.Settings.Save()
         Me.pnlEQUIPAMENTO.Visibility = Windows.Visibility.Hidden
-        HabilitarCampos(True)
+        If pnlCOMUNICANDO.Visibility <> Windows.Visibility.Visible Then
+            HabilitarCampos(True)
+        End If
     End Sub
 
 #End Region
