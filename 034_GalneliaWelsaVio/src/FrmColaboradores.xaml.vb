@@ -111,6 +111,9 @@ Partial Public Class ColaboradoresWindow
 
     Private Sub dtgCOLABORADORES_MouseDoubleClick(sender As Object, e As MouseButtonEventArgs) Handles dtgCOLABORADORES.MouseDoubleClick
         GuardarPisColaboradorSelecionado()
+        If (String.IsNullOrEmpty(_colaboradorPis)) Then
+            Return
+        End If
         AbrirFormColaboradoresDados(True)
     End Sub
 
