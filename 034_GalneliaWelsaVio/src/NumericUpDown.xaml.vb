@@ -95,10 +95,10 @@ Partial Public Class NumericUpDownControl
     Private Sub NUDButtonUP_Click(sender As Object, e As RoutedEventArgs)
         Dim intValue As Integer
 
-        ' Nothing compares equal to "" in VB, so an unset value also counts as 0. Non-numeric text
-        ' makes Convert.ToInt32 throw.
+        ' Nothing compares equal to "" in VB, so an unset value also counts as 0. Text that does not
+        ' parse as an Integer also counts as 0.
         If TextValue <> "" Then
-            intValue = Convert.ToInt32(TextValue)
+            Integer.TryParse(TextValue, intValue)
         Else
             intValue = 0
         End If
@@ -114,7 +114,7 @@ Partial Public Class NumericUpDownControl
         Dim intValue As Integer
 
         If TextValue <> "" Then
-            intValue = Convert.ToInt32(TextValue)
+            Integer.TryParse(TextValue, intValue)
         Else
             intValue = 0
         End If
