@@ -172,8 +172,9 @@ Public Class EmployerWindow
         Dim resultadoComunicacao = _comunicacaoEquipamento.RecebeEmpregador(dadosEmpregador)
 
         If resultadoComunicacao = Galnelia.Com8x.Comunicacao8x.ResultadoComunicacao.OK Then
-            ' The bound object is only changed on the UI thread. Invoke waits until the update is
-            ' done, so the save below stores the received values.
+            ' The bound object is only changed on the UI thread. Invoke waits until the update and
+            ' the save of the received values are done.
+            Dim salvo As Boolean
             Me.Dispatcher.Invoke(Sub()
                                      _dadosEmpregador.RazaoSocial = dadosEmpregador.RazaoSocial
                                      _dadosEmpregador.Local = dadosEmpregador.Local
@@ -186,9 +187,11 @@ Public Class EmployerWindow
                                      End If
 
                                      _dadosEmpregador.Cei = dadosEmpregador.CEI
+                                     salvo = SalvarDados()
                                  End Sub)
-            _repositorioEmpregador.Salvar(_dadosEmpregador)
-            MsgBox("Empregador recebido com êxito", MsgBoxStyle.Information)
+            If salvo Then
+                MsgBox("Empregador recebido com êxito", MsgBoxStyle.Information)
+            End If
         Else
             MessageBox.Show(RetornarMensagemRespostaComunicacao(resultadoComunicacao), MessageBoxImage.Exclamation)
         End If
