@@ -586,8 +586,15 @@ Public Class FormConfiguracoesEquipamento
         ' BeginInvoke runs the task on a thread-pool thread and calls this callback on a worker
         ' thread when it finishes. HabilitarCampos therefore marshals its own control changes to
         ' the UI thread.
-        tarefa.BeginInvoke(Sub()
-                               HabilitarCampos(True)
+        tarefa.BeginInvoke(Sub(ar As IAsyncResult)
+                               Try
+                                   tarefa.EndInvoke(ar)
+                               Catch ex As Exception
+                                   MessageBox.Show(ex.Message, MessageBoxImage.Error)
+                                   _comunicacaoPrisma.Desconectar()
+                               Finally
+                                   HabilitarCampos(True)
+                               End Try
                            End Sub, Nothing)
     End Sub
 
