@@ -137,7 +137,7 @@ Public Class EquipamentoDadosWindow
         consulta.RetornarIp = True
         consulta.ShowDialog()
 
-        ' Ip is read once the modal locator returns and always replaces the current value.
-        _equipDados.Ip = consulta.IpEquipamento
+        ' Ip is read once the modal locator returns and replaces the current value only when a device was chosen.
+        If Not String.IsNullOrEmpty(consulta.IpEquipamento) Then _equipDados.Ip = consulta.IpEquipamento
     End Sub
 End Class
