@@ -5,6 +5,11 @@ Partial Public Class frmPROPAGANDA
     ''' </summary>
     Private _monitorar_clicks As Boolean
 
+    ''' <summary>
+    ''' When True, _monitorar_clicks is turned on once the first page has loaded.
+    ''' </summary>
+    Private _ativar_monitoramento As Boolean
+
     Private Sub frmPROPAGANDA_Initialized(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Initialized
         Dim dwFlags As ConnectionStates
 
@@ -19,7 +24,7 @@ Partial Public Class frmPROPAGANDA
             End If
 
             ' Any exception above skips this, leaving links to navigate inside the window.
-            _monitorar_clicks = True
+            _ativar_monitoramento = True
             Return
         Catch ex As Exception
         End Try
@@ -40,6 +45,12 @@ Partial Public Class frmPROPAGANDA
     ''' dwReserved must be 0.
     ''' </summary>
     Declare Function InternetGetConnectedState Lib "wininet.dll" (ByRef lpdwFlags As ConnectionStates, ByVal dwReserved As Integer) As Boolean
+
+    Private Sub WebBrowser1_LoadCompleted(ByVal sender As System.Object, ByVal e As System.Windows.Navigation.NavigationEventArgs) Handles WebBrowser1.LoadCompleted
+        If Me._ativar_monitoramento Then
+            Me._monitorar_clicks = True
+        End If
+    End Sub
 
     Private Sub WebBrowser1_Navigating(ByVal sender As System.Object, ByVal e As System.Windows.Navigation.NavigatingCancelEventArgs) Handles WebBrowser1.Navigating
         If Me._monitorar_clicks Then
