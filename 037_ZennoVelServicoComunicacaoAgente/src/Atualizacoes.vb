@@ -46,7 +46,12 @@ Public Class Atualizacoes
         RaiseEvent Progresso(e)
     End Sub
 
-    Private Sub m_webDownloader_DownloadComplete() Handles m_webDownloader.DownloadFileCompleted
+    Private Sub m_webDownloader_DownloadComplete(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs) Handles m_webDownloader.DownloadFileCompleted
+        If e.Cancelled Then Return
+        If e.Error IsNot Nothing Then
+            GravarErro(e.Error)
+            Return
+        End If
         Dim gerenciarServico As New GerenciarServico
         Dim nomeServico As String = gerenciarServico.ObterConfiguracaoAppSettings("NomeInstanciaAgente")
         Dim portaServico As String = gerenciarServico.ObterConfiguracaoAppSettings("PortaInstanciaAgente")
@@ -55,7 +60,6 @@ Public Class Atualizacoes
             processo.StartInfo.FileName = m_caminhoAtualizador
             processo.StartInfo.Arguments = $"/atualizacao=1 /servicename={nomeServico} /serviceport={portaServico}"
             processo.Start()
-            processo.WaitForExit()
         End Using
     End Sub
 End Class
