@@ -186,6 +186,7 @@ Partial Public Class frmAGENTE
     ''' same field.
     ''' </summary>
     Private Function MontarToolTipDicaUsuario(titulo As String, mensagem As String, controle As Object) As Object
+        If m_toolTip IsNot Nothing Then m_toolTip.Dispose()
         m_toolTip = New System.Windows.Forms.ToolTip
         m_toolTip.IsBalloon = True
         m_toolTip.ToolTipTitle = titulo
