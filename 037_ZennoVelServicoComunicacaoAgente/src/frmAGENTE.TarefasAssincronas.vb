@@ -70,12 +70,17 @@ Partial Public Class frmAGENTE
         HabilitarBotoes(False)
 
         ' The action runs on a thread-pool thread, so it must not touch controls. If it throws,
-        ' the exception surfaces here and the panel and buttons are left as set above.
-        Await Task.Run(funcao)
+        ' the error is logged and shown here and the panel and buttons are restored.
+        Try
+            Await Task.Run(funcao)
+        Catch ex As Exception
+            ServicoComunicacaoDll.ModuloGeral.GravarErro(ex)
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Text)
+        Finally
+            pnlPROCESSANDO.Visible = False
 
-        pnlPROCESSANDO.Visible = False
-
-        HabilitarBotoes(True)
+            HabilitarBotoes(True)
+        End Try
 
     End Function
 
@@ -98,12 +103,13 @@ Partial Public Class frmAGENTE
             SalvarDadosAgente()
 
             If m_monitoramentoComunicacaoServidor IsNot Nothing Then
+                Dim bancoSelecionado = cboBANCOS.SelectedValue
                 Await ExecutarFuncaoAsync("Carregando dados",
                                       Sub()
 
                                           m_monitoramentoComunicacaoServidor.CarregarTodosOsDados(m_usuario.Email,
                                                                                               m_usuario.Senha,
-                                                                                              cboBANCOS.SelectedValue,
+                                                                                              bancoSelecionado,
                                                                                               Nothing,
                                                                                               listaEquipamentoIds)
 
