@@ -83,7 +83,10 @@ Partial Public Class frmAGENTE
         ' check.
         If m_usuario.Email IsNot Nothing Then
 
-            Await IniciarServicoAsync()
+            Dim ret As GerenciarServicoRetorno = Await IniciarServicoAsync()
+            If ret.OcorreuErro Then
+                MsgBox(m_traducao.TraduzPalavra(ret.MensagemErro, False, False), ret.Icone, Me.Text)
+            End If
 
         Else
 
@@ -97,9 +100,13 @@ Partial Public Class frmAGENTE
 
         pnlCONFIG.Visible = False
 
-        Await PararServicoAsync()
+        Dim ret As GerenciarServicoRetorno = Await PararServicoAsync()
+        If ret.OcorreuErro Then
+            MsgBox(m_traducao.TraduzPalavra(ret.MensagemErro, False, False), ret.Icone, Me.Text)
+            Exit Sub
+        End If
 
-        ' Runs even if stopping failed, so the status always ends as disconnected.
+        ' Runs only when stopping succeeded, so the status then ends as disconnected.
         SetarEquipamentosDesconectado()
         AtualizarStatusConexaoHamster(False, String.Empty)
 
