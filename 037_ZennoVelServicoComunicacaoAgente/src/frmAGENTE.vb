@@ -152,7 +152,7 @@ Partial Public Class frmAGENTE
         ' The stored e-mail and bank are compared with the values just entered, before
         ' SalvarDadosAgente and the assignments below overwrite them. If either differs, the
         ' selected devices belong to another account or database and are cleared.
-        If m_usuario.Email <> loginSite.Email OrElse m_usuario.BancoIdentificadorSelecionado <> Invoke(New ResultCallback(Of String)(Function() cboBANCOS.SelectedValue.ToString())) Then
+        If m_usuario.Email <> loginSite.Email OrElse m_usuario.BancoIdentificadorSelecionado <> Invoke(New ResultCallback(Of String)(Function() CStr(cboBANCOS.SelectedValue))) Then
 
             Invoke(CType(Sub()
                              RemoverEquipamentoLista()

@@ -59,6 +59,19 @@ Public Class AgenteTests
     End Sub
 
     <Fact>
+    Public Sub Login_ContaGuardadaComTodosOsBancosVencidos_AvisaDaValidade()
+        Call New ServicoAgente().SalvarUsuario(New Usuario With {.Nome = "Usuario Vencido", .Email = "vencido@gateway.local", .Senha = "vencido123", .BancoIdentificadorSelecionado = "VENCIDO", .HamsterSelecionado = 255})
+
+        Using t As New Tela()
+            t.Responder(DialogResult.OK) ' the devices of the expired database are refused
+            t.EsperarOcioso()
+            t.Fazer(Sub() t.Controle(Of Control)("txtSENHA").Text = "vencido123")
+            t.Clicar("btnOKLOGIN")
+            Assert.Equal("Todos os bancos estão com a validade expirada. Entre em contato com seu revendedor.", t.Responder(DialogResult.OK))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TrocarBanco_GuardaONovoBancoESoltaOsEquipamentosDoAnterior()
         s.GuardarUsuario(1)
 

@@ -38,7 +38,8 @@ Public NotInheritable Class Servidores
         m_dadosGateway = dados
         Dim semente = JObject.FromObject(New With {
             .Versao = New With {.VersaoAtual = versaoAtual, .VersaoNaoPermitida = versaoNaoPermitida},
-            .Usuarios = {New With {.Nome = "Usuario Demonstracao", .Email = "demo@gateway.local", .Senha = "demo123", .Bancos = {"DEMO", "OUTRO", "VENCIDO"}}},
+            .Usuarios = {New With {.Nome = "Usuario Demonstracao", .Email = "demo@gateway.local", .Senha = "demo123", .Bancos = {"DEMO", "OUTRO", "VENCIDO"}},
+                         New With {.Nome = "Usuario Vencido", .Email = "vencido@gateway.local", .Senha = "vencido123", .Bancos = {"VENCIDO"}}},
             .Bancos = {New With {.Identificador = "DEMO", .Nome = "Empresa Demonstracao", .Validade = "2099-12-31",
                                  .Equipamentos = {New With {.Id = 1, .Descricao = "REP Recepcao", .Ip = "127.0.0.61", .Tipo = 9, .TipoDeComunicacao = 1},
                                                   New With {.Id = 2, .Descricao = "Catraca Portaria", .Ip = "127.0.0.62", .Tipo = 0, .TipoDeComunicacao = 1},
