@@ -277,6 +277,12 @@ Public Class EmployerWindow
         ' The completion callback runs on the worker thread, so re-enabling the screen goes
         ' through the Dispatcher. The callback runs whether the task succeeded or failed.
         tarefa.BeginInvoke(Sub(ar As IAsyncResult)
+                               Try
+                                   tarefa.EndInvoke(ar)
+                               Catch ex As Exception
+                                   MessageBox.Show(ex.Message, MessageBoxImage.Error)
+                                   _comunicacaoEquipamento.Desconectar()
+                               End Try
                                Me.Dispatcher.Invoke(Sub()
                                                         HabilitarCampos(True)
                                                         panelComunicando.Visibility = Windows.Visibility.Hidden
