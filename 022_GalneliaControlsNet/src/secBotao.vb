@@ -34,27 +34,29 @@ Public Class secBOTAO
         Else
             WriteColor = System.Drawing.Color.DarkGray
         End If
+        Dim pincel As New System.Drawing.SolidBrush(WriteColor)
         Select Case Me.TextAlign
             Case System.Drawing.ContentAlignment.BottomCenter
-                e.DrawString(Me.Text, Me.Font, New System.Drawing.SolidBrush(WriteColor), (Me.Width - bsize1.Width) / 2, Me.Size.Height - bsize1.Height)
+                e.DrawString(Me.Text, Me.Font, pincel, (Me.Width - bsize1.Width) / 2, Me.Size.Height - bsize1.Height)
             Case System.Drawing.ContentAlignment.BottomLeft
-                e.DrawString(Me.Text, Me.Font, New System.Drawing.SolidBrush(WriteColor), 0, Me.Size.Height - bsize1.Height)
+                e.DrawString(Me.Text, Me.Font, pincel, 0, Me.Size.Height - bsize1.Height)
             Case System.Drawing.ContentAlignment.BottomRight
-                e.DrawString(Me.Text, Me.Font, New System.Drawing.SolidBrush(WriteColor), Me.Width - bsize1.Width, Me.Size.Height - bsize1.Height)
+                e.DrawString(Me.Text, Me.Font, pincel, Me.Width - bsize1.Width, Me.Size.Height - bsize1.Height)
             Case System.Drawing.ContentAlignment.MiddleCenter
-                e.DrawString(Me.Text, Me.Font, New System.Drawing.SolidBrush(WriteColor), (Me.Width - bsize1.Width) / 2, (Me.Size.Height - bsize1.Height) / 2)
+                e.DrawString(Me.Text, Me.Font, pincel, (Me.Width - bsize1.Width) / 2, (Me.Size.Height - bsize1.Height) / 2)
             Case System.Drawing.ContentAlignment.MiddleLeft
-                e.DrawString(Me.Text, Me.Font, New System.Drawing.SolidBrush(WriteColor), 0, (Me.Size.Height - bsize1.Height) / 2)
+                e.DrawString(Me.Text, Me.Font, pincel, 0, (Me.Size.Height - bsize1.Height) / 2)
             Case System.Drawing.ContentAlignment.MiddleRight
-                e.DrawString(Me.Text, Me.Font, New System.Drawing.SolidBrush(WriteColor), Me.Width - bsize1.Width, (Me.Size.Height - bsize1.Height) / 2)
+                e.DrawString(Me.Text, Me.Font, pincel, Me.Width - bsize1.Width, (Me.Size.Height - bsize1.Height) / 2)
             Case System.Drawing.ContentAlignment.TopCenter
-                e.DrawString(Me.Text, Me.Font, New System.Drawing.SolidBrush(WriteColor), (Me.Width - bsize1.Width) / 2, 0)
+                e.DrawString(Me.Text, Me.Font, pincel, (Me.Width - bsize1.Width) / 2, 0)
             Case System.Drawing.ContentAlignment.TopLeft
-                e.DrawString(Me.Text, Me.Font, New System.Drawing.SolidBrush(WriteColor), 0, 0)
+                e.DrawString(Me.Text, Me.Font, pincel, 0, 0)
             Case System.Drawing.ContentAlignment.TopRight
-                e.DrawString(Me.Text, Me.Font, New System.Drawing.SolidBrush(WriteColor), Me.Width - bsize1.Width, 0)
+                e.DrawString(Me.Text, Me.Font, pincel, Me.Width - bsize1.Width, 0)
             Case 3
         End Select
+        pincel.Dispose()
     End Sub
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
@@ -100,11 +102,15 @@ Public Class secBOTAO
         ' width 80 the outline runs from x = 0 to 79.
         Dim rect1 As Rectangle = New Rectangle(0, 0, (Me.Width - 1), (Me.Height - 1))
         Dim rect2 As Rectangle = New Rectangle(1, 1, (Me.Width - 3), (Me.Height - 3))
-        e.Graphics.DrawRectangle(New Drawing.Pen(Color.FromArgb(140, 165, 195), 1), rect1)
+        Using caneta As New Drawing.Pen(Color.FromArgb(140, 165, 195), 1)
+            e.Graphics.DrawRectangle(caneta, rect1)
+        End Using
         ' Hover wins over focus: when the mouse is over the button, the orange ring is drawn
         ' and the focus gradient is skipped.
         If Me.inMouseOver = True Then
-            e.Graphics.DrawRectangle(New Drawing.Pen(Color.FromArgb(250, 149, 31), 1), rect2)
+            Using caneta As New Drawing.Pen(Color.FromArgb(250, 149, 31), 1)
+                e.Graphics.DrawRectangle(caneta, rect2)
+            End Using
         Else
             If inFocus = True Then
                 ' FillRectangle stops one pixel short of the right and bottom edges, so the
@@ -115,50 +121,58 @@ Public Class secBOTAO
                 ' Most of this fill is painted over by the shading rows below, so only its
                 ' one-pixel edge stays visible as a blue ring.
                 e.Graphics.FillRectangle(maingradientbrsh1, rect2)
+                maingradientbrsh1.Dispose()
             Else
-                e.Graphics.DrawRectangle(New Drawing.Pen(Color.White, 1), rect2)
+                Using caneta As New Drawing.Pen(Color.White, 1)
+                    e.Graphics.DrawRectangle(caneta, rect2)
+                End Using
             End If
         End If
         ' Each row is a one-pixel line from x = 2 to Width - 3, inside the ring. Pressed
         ' shading runs dark at the top to light at the bottom; the normal state reverses this.
         If Me.inClick = True Then
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(205, 217, 231), 1), 2, 2, (Me.Width - 3), 2)
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(200, 212, 228), 1), 2, 3, (Me.Width - 3), 3)
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(194, 207, 224), 1), 2, 4, (Me.Width - 3), 4)
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(189, 205, 221), 1), 2, 5, (Me.Width - 3), 5)
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(185, 200, 219), 1), 2, 6, (Me.Width - 3), 6)
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(185, 200, 219), 1), 2, 7, (Me.Width - 3), 7)
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(185, 200, 219), 1), 2, 8, (Me.Width - 3), 8)
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(185, 200, 219), 1), 2, 9, (Me.Width - 3), 9)
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(209, 219, 231), 1), 2, 10, (Me.Width - 3), 10)
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(212, 222, 232), 1), 2, 11, (Me.Width - 3), 11)
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(214, 224, 234), 1), 2, 12, (Me.Width - 3), 12)
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(219, 228, 237), 1), 2, 13, (Me.Width - 3), 13)
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(223, 232, 239), 1), 2, 14, (Me.Width - 3), 14)
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(226, 233, 243), 1), 2, 15, (Me.Width - 3), 15)
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(229, 236, 242), 1), 2, 16, (Me.Width - 3), 16)
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(229, 236, 242), 1), 2, 17, (Me.Width - 3), 17)
+            DesenhaLinha(e.Graphics, Color.FromArgb(205, 217, 231), 2, 2, (Me.Width - 3), 2)
+            DesenhaLinha(e.Graphics, Color.FromArgb(200, 212, 228), 2, 3, (Me.Width - 3), 3)
+            DesenhaLinha(e.Graphics, Color.FromArgb(194, 207, 224), 2, 4, (Me.Width - 3), 4)
+            DesenhaLinha(e.Graphics, Color.FromArgb(189, 205, 221), 2, 5, (Me.Width - 3), 5)
+            DesenhaLinha(e.Graphics, Color.FromArgb(185, 200, 219), 2, 6, (Me.Width - 3), 6)
+            DesenhaLinha(e.Graphics, Color.FromArgb(185, 200, 219), 2, 7, (Me.Width - 3), 7)
+            DesenhaLinha(e.Graphics, Color.FromArgb(185, 200, 219), 2, 8, (Me.Width - 3), 8)
+            DesenhaLinha(e.Graphics, Color.FromArgb(185, 200, 219), 2, 9, (Me.Width - 3), 9)
+            DesenhaLinha(e.Graphics, Color.FromArgb(209, 219, 231), 2, 10, (Me.Width - 3), 10)
+            DesenhaLinha(e.Graphics, Color.FromArgb(212, 222, 232), 2, 11, (Me.Width - 3), 11)
+            DesenhaLinha(e.Graphics, Color.FromArgb(214, 224, 234), 2, 12, (Me.Width - 3), 12)
+            DesenhaLinha(e.Graphics, Color.FromArgb(219, 228, 237), 2, 13, (Me.Width - 3), 13)
+            DesenhaLinha(e.Graphics, Color.FromArgb(223, 232, 239), 2, 14, (Me.Width - 3), 14)
+            DesenhaLinha(e.Graphics, Color.FromArgb(226, 233, 243), 2, 15, (Me.Width - 3), 15)
+            DesenhaLinha(e.Graphics, Color.FromArgb(229, 236, 242), 2, 16, (Me.Width - 3), 16)
+            DesenhaLinha(e.Graphics, Color.FromArgb(229, 236, 242), 2, 17, (Me.Width - 3), 17)
         Else
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(231, 236, 240), 1), 2, 2, (Me.Width - 3), 2)
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(229, 236, 244), 1), 2, 3, (Me.Width - 3), 3)
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(225, 234, 243), 1), 2, 4, (Me.Width - 3), 4)
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(222, 231, 240), 1), 2, 5, (Me.Width - 3), 5)
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(219, 228, 237), 1), 2, 6, (Me.Width - 3), 6)
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(214, 224, 234), 1), 2, 7, (Me.Width - 3), 7)
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(212, 222, 232), 1), 2, 8, (Me.Width - 3), 8)
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(207, 219, 231), 1), 2, 9, (Me.Width - 3), 9)
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(185, 200, 219), 1), 2, 10, (Me.Width - 3), 10)
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(185, 200, 219), 1), 2, 11, (Me.Width - 3), 11)
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(185, 200, 219), 1), 2, 12, (Me.Width - 3), 12)
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(185, 200, 219), 1), 2, 13, (Me.Width - 3), 13)
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(189, 204, 225), 1), 2, 14, (Me.Width - 3), 14)
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(195, 208, 224), 1), 2, 15, (Me.Width - 3), 15)
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(199, 212, 228), 1), 2, 16, (Me.Width - 3), 16)
-            e.Graphics.DrawLine(New Drawing.Pen(Color.FromArgb(205, 217, 231), 1), 2, 17, (Me.Width - 3), 17)
+            DesenhaLinha(e.Graphics, Color.FromArgb(231, 236, 240), 2, 2, (Me.Width - 3), 2)
+            DesenhaLinha(e.Graphics, Color.FromArgb(229, 236, 244), 2, 3, (Me.Width - 3), 3)
+            DesenhaLinha(e.Graphics, Color.FromArgb(225, 234, 243), 2, 4, (Me.Width - 3), 4)
+            DesenhaLinha(e.Graphics, Color.FromArgb(222, 231, 240), 2, 5, (Me.Width - 3), 5)
+            DesenhaLinha(e.Graphics, Color.FromArgb(219, 228, 237), 2, 6, (Me.Width - 3), 6)
+            DesenhaLinha(e.Graphics, Color.FromArgb(214, 224, 234), 2, 7, (Me.Width - 3), 7)
+            DesenhaLinha(e.Graphics, Color.FromArgb(212, 222, 232), 2, 8, (Me.Width - 3), 8)
+            DesenhaLinha(e.Graphics, Color.FromArgb(207, 219, 231), 2, 9, (Me.Width - 3), 9)
+            DesenhaLinha(e.Graphics, Color.FromArgb(185, 200, 219), 2, 10, (Me.Width - 3), 10)
+            DesenhaLinha(e.Graphics, Color.FromArgb(185, 200, 219), 2, 11, (Me.Width - 3), 11)
+            DesenhaLinha(e.Graphics, Color.FromArgb(185, 200, 219), 2, 12, (Me.Width - 3), 12)
+            DesenhaLinha(e.Graphics, Color.FromArgb(185, 200, 219), 2, 13, (Me.Width - 3), 13)
+            DesenhaLinha(e.Graphics, Color.FromArgb(189, 204, 225), 2, 14, (Me.Width - 3), 14)
+            DesenhaLinha(e.Graphics, Color.FromArgb(195, 208, 224), 2, 15, (Me.Width - 3), 15)
+            DesenhaLinha(e.Graphics, Color.FromArgb(199, 212, 228), 2, 16, (Me.Width - 3), 16)
+            DesenhaLinha(e.Graphics, Color.FromArgb(205, 217, 231), 2, 17, (Me.Width - 3), 17)
         End If
         ' Text goes last so it sits on top of the shading.
         DrawText(e.Graphics)
 
+    End Sub
+    Private Sub DesenhaLinha(ByVal g As Graphics, ByVal cor As Color, ByVal x1 As Integer, ByVal y1 As Integer, ByVal x2 As Integer, ByVal y2 As Integer)
+        Using caneta As New Drawing.Pen(cor, 1)
+            g.DrawLine(caneta, x1, y1, x2, y2)
+        End Using
     End Sub
     Private inClick As Boolean
     Private inFocus As Boolean
