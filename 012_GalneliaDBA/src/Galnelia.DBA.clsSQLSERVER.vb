@@ -177,7 +177,7 @@ Public Class clsSQLSERVER
             xVALORES.Add(xVALOR.ToString)
           End If
         Else
-          If CShort(xVALOR) = Short.MinValue Then
+          If CDec(xVALOR) = Short.MinValue Then
             xVALORES.Add("null")
           Else
             xVALORES.Add(xVALOR.ToString)
@@ -240,7 +240,7 @@ Public Class clsSQLSERVER
         ElseIf xVALOR.GetType Is GetType(Long) Then
           If CLng(xVALOR) = Long.MinValue Then param.Value = DBNull.Value
         Else
-          If CShort(xVALOR) = Short.MinValue Then param.Value = DBNull.Value
+          If CDec(xVALOR) = Short.MinValue Then param.Value = DBNull.Value
         End If
 
       ElseIf xTipoCampo = TiposCampos.Data Then
