@@ -88,8 +88,8 @@ Public Class clsACCESS
 
                     If xVALOR.GetType() Is GetType(Integer) Then
                         ' The MinValue of the given integer type stands for "no value" and is sent
-                        ' as NULL. Any type other than Integer or Long goes through CShort, which
-                        ' throws OverflowException outside -32768 to 32767.
+                        ' as NULL. Any type other than Integer or Long is compared as Decimal, so
+                        ' values outside -32768 to 32767 are kept.
                         If CInt(xVALOR) = Integer.MinValue Then
                             xParametro.Value = DBNull.Value
                         End If
@@ -98,7 +98,7 @@ Public Class clsACCESS
                             xParametro.Value = DBNull.Value
                         End If
                     Else
-                        If CShort(xVALOR) = Short.MinValue Then
+                        If CDec(xVALOR) = Short.MinValue Then
                             xParametro.Value = DBNull.Value
                         End If
                     End If
@@ -269,8 +269,8 @@ Public Class clsACCESS
                     'CAMPO TIPO INTEIRO
                 ElseIf xTipoCampo = TiposCampos.Inteiro Then
                     ' Integer.MinValue, Long.MinValue and Short.MinValue are written as null.
-                    ' Other types pass through CShort, so a value outside the Short range throws
-                    ' OverflowException.
+                    ' Other types are compared as Decimal, so a value outside the Short range is
+                    ' kept.
                     If xVALOR.GetType() Is GetType(Integer) Then
                         If CInt(xVALOR) = Integer.MinValue Then
                             xVALORES.Add("null")
@@ -284,7 +284,7 @@ Public Class clsACCESS
                             xVALORES.Add(xVALOR.ToString())
                         End If
                     Else
-                        If CShort(xVALOR) = Short.MinValue Then
+                        If CDec(xVALOR) = Short.MinValue Then
                             xVALORES.Add("null")
                         Else
                             xVALORES.Add(xVALOR.ToString())
