@@ -238,7 +238,7 @@ Public Class clsMS_ORACLE
                         Parametro.Value = DBNull.Value
                     End If
                 Else
-                    If CShort(xVALOR) = Int16.MinValue Then
+                    If CDec(xVALOR) = Int16.MinValue Then
                         'retorna um inteiro nulo
                         Parametro.Value = DBNull.Value
                     End If
