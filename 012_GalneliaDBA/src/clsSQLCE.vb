@@ -1012,9 +1012,9 @@ Public Class clsSQLCE
             Exit Sub
         End Try
 
-        ' Splits at every line that starts with GO, in any case. Whatever follows GO on that line
-        ' stays at the start of the next chunk.
-        rgx = New Regex("^GO", RegexOptions.IgnoreCase Or RegexOptions.Multiline)
+        ' Splits at every line that starts with the word GO, in any case. Whatever follows GO on that
+        ' line stays at the start of the next chunk.
+        rgx = New Regex("^GO\b", RegexOptions.IgnoreCase Or RegexOptions.Multiline)
 
         lista = rgx.Split(Comandos)
 
