@@ -340,7 +340,7 @@ Public Class clsORACLE
                         parametro.Value = DBNull.Value
                     Else
                         parametro.OracleDbType = OracleDbType.Blob
-                        parametro.Value = xVALOR.ToString
+                        parametro.Value = xVALOR
                     End If
 
                 End If
