@@ -361,7 +361,7 @@ Public Class clsORACLE
 
         Try
 
-            xCAMPOS_WHERE.Add(xNOME_CAMPO & " " & Operador & " ")
+            xCAMPOS_WHERE.Add(xNOME_CAMPO & " " & If(IsDBNull(xVALOR) AndAlso Operador = "=", "IS", Operador) & " ")
 
             If IsDBNull(xVALOR) Then
                 xVALORES_WHERE.Add("null")
