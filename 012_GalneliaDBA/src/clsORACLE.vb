@@ -498,25 +498,26 @@ Public Class clsORACLE
                         .CommandText = comando.ToString
                     End If
 
-
+                    Dim nBin As Integer = 0
+                    Dim nTxt As Integer = 0
                     For i As Integer = 0 To xVALORES.Count - 1
                         If xVALORES.Item(i).StartsWith(":") Then
                             .Parameters.Add(xVALORES(i), OracleDbType.LongRaw)
-                            .Parameters(.Parameters.Count - 1).Value = xBINARIOS(0)
+                            .Parameters(.Parameters.Count - 1).Value = xBINARIOS(nBin)
 
-                            xBINARIOS.RemoveAt(0)
+                            nBin += 1
 
                         ElseIf xVALORES.Item(i).StartsWith("#") Then
                             Dim cmpom As New OracleParameter
                             cmpom.Direction = ParameterDirection.Input
                             cmpom.OracleDbType = OracleDbType.Clob
                             cmpom.ParameterName = ":" & xVALORES.Item(i).Substring(1)
-                            cmpom.Size = xTEXTOS_GRANDES(0).Length
-                            cmpom.Value = xTEXTOS_GRANDES(0)
+                            cmpom.Size = xTEXTOS_GRANDES(nTxt).Length
+                            cmpom.Value = xTEXTOS_GRANDES(nTxt)
 
                             .Parameters.Add(cmpom)
 
-                            xTEXTOS_GRANDES.RemoveAt(0)
+                            nTxt += 1
                         End If
 
                     Next
@@ -530,9 +531,11 @@ Public Class clsORACLE
                 Exit For
             Catch ex As Exception
                 If conex.State <> ConnectionState.Closed Then conex.Close()
-                coman.Parameters.Clear()
-                coman.Dispose()
-                coman = Nothing
+                If coman IsNot Nothing Then
+                    coman.Parameters.Clear()
+                    coman.Dispose()
+                    coman = Nothing
+                End If
 
                 If tentativa = TENTATIVAS Then
                     Throw
@@ -555,6 +558,7 @@ Public Class clsORACLE
         xCAMPOS.Clear()
         xVALORES.Clear()
         xBINARIOS.Clear()
+        xTEXTOS_GRANDES.Clear()
         xCAMPOS_WHERE.Clear()
         xVALORES_WHERE.Clear()
         xPARAMETROS.Clear()
