@@ -867,6 +867,8 @@ Public Class clsORACLE
             Dim c = RetornaTabela("select * from configs", 1)
             If c.Rows.Count > 0 And Comandos.ToLower.StartsWith("create table ""estado_civil") Then
                 RaiseEvent Mensagem("", TEXTODBA_Banco_de_dados_ja_existente, True)
+                conex.Close()
+                conex.Dispose()
                 Exit Sub
             End If
         Catch ex As Exception
