@@ -211,7 +211,7 @@ Public Class clsORACLE
 
                     Else 'Int16
 
-                        If CType(xVALOR, Int16) = Int16.MinValue Then
+                        If CType(xVALOR, Decimal) = Int16.MinValue Then
                             xVALORES.Add("null")
                         Else
                             xVALORES.Add(xVALOR.ToString)
@@ -311,7 +311,7 @@ Public Class clsORACLE
 
                     Else 'Int16
 
-                        If CType(xVALOR, Int16) = Int16.MinValue Then
+                        If CType(xVALOR, Decimal) = Int16.MinValue Then
                             parametro.Value = DBNull.Value
                         End If
 
