@@ -39,7 +39,7 @@ Public NotInheritable Class Tradutor
                 Integer.TryParse(linha, codigo)
             ElseIf linha = "[LANGUAGE]" AndAlso Not leitor.EndOfStream Then
                 linha = leitor.ReadLine()
-                Integer.TryParse(linha.Substring(linha.IndexOf("=") + 1, 1), codigo)
+                Integer.TryParse(Mid(linha, linha.IndexOf("=") + 2, 1), codigo)
             End If
         End Using
 
