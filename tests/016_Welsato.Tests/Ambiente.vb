@@ -109,7 +109,8 @@ Module Ambiente
                                      i += 1
                                      If Not fechado Then relogio.Start()
                                  End Sub
-        relogio.Start()
+        ' Started once the form is shown: Load pumps messages too (DoEvents) while it lists, with the buttons off.
+        AddHandler form.Shown, Sub() relogio.Start()
         Application.Run(form)
         If erro IsNot Nothing Then Throw New Exception("passo " & i, erro)
     End Sub
