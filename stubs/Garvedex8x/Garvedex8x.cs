@@ -291,12 +291,13 @@ namespace Garvedex8x
 
         static void Atender(TcpClient cliente, string endereco)
         {
-            var terminal = new Terminal(endereco);
             using (cliente)
             using (var fluxo = cliente.GetStream())
             {
                 try
                 {
+                    // A test that ends deletes its terminals' folder, maybe while a device still dials in.
+                    var terminal = new Terminal(endereco);
                     string pedido;
                     while ((pedido = LerQuadro(fluxo)) != null)
                     {
