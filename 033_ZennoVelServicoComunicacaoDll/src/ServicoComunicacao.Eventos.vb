@@ -278,10 +278,14 @@ Partial Public Class ServicoComunicacao
 #Region "[ SERVICO CALLBACK ]"
 
     Private Sub DispararMetodoCallback(acao As Action(Of IWcfServicoComunicacaoCallback))
-        ' Clients are removed after the loop because removing them from the list during its For
-        ' Each would throw.
+        ' The loop runs over a copy taken under the list's lock, as clients may connect meanwhile;
+        ' the failed ones are removed after it.
         Dim listaRemocao As New List(Of OperationContext)
-        For Each clienteWcf In m_listaContextosClientesWcf
+        Dim listaClientes As List(Of OperationContext)
+        SyncLock m_listaContextosClientesWcf
+            listaClientes = m_listaContextosClientesWcf.ToList()
+        End SyncLock
+        For Each clienteWcf In listaClientes
             If clienteWcf.Channel.State <> CommunicationState.Opened Then
                 listaRemocao.Add(clienteWcf)
                 Continue For
@@ -295,9 +299,11 @@ Partial Public Class ServicoComunicacao
             End Try
         Next
 
-        For Each contextoRemove In listaRemocao
-            m_listaContextosClientesWcf.Remove(contextoRemove)
-        Next
+        SyncLock m_listaContextosClientesWcf
+            For Each contextoRemove In listaRemocao
+                m_listaContextosClientesWcf.Remove(contextoRemove)
+            Next
+        End SyncLock
     End Sub
 
     Private Sub DispararEventoEstadoConexao(equipamentoId As Integer, conectado As Boolean) Handles m_gerenciamentoComunicacao.EstadoConexao
