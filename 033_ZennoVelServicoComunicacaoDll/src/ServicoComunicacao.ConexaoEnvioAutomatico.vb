@@ -108,8 +108,12 @@ Partial Public Class ServicoComunicacao
                             ExisteEnvioAutomaticoCadastrado(equipamentoId) Then
 
                             ' The device is marked as communicating before the send, so it shows
-                            ' as busy while the send runs.
-                            IndicarEquipamentoComunicando(equipamentoId, True, TipoTarefa.EnvioAutomatico)
+                            ' as busy while the send runs. Checked again under the lock, as a task
+                            ' may have taken the device since the check above.
+                            SyncLock m_gerenciamentoComunicacao.DicionarioConfiguracoesEquipamentosOnline
+                                If configEquipamento.EstaComunicando Then Continue For
+                                IndicarEquipamentoComunicando(equipamentoId, True, TipoTarefa.EnvioAutomatico)
+                            End SyncLock
 
                             ' The send is awaited, so devices are served one at a time.
                             Await Task.Run(Sub()
