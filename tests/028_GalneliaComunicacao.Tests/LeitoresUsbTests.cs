@@ -116,6 +116,18 @@ namespace Galnelia.Comunicacao.Tests
         }
 
         [Fact]
+        public void SupremaVerde_ImagemEhADeOndeSaiATemplate()
+        {
+            Plugar();
+            ColocarDedo("indicador");
+            var digital = Capturar(TipoBiometria.SupremaVerde);
+
+            // The stand-in's template holds the means of the image's 16 x 12 pixel blocks, row by row.
+            using (var imagem = new Bitmap(new MemoryStream(digital.Imagem)))
+                Assert.Equal(digital.Template, Enumerable.Range(0, 384).Select(b => (byte)(Enumerable.Range(0, 192).Sum(p => imagem.GetPixel(b % 16 * 16 + p % 16, b / 16 * 12 + p / 16).R) / 192)).ToArray());
+        }
+
+        [Fact]
         public void SupremaVerde_ErrosDoLeitorChegamPeloCodigo()
         {
             Plugar();

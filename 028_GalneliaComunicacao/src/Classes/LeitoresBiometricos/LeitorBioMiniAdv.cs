@@ -487,18 +487,15 @@ namespace Galnelia.Comunicacao.Classes.LeitoresBiometricos
                 i++;
             }
 
-            // The offset 1077 is one byte short of the 1078-byte header that was copied, so the
-            // pixel rows start one byte into the palette's last entry. outputLen starts from that
-            // same value.
-            outputLen = 1077;
+            outputLen = 1078;
             Array.Copy(bmp, tmp, bmp.Length); //'copy bitmap file header to the im
 
             // BMP rows are stored bottom-up, so the last row of the input is written first. For
-            // 256 × 288, row 287 goes to offset 1077.
+            // 256 × 288, row 287 goes to offset 1078.
             for (int i1 = (int)imageY - 1; i1 >= 0; i1--) //'read the image, the bitmap is upside down so we will read it from bottom to top
             {
                 //'calculate from what byte we should begin to write data of a single line of the bitmap
-                long y = 1077 + (imageY - 1 - i1) * imageX;
+                long y = 1078 + (imageY - 1 - i1) * imageX;
                 Array.Copy(input, i1 * imageX, tmp, y, imageX);
 
                 //'this line of code assigns the pixels to their corresponding location
