@@ -145,7 +145,7 @@ namespace Galnelia.Comunicacao.Classes.LeitoresBiometricos
         public DadosPessoaBiometria CapturarDigital(params byte[][] templateComparar)
         {
             var templateCompararArray1 = new byte[TAMANHO_IMGBMP + 1];
-            uint templateCompararArray1Length = 0;
+            uint templateCompararArray1Length = TAMANHO_TEMPLATE;
 
             var templateCompararArray2 = new byte[TAMANHO_TEMPLATE + 1];
             uint TemplateLength = TAMANHO_TEMPLATE;
