@@ -1,7 +1,6 @@
 /* Stand-in for kernel32's LoadLibrary/GetProcAddress/FreeLibrary (027 and 028 load BioMiniAdv.dll at run time):
    "X.dll" is opened as libX.so from this library's own folder (the install folder), else through the loader's search
-   path; FreeLibrary takes the handle LoadLibrary returned (027), or the name the library was loaded by, as 028 declares
-   it, and closes it. */
+   path; FreeLibrary takes the handle LoadLibrary returned and closes it. */
 #define _GNU_SOURCE
 #include <dlfcn.h>
 #include <limits.h>
@@ -29,28 +28,10 @@ static void *abrir(const char *nome, int modo)
     return h ? h : dlopen(so, modo);
 }
 
-static void *carregadas[64];
-static int quantidade_carregadas;
-
-void *LoadLibrary(const char *nome)
-{
-    void *h = nome ? abrir(nome, RTLD_NOW | RTLD_NODELETE) : NULL;
-    int i = 0;
-    while (i < quantidade_carregadas && carregadas[i] != h) i++;
-    if (h && i == quantidade_carregadas && i < 64) carregadas[quantidade_carregadas++] = h;
-    return h;
-}
+void *LoadLibrary(const char *nome) { return nome ? abrir(nome, RTLD_NOW | RTLD_NODELETE) : NULL; }
 
 void *GetProcAddress(void *modulo, const char *funcao) { return modulo && funcao ? dlsym(modulo, funcao) : NULL; }
 
 /* The library stays mapped (RTLD_NODELETE), so delegates bound before a FreeLibrary stay callable, as on Windows while
    another reference holds the module. */
-int FreeLibrary(const char *nome)
-{
-    for (int i = 0; nome && i < quantidade_carregadas; i++)
-        if ((const char *)carregadas[i] == nome) return dlclose(carregadas[i]) == 0;
-    void *h = nome ? abrir(nome, RTLD_NOW | RTLD_NOLOAD) : NULL; /* only a library that is loaded */
-    if (!h) return 0;
-    dlclose(h);             /* the reference just taken */
-    return dlclose(h) == 0; /* the one LoadLibrary took */
-}
+int FreeLibrary(void *modulo) { return modulo && dlclose(modulo) == 0; }
