@@ -94,7 +94,6 @@ Public Class ESSender
                 cNET.Close()
                 cNET.Dispose()
             End If
-            myCLIENT.Close()
         Catch ex As Exception
             My.Application.Grava_Log_Erro(ex)
         Finally

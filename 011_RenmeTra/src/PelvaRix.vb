@@ -755,7 +755,6 @@ RaiseEventAndExit:
                 ler = Nothing
                 GC.Collect()
             Catch ex As Exception
-                RaiseEvent Gera_Log(ex.Message, True)
                 My.Application.Grava_Log_Erro(ex)
             Finally
                 If ler IsNot Nothing Then ler.Dispose()

@@ -302,8 +302,6 @@ Public Module Utils
                 ' separator.
                 Using arquivo As New StreamWriter(caminhoAplicacao & "\Log-Erros.txt", True)
                     arquivo.WriteLine(msgErro)
-                    arquivo.Close()
-                    arquivo.Dispose()
                 End Using
                 Exit For
             Catch

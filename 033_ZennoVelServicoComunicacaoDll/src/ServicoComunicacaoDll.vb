@@ -403,8 +403,9 @@ Partial Public Class ServicoComunicacao
 
     ''' <summary>
     ''' Returns True and sends the busy message as the task result when the device is already
-    ''' communicating. The caller must then stop. A device missing from the dictionary returns
-    ''' False, so the task goes ahead.
+    ''' communicating. The caller must then stop. Otherwise it returns False, and a free device is
+    ''' marked busy with this task under the same lock; a device missing from the dictionary goes
+    ''' ahead too.
     ''' </summary>
     Private Function VerificarComunicacaoEmAndamento(equipamentoId As Integer, tarefa As TipoTarefa) As Boolean
         Dim mensagem As String

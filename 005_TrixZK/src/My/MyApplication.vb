@@ -56,13 +56,7 @@ Partial Class MyApplication
                 End Select
             Next
 
-        Catch ex As IndexOutOfRangeException
-
-            Aplicacao.RetornarSessao.ExibirMensagem("Falha na inicialização do aplicativo. Verifique se os parâmetros informados estão corretos.", MsgBoxStyle.Critical)
-            Aplicacao.GravarErro(ex)
-
-            End
-        Catch ex As InvalidCastException
+        Catch ex As Exception When TypeOf ex Is IndexOutOfRangeException OrElse TypeOf ex Is InvalidCastException
 
             Aplicacao.RetornarSessao.ExibirMensagem("Falha na inicialização do aplicativo. Verifique se os parâmetros informados estão corretos.", MsgBoxStyle.Critical)
             Aplicacao.GravarErro(ex)

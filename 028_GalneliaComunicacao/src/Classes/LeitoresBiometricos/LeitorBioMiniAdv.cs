@@ -29,7 +29,7 @@ namespace Galnelia.Comunicacao.Classes.LeitoresBiometricos
         private static extern IntPtr GetProcAddress(IntPtr hModule, string nomeFuncao);
 
         [DllImport("kernel32.dll")]
-        private static extern bool FreeLibrary(IntPtr hModule);
+        private static extern bool FreeLibrary(string nomeDllParaLiberar);
 
         #endregion
 
