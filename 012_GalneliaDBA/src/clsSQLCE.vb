@@ -50,6 +50,7 @@ Public Class clsSQLCE
 
     'Conexão
     Private Shared xCON As SqlCeConnection
+    Private Shared xCON_STR As String        'String de conexão com que xCON foi aberta
     Private xFORCAR_RECONEXAO As Boolean     'Todos os comandos englobados físicamente em Using
 
     Public Sub New(ByVal forcarReconexao As Boolean, ByVal xCONEXAO As String)
@@ -59,7 +60,7 @@ Public Class clsSQLCE
     End Sub
 
     ''' <summary>
-    ''' This constructor leaves xFORCAR_RECONEXAO False, so the shared connection is reused.
+    ''' This constructor leaves xFORCAR_RECONEXAO False, so the shared connection is reused while it was opened with the same connection string.
     ''' </summary>
     Public Sub New(ByVal xCONEXAO As String)
         xSTR_CON = xCONEXAO
@@ -207,11 +208,13 @@ Public Class clsSQLCE
 
             Try
 
-                ' xCON is Shared, so every instance uses one connection. Forcing reconnection
-                ' replaces that connection for all instances on every call.
-                If xCON Is Nothing OrElse xFORCAR_RECONEXAO Then
+                ' xCON is Shared, so every instance with the same connection string uses one
+                ' connection. An instance with another string, or forcing reconnection, replaces
+                ' that connection for all instances.
+                If xCON Is Nothing OrElse xFORCAR_RECONEXAO OrElse xCON_STR <> xSTR_CON Then
                     If xCON IsNot Nothing Then xCON.Dispose()
                     xCON = New SqlCeConnection(xSTR_CON)
+                    xCON_STR = xSTR_CON
                     xCON.Open()
                 Else
                     If xCON.State <> ConnectionState.Open Then
