@@ -130,8 +130,8 @@ namespace ZennoVel.View
                 // whichever thread raises the event.
                 Invoke(new Action(() =>
                 {
-                    prbCOMUNICANDO.Value = mensagem.Atual;
                     prbCOMUNICANDO.Maximum = mensagem.Total;
+                    prbCOMUNICANDO.Value = mensagem.Atual;
                     prbCOMUNICANDO.Style = ProgressBarStyle.Blocks;
                 }));
             }

@@ -9,6 +9,7 @@ using System.Threading;
 using System.Threading.Tasks;
 using System.Windows.Forms;
 using Galnelia.Autenticacao.Client;
+using Microsoft.AspNet.SignalR.Client;
 using Newtonsoft.Json.Linq;
 using Xunit;
 using ZennoVel.Cliente;
@@ -72,12 +73,12 @@ namespace ZennoVel.View.Tests
             return File.ReadAllText(Arquivo("log.txt"));
         }
 
-        /// <summary>configuracao00001.json as frmCONFIG saves it, sending and receiving through the gateway (method 1).</summary>
-        void Configurar(int equipamentoId, int ultimoRegistro = 0, string senha = "demo123", string arquivo = null) =>
+        /// <summary>configuracao00001.json as frmCONFIG saves it, sending and receiving through the gateway (method 1; receiving through the hub is 0).</summary>
+        void Configurar(int equipamentoId, int ultimoRegistro = 0, string senha = "demo123", string arquivo = null, int metodoRecebimento = 1) =>
             File.WriteAllText(arquivo ?? Arquivo("configuracao00001.json"), new JObject
             {
                 ["Email"] = "demo@gateway.local", ["Senha"] = Criptografia.Criptografar(senha), ["BancoId"] = "DEMO", ["EquipamentoId"] = equipamentoId,
-                ["UltimoRegistro"] = ultimoRegistro, ["MetodoEnvio"] = 1, ["MetodoRecebimento"] = 1, ["UsarNiveisParaSepararEmpresas"] = true,
+                ["UltimoRegistro"] = ultimoRegistro, ["MetodoEnvio"] = 1, ["MetodoRecebimento"] = metodoRecebimento, ["UsarNiveisParaSepararEmpresas"] = true,
             }.ToString());
 
         /// <summary>The gateway's REST API as the demo user on DEMO.</summary>
@@ -273,6 +274,33 @@ namespace ZennoVel.View.Tests
             Assert.Equal(1002, (int)JObject.Parse(File.ReadAllText(Arquivo("configuracao00001.json")))["UltimoRegistro"]);
             Assert.Contains("1000 registro(s) recebidos(s).", log);
             Assert.Single(File.ReadAllLines(Arquivo("FalhaAgendamento.txt")));
+        }
+
+        [Fact]
+        public void Receber_PeloHub_ProgressoAcimaDe100_ChegaSemErro()
+        {
+            // An agent on the hub that controls device 1 answers ReceberRegistros with 150 of 300, then the end.
+            string token;
+            using (var c = new HttpClient())
+                token = (string)JObject.Parse(c.PostAsync(URL + "/Token", new FormUrlEncodedContent(new Dictionary<string, string> { ["grant_type"] = "password", ["username"] = "demo@gateway.local", ["password"] = "demo123" })).Result.Content.ReadAsStringAsync().Result)["access_token"];
+            using (var agente = new HubConnection(URL, $"Bearer={token}&TipoCliente=2&Language=pt-BR&Version=1.0.0&BancoIdentificador=DEMO"))
+            {
+                var proxy = agente.CreateHubProxy("ComunicacaoHub");
+                proxy.On<int>("ReceberRegistros", id => Task.Run(async () =>
+                {
+                    await proxy.Invoke("InformarAndamentoComunicacao", id, new MensagemComunicacao("150 de 300", 0, 150, 300));
+                    await Task.Delay(1000);
+                    await proxy.Invoke("InformarTerminoComunicacao", id, 0, "");
+                }));
+                agente.Start().Wait();
+                proxy.Invoke("InformarEquipamentosControlados", new JObject { ["NomeComputador"] = "AGENTE", ["Instancia"] = "1", ["ListaEquipamentos"] = new JArray(1) }).Wait();
+                Configurar(1, metodoRecebimento: 0);
+
+                var log = Executar("receber 1 /coleta");
+
+                Assert.Contains("Comunicação com o equipamento concluída.", log);
+                Assert.DoesNotContain("Error", log);
+            }
         }
 
         [Fact]
