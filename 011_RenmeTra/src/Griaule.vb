@@ -199,19 +199,30 @@ Public Class Griaule
     End Function
 
     Private Function Verify(ByRef queryTemplate() As Byte, ByRef referenceTemplate() As Byte, ByRef verifyScore As Integer, ByVal context As Integer) As Integer
-        Dim ret As Integer = _Verify(ByteArrayToPointer(queryTemplate), ByteArrayToPointer(referenceTemplate), verifyScore, context)
+        Dim pQueryTemplate As IntPtr = ByteArrayToPointer(queryTemplate)
+        Dim pReferenceTemplate As IntPtr = ByteArrayToPointer(referenceTemplate)
+        Dim ret As Integer = _Verify(pQueryTemplate, pReferenceTemplate, verifyScore, context)
+
+        Marshal.FreeHGlobal(pQueryTemplate)
+        Marshal.FreeHGlobal(pReferenceTemplate)
 
         Return ret
     End Function
 
     Private Function IdentifyPrepare(ByRef templateQuery() As Byte, ByVal context As Integer) As Integer
-        Dim ret As Integer = _IdentifyPrepare(ByteArrayToPointer(templateQuery), context)
+        Dim pTemplateQuery As IntPtr = ByteArrayToPointer(templateQuery)
+        Dim ret As Integer = _IdentifyPrepare(pTemplateQuery, context)
+
+        Marshal.FreeHGlobal(pTemplateQuery)
 
         Return ret
     End Function
 
     Private Function Identify(ByRef templateReference() As Byte, ByRef identifyScore As Integer, ByVal context As Integer) As Integer
-        Dim ret As Integer = _Identify(ByteArrayToPointer(templateReference), identifyScore, context)
+        Dim pTemplateReference As IntPtr = ByteArrayToPointer(templateReference)
+        Dim ret As Integer = _Identify(pTemplateReference, identifyScore, context)
+
+        Marshal.FreeHGlobal(pTemplateReference)
 
         Return ret
     End Function

@@ -171,6 +171,12 @@ Public NotInheritable Class Programa
         Return l
     End Function
 
+    ''' <summary>The program's resident memory, in bytes.</summary>
+    Public Function Memoria() As Long
+        processo.Refresh()
+        Return processo.WorkingSet64
+    End Function
+
     Public Function Terminou() As Boolean
         Return processo.WaitForExit(15000)
     End Function

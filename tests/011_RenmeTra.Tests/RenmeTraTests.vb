@@ -76,6 +76,30 @@ Public Class RenmeTraTests
     End Sub
 
     <Fact>
+    Public Sub Identificar_varias_vezes_nao_faz_a_memoria_do_programa_crescer()
+        Using p As New Programa(servidor)
+            p.Cadastrar(servidor, "6", "rui")
+            For i = 1 To 15   ' 32768 stored templates, read at the next start; the unknown finger is compared with all of them
+                servidor.Consulta("INSERT INTO templates_usuario (cod_usuario, dedo, template, qualidade) SELECT cod_usuario, dedo, template, qualidade FROM templates_usuario")
+            Next
+            p.Comando("FECHAR")
+            Assert.True(p.Terminou())
+            p.Iniciar()
+            For i = 1 To 2
+                p.Dedo("ninguem")
+                Assert.Equal(DESCONHECIDO, p.Linha())
+            Next
+            Dim antes = p.Memoria()
+            For i = 1 To 10
+                p.Dedo("ninguem")
+                Assert.Equal(DESCONHECIDO, p.Linha())
+            Next
+            ' Each template compared used to leave over 200 bytes behind: more than 65 MB over these ten readings.
+            Assert.InRange(p.Memoria() - antes, Long.MinValue, 20L * 1024 * 1024)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Leitor_desplugado_e_plugado_volta_a_ler_e_o_dedo_desconhecido_nao_e_identificado()
         Using p As New Programa(servidor)
             Directory.Delete(p.Sensor)
