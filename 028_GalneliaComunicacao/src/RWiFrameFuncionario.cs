@@ -5,13 +5,13 @@ using System.Text;
 namespace Galnelia.Comunicacao
 {
     /// <summary>
-    /// Employee record: 52 + 6 + 4 + 20 + 3 + 1 + 3 + 1 + 1 = 91 bytes, while Tamanho is 90.
+    /// Employee record: 52 + 6 + 4 + 20 + 3 + 1 + 3 + 1 + 1 = 91 bytes, matching Tamanho.
     /// </summary>
     public class RWiFrameFuncionario : RWiFrame
     {
         public RWiFrameFuncionario()
         {
-            Tamanho = 90;
+            Tamanho = 91;
         }
 
         public string Nome;
