@@ -298,7 +298,7 @@ namespace ExportadorPontoWeb
 
         /// <summary>
         /// The local settings (configs.nome) that the service keeps, with its key for each. The
-        /// order counts: the DiarioColuna settings follow one another and go out as one value.
+        /// order counts: the DiarioColuna settings go out as one value, joined in this order.
         /// </summary>
         private Dictionary<string, string> RetornarMapeamentoConfiguracoes()
         {

@@ -269,21 +269,20 @@ namespace ExportadorPontoWeb {
 
                         string valor = "";
 
-                        // Daily time-card column settings are gathered into one value. A setting
-                        // is held back while the next mapping key is also a DiarioColuna. The
-                        // joined list is posted once the run of such keys ends. For example,
+                        // Daily time-card column settings are gathered into one value, posted once
+                        // at the first of their rows in the table: every such setting that has a
+                        // value, joined in mapping order whatever the row order. For example,
                         // columns named A and B are sent as "A|B".
                         if (mapa.Key.Contains("DiarioColuna")) {
-                            cartaoPontoColunas.Add(RetornarNomeColunaPontoDiario(Convert.ToInt32(row["valor"].ToString())));
-                            // Finds the next key in mapping order, not in table row order.
-                            int idx = mapeamentoConfiguracoes.Keys.ToList().IndexOf(mapa.Key) + 1;
+                            var linhasColunas = mapeamentoConfiguracoes.Keys.Where(k => k.Contains("DiarioColuna"))
+                                .Select(k => tabelaConfigs.AsEnumerable().FirstOrDefault(r => r["Nome"].ToString() == k && !string.IsNullOrEmpty(r["valor"].ToString())))
+                                .Where(r => r != null).ToList();
 
-                            if (idx < mapeamentoConfiguracoes.Count) {
-                                if (mapeamentoConfiguracoes.ElementAt(idx).Key.Contains("DiarioColuna")) {
-                                    continue;
-                                }
+                            if (linhasColunas.Any(r => tabelaConfigs.Rows.IndexOf(r) < i)) {
+                                continue;
                             }
 
+                            cartaoPontoColunas.AddRange(linhasColunas.Select(r => RetornarNomeColunaPontoDiario(Convert.ToInt32(r["valor"].ToString()))));
                             valor = string.Join("|", cartaoPontoColunas);
                         } else if (mapa.Key == "ExNOT_ATE_ULTIMA") {
                             // Only the text "TRUE", in any letter case, becomes "1". Any other

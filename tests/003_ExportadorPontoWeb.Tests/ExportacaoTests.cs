@@ -155,6 +155,19 @@ namespace ExportadorPontoWeb.Tests
         }
 
         [Fact]
+        public void ColunasPontoDiarioForaDeOrdemOuSemValor()
+        {
+            // The first daily column's row comes last in the table and the fourth has no value:
+            // the three with a value still go out, once and in their order.
+            _s.NovoBanco("DELETE FROM configs WHERE nome = 'DiarioColuna1'", "INSERT INTO configs (nome, valor) VALUES ('DiarioColuna1', '0')",
+                "UPDATE configs SET valor = '' WHERE nome = 'DiarioColuna4'");
+            Exportar();
+
+            Assert.Contains("Processo concluído", _s.Log);
+            Assert.Equal("Entrada 1|Saída 1|Entrada 2", (string)_s.Colecao("Configuracoes").Single(c => (string)c["chave"] == "ColunasPontoDiario")["valor"]);
+        }
+
+        [Fact]
         public void ErroRespondidoComRepetirIgnorarECancelar()
         {
             // Dora's company (id 1) is never exported, so the service refuses her; her punch
