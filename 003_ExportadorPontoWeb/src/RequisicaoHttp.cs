@@ -188,6 +188,8 @@ public class RequisicaoHttp
 
             if (response.StatusCode == HttpStatusCode.Unauthorized)
             {
+                // The 401 is closed before the token is renewed, so its connection goes back to the pool.
+                response.Close();
                 // The retry passes false, so a second 401 ends with an error instead of renewing
                 // again.
                 if (tentarAtualizarToken)
@@ -206,6 +208,8 @@ public class RequisicaoHttp
         else
         {
             var retorno = RequisicaoHttpResultado.ComErro(Convert.ToInt32(response.StatusCode).ToString() + " - " + response.StatusDescription);
+            // An error body that was not read is released here, once its status is taken.
+            response.Close();
 
             if (conteudo != null)
                 retorno.Conteudo = conteudo;
