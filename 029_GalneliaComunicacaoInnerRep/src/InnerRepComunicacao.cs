@@ -659,8 +659,8 @@ namespace Galnelia.Comunicacao.InnerRep
         }
 
         /// <summary>
-        /// Relies on the bio list that is already loaded. Callers clear it or fill it first, and
-        /// this method does not call LimpaListaBio itself.
+        /// Clears the SDK bio list first, so only these identifiers are erased and none left there
+        /// by an earlier bio operation of this instance.
         /// </summary>
         public void ApagarDigitais(List<string> listaIdentificadores, TipoTarefa tarefa)
         {
@@ -670,6 +670,7 @@ namespace Galnelia.Comunicacao.InnerRep
             }
 
             Mensagem?.Invoke(m_dadosEquipamento.Id, new MensagemComunicacao("Apagando digitais de {0} pessoa(s)...", tarefa, MensagemComunicacao.TipoMensagem.Mensagem), listaIdentificadores.Count);
+            m_innerRep.LimpaListaBio();
             int resultado;
             foreach (var identificador in listaIdentificadores)
             {

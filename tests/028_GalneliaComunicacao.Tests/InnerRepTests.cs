@@ -181,6 +181,22 @@ namespace Galnelia.Comunicacao.Tests
         }
 
         [Fact]
+        public void Digitais_SegundoEnvioNaMesmaInstanciaNaoApagaAsDoPrimeiro()
+        {
+            var ana = Pessoa("Ana", PIS_A, "101");
+            ana.Biometrias.Add(new DadosPessoaBiometria { Tipo = TipoBiometria.Nitgen, Template = Encoding.ASCII.GetBytes("DIGITAL-ANA") });
+            var bruno = Pessoa("Bruno", PIS_B, "102");
+            bruno.Biometrias.Add(new DadosPessoaBiometria { Tipo = TipoBiometria.Nitgen, Template = Encoding.ASCII.GetBytes("DIGITAL-BRUNO") });
+
+            // The helper's own class, one instance for two sends in a row.
+            var innerRep = new Galnelia.Comunicacao.InnerRep.InnerRepComunicacao(m_dados);
+            innerRep.EnviarDigitais(new List<DadosPessoa> { bruno }, TipoTarefa.EnviarListaPessoas);
+            innerRep.EnviarDigitais(new List<DadosPessoa> { ana }, TipoTarefa.EnviarListaPessoas);
+
+            Assert.Equal(new[] { "101", "102" }, Relogio.Digitais.Keys.OrderBy(x => x));
+        }
+
+        [Fact]
         public void ReceberRegistros_TrazAsMarcacoesDesdeOUltimoNsrEGuardaONsrNaConfiguracao()
         {
             var equipamento = (IEquipamentoRep)Equipamento();
