@@ -585,8 +585,10 @@ namespace Galnelia.Comunicacao.InnerRep
 
             var listaPessoasComDigitais = ListarPessoasComDigitais();
 
-            // Only people whose identifier the device reports as having templates are requested.
-            var listaPessoasTemplates = listaPessoas.Where(x => listaPessoasComDigitais.Contains(x.NumeroIdentificador));
+            // Only people whose identifier the device reports as having templates are requested,
+            // each identifier once: the templates go to the first person holding it.
+            var listaPessoasTemplates = listaPessoas.Where(x => listaPessoasComDigitais.Contains(x.NumeroIdentificador))
+                                                    .GroupBy(x => x.NumeroIdentificador).Select(x => x.First());
             if (listaPessoasTemplates.Count() == 0)
             {
                 return listaDigitais;
@@ -609,7 +611,7 @@ namespace Galnelia.Comunicacao.InnerRep
             VerificarRecebimentoDigitais(resultado);
 
             //Recupera o DICIONARIO [NumeroIdentificador, PessoaId]
-            var dicPessoaNumeroIdentificador = listaPessoas.ToDictionary(chave => chave.NumeroIdentificador, valor => valor.Id);
+            var dicPessoaNumeroIdentificador = listaPessoasTemplates.ToDictionary(chave => chave.NumeroIdentificador, valor => valor.Id);
             //Identifica os PIS existentes na memória do equipamento
             var quantidadeBiometriasTemplates = m_innerRep.LeituraTamanhoListaBio();
             for (int i = 0; i < quantidadeBiometriasTemplates; i++)

@@ -197,6 +197,30 @@ namespace Galnelia.Comunicacao.Tests
         }
 
         [Fact]
+        public void ReceberDigitais_PessoaSemIdentificadorOuComIdentificadorRepetidoNaoImpedeAsDemais()
+        {
+            var ana = Pessoa("Ana", PIS_A, "101");
+            ana.Id = 7;
+            ana.Biometrias.Add(new DadosPessoaBiometria { Tipo = TipoBiometria.Nitgen, Template = Encoding.ASCII.GetBytes("DIGITAL-ANA") });
+            var bruno = Pessoa("Bruno", PIS_B, "102");
+            bruno.Id = 8;
+            bruno.Biometrias.Add(new DadosPessoaBiometria { Tipo = TipoBiometria.Nitgen, Template = Encoding.ASCII.GetBytes("DIGITAL-BRUNO") });
+            Equipamento();
+            var biometrico = m_gerenciamento.BuscarInstanciaEquipamentoBiometrico(m_dados);
+            biometrico.EnviarDigitais(m_dados, new List<DadosPessoa> { ana, bruno }, TipoTarefa.EnviarListaPessoas);
+
+            var semIdentificador = Pessoa("Caio", PIS_C, null);
+            semIdentificador.Id = 9;
+            var mesmoCartao = Pessoa("Dora", PIS_C, "102");
+            mesmoCartao.Id = 10;
+            var pessoas = new List<DadosPessoa> { ana, semIdentificador, bruno, mesmoCartao };
+            var recebidas = biometrico.ReceberDigitais(m_dados, ref pessoas, TipoTarefa.ReceberDigitais);
+
+            Assert.Equal(new[] { "7 101-1 DIGITAL-ANA", "8 102-1 DIGITAL-BRUNO" },
+                         recebidas.Select(x => $"{x.PessoaId} {x.TemplateCodigo} {Encoding.ASCII.GetString(x.Template)}"));
+        }
+
+        [Fact]
         public void ReceberRegistros_TrazAsMarcacoesDesdeOUltimoNsrEGuardaONsrNaConfiguracao()
         {
             var equipamento = (IEquipamentoRep)Equipamento();
