@@ -872,6 +872,9 @@ namespace Galnelia.Comunicacao.InnerRep
             // This holds the starting NSR so the finally block can tell whether any request
             // advanced the counter.
             int UltimoNsrLido = m_configuracoes.UltimoNSRLido;
+            // Set when the loop ends on status 3, whose record was read, so the finally block
+            // keeps that NSR.
+            bool ultimoRegistroLido = false;
             try
             {
                 Conectar();
@@ -883,7 +886,7 @@ namespace Galnelia.Comunicacao.InnerRep
 
                     // The pre-increment advances UltimoNSRLido before each request, so it always
                     // holds the NSR just asked for; the finally block steps it back by one if the
-                    // loop moved it at all.
+                    // loop moved it and the last NSR asked for was not read.
                     if (m_innerRep.SolicitaRegistroDoNsr(++m_configuracoes.UltimoNSRLido) != 0)
                     {
                         throw new ComunicacaoException("Falha ao receber registros.");
@@ -941,6 +944,7 @@ namespace Galnelia.Comunicacao.InnerRep
                     if (statusLeitura == 3 ||
                         statusLeitura == 4)
                     {
+                        ultimoRegistroLido = statusLeitura == 3;
                         break;
                     }
                 }
@@ -953,11 +957,12 @@ namespace Galnelia.Comunicacao.InnerRep
             finally
             {
                 m_innerRep.FinalizaLeitura();
-                // The counter was incremented for the request that ended the loop (status 3 or 4,
-                // or an exception), so one is taken off. Example: start at 10, read 11 and 12,
-                // request 13 and stop; the counter ends at 13 and is saved as 12. If nothing was
+                // The counter was incremented for the request that ended the loop (status 4 or an
+                // exception), so one is taken off. Example: start at 10, read 11 and 12, request
+                // 13 and stop; the counter ends at 13 and is saved as 12. Status 3 carried the
+                // record of the NSR asked for, so that NSR stays as read. If nothing was
                 // requested, it still equals the starting value and is left unchanged.
-                if (m_configuracoes.UltimoNSRLido != UltimoNsrLido) { --m_configuracoes.UltimoNSRLido; }
+                if (m_configuracoes.UltimoNSRLido != UltimoNsrLido && !ultimoRegistroLido) { --m_configuracoes.UltimoNSRLido; }
                 // The updated last NSR and serial number are written back into the equipment data
                 // in the finally block, so progress is kept even when the loop throws or is
                 // cancelled.

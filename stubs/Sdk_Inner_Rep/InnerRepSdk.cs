@@ -296,8 +296,11 @@ namespace Sdk_Inner_Rep
             return 0;
         }
 
-        /// <summary>2: the record asked for follows; 4: the NSR asked for is past the last record (end of reading).</summary>
-        public int RecebeStatusLeitura() => m_nsrSolicitado > m_relogio.Registros.Count ? 4 : 2;
+        /// <summary>
+        /// 2: the record asked for follows; 3: it follows and is the clock's last record; 4: the NSR asked for is past the
+        /// last record (end of reading).
+        /// </summary>
+        public int RecebeStatusLeitura() => m_nsrSolicitado > m_relogio.Registros.Count ? 4 : m_nsrSolicitado == m_relogio.Registros.Count ? 3 : 2;
 
         /// <summary>0: read; 3: that NSR is not in the clock's memory.</summary>
         public int RecebeResultadoLeitura() => m_nsrSolicitado < 1 || m_nsrSolicitado > m_relogio.Registros.Count ? 3 : 0;
