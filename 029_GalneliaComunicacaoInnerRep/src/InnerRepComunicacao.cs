@@ -893,8 +893,8 @@ namespace Galnelia.Comunicacao.InnerRep
                     }
 
                     // cont caps the polling at about 1000 tries of 100 ms (roughly 100 s) while
-                    // the status stays at 1; after that the loop goes on with whatever status was
-                    // last read.
+                    // the status stays at 1; a clock still busy after that fails the reading, so
+                    // the NSR asked for is not passed over.
                     int statusLeitura = 0, cont = 0;
                     do
                     {
@@ -902,6 +902,11 @@ namespace Galnelia.Comunicacao.InnerRep
                         Thread.Sleep(100);
                         VerificarCancelamento();
                     } while (statusLeitura == 1 && cont++ < 1000);
+
+                    if (statusLeitura == 1)
+                    {
+                        throw new ComunicacaoException("Falha ao receber registros.");
+                    }
 
                     // Statuses 2 and 3 both carry a record to read; 3 and 4 end the loop below, so
                     // 3 reads a record and then stops.

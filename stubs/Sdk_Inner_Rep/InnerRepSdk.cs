@@ -297,10 +297,19 @@ namespace Sdk_Inner_Rep
         }
 
         /// <summary>
-        /// 2: the record asked for follows; 3: it follows and is the clock's last record; 4: the NSR asked for is past the
-        /// last record (end of reading).
+        /// 1: the clock is busy (<see cref="Relogio.Ocupar"/>); 2: the record asked for follows; 3: it follows and is the
+        /// clock's last record; 4: the NSR asked for is past the last record (end of reading).
         /// </summary>
-        public int RecebeStatusLeitura() => m_nsrSolicitado > m_relogio.Registros.Count ? 4 : m_nsrSolicitado == m_relogio.Registros.Count ? 3 : 2;
+        public int RecebeStatusLeitura()
+        {
+            if (m_relogio.LeiturasOcupado > 0)
+            {
+                m_relogio.LeiturasOcupado--;
+                m_relogio.Salvar();
+                return 1;
+            }
+            return m_nsrSolicitado > m_relogio.Registros.Count ? 4 : m_nsrSolicitado == m_relogio.Registros.Count ? 3 : 2;
+        }
 
         /// <summary>0: read; 3: that NSR is not in the clock's memory.</summary>
         public int RecebeResultadoLeitura() => m_nsrSolicitado < 1 || m_nsrSolicitado > m_relogio.Registros.Count ? 3 : 0;
@@ -335,6 +344,7 @@ namespace Sdk_Inner_Rep
         public Dictionary<string, string[]> Digitais = new Dictionary<string, string[]>();
         public List<string> Registros = new List<string>();
         public int[] Impressoras = { 1, 1 };
+        public int LeiturasOcupado;
 
         public static string Pasta => Environment.GetEnvironmentVariable("SDK_INNER_REP_DIR") is string pasta && pasta != ""
             ? pasta : Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".sdk_inner_rep");
@@ -370,6 +380,14 @@ namespace Sdk_Inner_Rep
             var empregado = relogio.Empregados.FirstOrDefault(x => x.Cartao == cartao)
                             ?? throw new InvalidOperationException("Cartão não cadastrado no relógio: " + cartao);
             relogio.Registrar("3", empregado.Pis);
+            relogio.Salvar();
+        }
+
+        /// <summary>The clock is busy (status 1) for the next reads of the record reading status.</summary>
+        public static void Ocupar(string endereco, int leituras)
+        {
+            var relogio = Abrir(endereco);
+            relogio.LeiturasOcupado = leituras;
             relogio.Salvar();
         }
 

@@ -242,6 +242,25 @@ namespace Galnelia.Comunicacao.Tests
         }
 
         [Fact]
+        public void ReceberRegistros_RelogioOcupadoAlemDoLimiteNaoPerdeAMarcacao()
+        {
+            var equipamento = (IEquipamentoRep)Equipamento();
+            equipamento.EnviarPessoasHorarios(Envio(Pessoa("Ana", PIS_A, "101")));
+            equipamento.ReceberRegistros(m_dados, TipoTarefa.ReceberRegistros);
+            equipamento.LimparListaRegistrosOffline();
+            Relogio.Marcar(m_dados.Ip, "101");
+            Relogio.Marcar(m_dados.Ip, "101");
+            // Busy for the helper's whole polling of the first punch: 1001 status reads, 100 ms apart.
+            Relogio.Ocupar(m_dados.Ip, 1001);
+
+            Assert.Throws<ComunicacaoException>(() => equipamento.ReceberRegistros(m_dados, TipoTarefa.ReceberRegistros));
+            equipamento.ReceberRegistros(m_dados, TipoTarefa.ReceberRegistros);
+
+            var total = Relogio.Registros.Count;
+            Assert.Equal(new long[] { total - 1, total }, equipamento.BuscarListaRegistros().Select(x => (long)x.Nsr));
+        }
+
+        [Fact]
         public void StatusBobina_LeOPapelDeCadaImpressora()
         {
             var equipamento = Equipamento();
