@@ -192,6 +192,10 @@ namespace Galnelia.Comunicacao.Tests
             var pessoas = new List<DadosPessoa> { ana };
 
             equipamento.EnviarDigitais(m_dados, pessoas, TipoTarefa.EnviarListaPessoas);
+            // A second person on the same identifier: the templates still come back once, to the first.
+            var outra = Pessoa("101", "Outra");
+            outra.Id = 8;
+            pessoas.Add(outra);
             var recebida = Assert.Single(equipamento.ReceberDigitais(m_dados, ref pessoas, TipoTarefa.ReceberDigitais));
             equipamento.ApagarDigitais(m_dados, new List<string> { "101" }, TipoTarefa.ApagarPessoas);
 

@@ -365,10 +365,12 @@ namespace Galnelia.Comunicacao.Classes.Equipamentos.ZK
             Mensagem?.Invoke(m_dadosEquipamento.Id, new MensagemComunicacao("Recebendo digitais de {0} pessoas...", tarefa), listaPessoas.Count);
             Mensagem?.Invoke(m_dadosEquipamento.Id, new MensagemComunicacao("{0} de {1}", tarefa, 0, listaPessoas.Count), 0, listaPessoas.Count);
 
-            var dicionarioPessoa = listaPessoas.ToDictionary(chave => chave.NumeroIdentificador, valor => valor.Id);
+            // Each identifier is asked for once: its templates go to the first person holding it.
+            var listaPessoasIdentificadores = listaPessoas.GroupBy(x => x.NumeroIdentificador).Select(x => x.First()).ToList();
+            var dicionarioPessoa = listaPessoasIdentificadores.ToDictionary(chave => chave.NumeroIdentificador, valor => valor.Id);
             var qtdPessoas = 0;
 
-            foreach (var pessoa in listaPessoas)
+            foreach (var pessoa in listaPessoasIdentificadores)
             {
                 VerificarCancelamento();
 
